@@ -21,7 +21,7 @@ Public Class BaseCompressor
         FC.AXZ = Me.AxZlib
         FC.KeepSt = True
         ' Level 9 is the highest zlib level, giving the smallest output at the slowest speed.
-        AxZlib.Level = ZLIBTOOLLib.enumCompressionLevel.zlZlibLevel9
+        AxZlib.Level = ZLIBTOOLLib.enumCompressionLevel.Maximum
 
     End Sub
 

@@ -102,7 +102,7 @@ Public Class BaseCompressor2
             If al > 0 Then
                 For i = 0 To al - 1
                     ' Keepf is read for each folder, so toggling during the loop cannot mix modes.
-                    addfold.d(ExplorerDrag1.WFolder(i), Keepf)
+                    addfold.AddFolder(ExplorerDrag1.WFolder(i), Keepf)
                 Next
             End If
         Catch ee As Exception

@@ -61,7 +61,7 @@ Public Class CompressFiles
             Dim ArrHead() As Byte = CType(WriteHeader(Files, Filename), Byte())
             Dim CompFileName As String
             CompFileName = iniPath
-            DeleteFile(CompFileName)
+            GeneralFunctions.DeleteFile(CompFileName)
             Dim FileStr As New FileStream(CompFileName, FileMode.OpenOrCreate)
             FileStr.Write(ArrHead, 0, ArrHead.Length)
             Dim fsc As FileStream, tempLen As Long, bytes() As Byte
@@ -77,7 +77,7 @@ Public Class CompressFiles
                 FileStr.Write(bytes, 0, tempLen)
                 fsc.Flush()
                 fsc.Close()
-                DeleteFile(Files(Blx))
+                GeneralFunctions.DeleteFile(Files(Blx))
                 RaiseEvent CompressFileProgres("Deleting temporary files: " & Files(Blx))
 
             Next
@@ -176,7 +176,7 @@ Public Class CompressFiles
                 fsc.Flush()
                 fsc.Close()
 
-                DeleteFile(Files(Blx))
+                GeneralFunctions.DeleteFile(Files(Blx))
                 RaiseEvent CompressFileProgres("Deleting temporary files: " & Files(Blx))
             Next
 
@@ -189,7 +189,7 @@ Public Class CompressFiles
 
             FileStr.Flush()
             FileStr.Close()
-            DeleteFile(CompFileName)
+            GeneralFunctions.DeleteFile(CompFileName)
             IO.File.Move(TempFile, CompFileName)
         Catch Ex As Exception
             DisplayMesaj(Ex.Message)
@@ -202,7 +202,7 @@ Public Class CompressFiles
 
         TempFolder = IO.Path.GetTempPath()
 
-        If Not VerifyFile(archive) Then
+        If Not GeneralFunctions.VerifyFile(archive) Then
             DisplayMesaj("Please select an valid archive!")
             Exit Sub
         End If
@@ -241,7 +241,7 @@ Public Class CompressFiles
                             AXZ.OutputFile = spath(blx)
                             AXZ.Decompress()
                             RaiseEvent AddFilesToList(spath(blx))
-                            DeleteFile(TmpFile)
+                            GeneralFunctions.DeleteFile(TmpFile)
                         Else
                             DisplayMesaj("Invalid entry name: " & arcH.FileNames(blx))
                         End If
@@ -275,7 +275,7 @@ Public Class CompressFiles
     Public Sub DeCompressExtract(ByVal archive As String, ByVal inipath As String, ByVal AXZ As AxZlibTool, ByVal ListIndexes() As Integer)
         Try
 
-            If Not VerifyFile(archive) Then
+            If Not GeneralFunctions.VerifyFile(archive) Then
                 DisplayMesaj("Please select a valid archive!")
                 Exit Sub
             End If
@@ -327,7 +327,7 @@ Public Class CompressFiles
                                 DisplayMesaj("Invalid entry name: " & arcH.FileNames(blx))
                             End If
 
-                            DeleteFile(TmpFile)
+                            GeneralFunctions.DeleteFile(TmpFile)
                             Dim Perc As Integer = CType(Int(((n + 1) * 100) / (ListIndexes.Length + 1)), Integer)
                             If Perc > 100 Then Perc = 100
                             RaiseEvent CompressFilesProgres(Perc)
@@ -617,7 +617,7 @@ Public Class CompressFiles
                 Dim FolderPath As String
                 FolderPath = Scriptp.Substring(0, Scriptp.Length - 1)
                 Dim FolderReader As New AddFolder
-                FolderReader.d(FolderPath, True)
+                FolderReader.AddFolder(FolderPath, True)
                 Dim FilePaths() As String
                 Dim FileNames() As String
                 FilePaths = CType(FolderReader.FileReturns, String())
@@ -775,7 +775,7 @@ Public Class CompressFiles
                 FolderPath = Scriptp.Substring(0, Scriptp.Length - 1)
 
                 Dim FolderReader As New AddFolder
-                FolderReader.d(FolderPath, True)
+                FolderReader.AddFolder(FolderPath, True)
                 Dim FilePaths() As String
                 Dim FileNames() As String
                 FilePaths = CType(FolderReader.FileReturns, String())

@@ -1079,7 +1079,7 @@ Public Class EncryptCompress
 
                 ElseIf Directory.Exists(fnr) Then
 
-                    addfold.d(fnr, True)
+                    addfold.AddFolder(fnr, True)
                     ' A folder gets the extension appended: C:\d\photos becomes C:\d\photos.exc.
                     na = fnr & ".exc"
                 End If
@@ -1635,7 +1635,7 @@ Public Class EncryptCompress
 
             If Not Password = String.Empty Then
 
-                addfold.d(FdName, True)
+                addfold.AddFolder(FdName, True)
                 addfold.ArchiveName = ArchName
                 '///////////////////////////////////////////////////////////////////
                 '               Compression Section

@@ -33,7 +33,7 @@ Public Class FullCompressor
         initbar()
         addfold = New AddFolder()
         ' Maximum compression matches the designer default of 9 in NumericUpDown1.
-        AxzL.Level = ZLIBTOOLLib.enumCompressionLevel.zCMax
+        AxzL.Level = ZLIBTOOLLib.enumCompressionLevel.Maximum
     End Sub
 
     ''Freparea fisiereleor
@@ -112,7 +112,7 @@ Public Class FullCompressor
     Public Sub RunScriptC2(ByVal FdName As String, ByVal ArchName As String)
         Try
             ''Selectez arhiva si folderele
-            addfold.d(FdName, True)
+            addfold.AddFolder(FdName, True)
             addfold.ArchiveName = ArchName
             'Animatie ca comprim
             CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.CopyingFilesMovingToAFolder
@@ -188,7 +188,7 @@ Public Class FullCompressor
                     s(0) = ds
                     addfold.AddFiles(s)
                 ElseIf Directory.Exists(ds) = True Then
-                    addfold.d(ds, True)
+                    addfold.AddFolder(ds, True)
                 End If
             Next
             If addfold.FileNos > 0 And addfold.ArchiveName.Length > 0 Then
@@ -223,7 +223,7 @@ Public Class FullCompressor
                     ' overrides an earlier one.
                     sarch = Path.ChangeExtension(ds, "zxc")
                 ElseIf Directory.Exists(ds) = True Then
-                    addfold.d(ds, True)
+                    addfold.AddFolder(ds, True)
                     sarch = ds & ".zxc"
                 End If
             Next
@@ -888,7 +888,7 @@ Public Class FullCompressor
                             Dim sx As String = zp.MergeArchives(addfold.FileReturns)
                             Dim sh As New Shredder
                             addfold.ResetAll(LVFS)
-                            addfold.d(sx, True)
+                            addfold.AddFolder(sx, True)
                             zp.Show()
                             zp.CreateArchive(addfold.FileReturns, addfold.FileNamess, addfold.ArchiveName)
                             ' sx is the folder MergeArchives filled. It is shredded once the
@@ -956,7 +956,7 @@ Public Class FullCompressor
                                 sh.DeleteFile(addfold.FileReturns(i), 3)
                             Next
                             addfold.ResetAll(LVFS)
-                            addfold.d(sx, True)
+                            addfold.AddFolder(sx, True)
                             zp.Show()
                             zp.CreateArchive(addfold.FileReturns, addfold.FileNamess, addfold.ArchiveName)
                             sh.DeleteFolder(sx, 2)
@@ -1121,7 +1121,7 @@ Public Class FullCompressor
                                 CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.DoNotCopyCopyingFromAFloppy
                                 CgAnimation1.Play()
                                 addfold.ResetAll(LVFS)
-                                addfold.d(DestinationTemp, True)
+                                addfold.AddFolder(DestinationTemp, True)
                                 FZIP2 = New ZipFiles()
                                 FZIP2.Show()
                                 FZIP2.CreateArchive(addfold.FileReturns, addfold.FileNamess, addfold.ZArch)
@@ -1161,7 +1161,7 @@ Public Class FullCompressor
                                 CgAnimation1.Play()
 
                                 addfold.ResetAll(LVFS)
-                                addfold.d(DestinationTemp, True)
+                                addfold.AddFolder(DestinationTemp, True)
                                 FZIP2 = New ZipFiles()
                                 FZIP2.Show()
                                 FZIP2.CreateArchive(addfold.FileReturns, addfold.FileNamess, addfold.ZArch)
@@ -1457,7 +1457,7 @@ Public Class FullCompressor
     Private Sub FZIP2_FinishExtract(ByVal DestinationFolder As String) Handles FZIP2.FinishExtract
         Try
             ''Compress
-            addfold.d(DestinationFolder, True)
+            addfold.AddFolder(DestinationFolder, True)
             ' The Zip window is closed before compressing the extracted folder into XArch.
             FZIP2.Close()
             CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.CopyingFilesMovingToAFolder

@@ -25,7 +25,7 @@ Public Class FullCompressor2
         addfold = New AddFolder
         ' The spinner and both labels start at 9 in the designer, and ValueChanged only fires on a
         ' change. The starting compression level is therefore set here directly.
-        AxzL.Level = enumCompressionLevel.zlibCompressionBest
+        AxzL.Level = enumCompressionLevel.Maximum
     End Sub
 
     ''' <summary>
@@ -120,7 +120,7 @@ Public Class FullCompressor2
         Try
             ' The True argument is the same flag GetAllFiles takes from the "Keep folders" check
             ' box.
-            addfold.d(FdName, True)
+            addfold.AddFolder(FdName, True)
             addfold.ArchiveName = ArchName
             CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.search_folder
             CgAnimation1.Play()
@@ -208,7 +208,7 @@ Public Class FullCompressor2
                 addfold.AddFiles(tempfiles)
                 arcname = myfiles.Substring(0, myfiles.LastIndexOf(".") + 1) + "zxc"
             ElseIf Directory.Exists(myfiles) Then
-                addfold.d(myfiles, True)
+                addfold.AddFolder(myfiles, True)
                 arcname = myfiles + ".zxc"
             End If
         Next
@@ -989,7 +989,7 @@ Public Class FullCompressor2
 
                     CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.refresh_2
                     CgAnimation1.Play()
-                    addfold.d(myTempFld, True)
+                    addfold.AddFolder(myTempFld, True)
                     FZIP2 = New ZipFiles
                     FZIP2.Show()
                     FZIP2.CreateArchive(addfold.FileReturns, addfold.FileNamess, addfold.ZArch)
@@ -1022,7 +1022,7 @@ Public Class FullCompressor2
 
                     CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.refresh_2
                     CgAnimation1.Play()
-                    addfold.d(myTempFld, True)
+                    addfold.AddFolder(myTempFld, True)
                     FZIP2 = New ZipFiles
                     FZIP2.Show()
                     FZIP2.CreateArchive(addfold.FileReturns, addfold.FileNamess, addfold.ZArch)
@@ -1553,7 +1553,7 @@ Public Class FullCompressor2
     ''' and list it. Deleting the folder earlier would lose the files before they are compressed.
     ''' </summary>
     Private Sub FZIP2_FinishExtract(ByVal DestinationFolder As String) Handles FZIP2.FinishExtract
-        addfold.d(DestinationFolder, True)
+        addfold.AddFolder(DestinationFolder, True)
         FZIP2.Close()
         CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.search_folder
         CgAnimation1.Play()
@@ -1597,7 +1597,7 @@ Public Class FullCompressor2
             UpTo = ExplorerDrag1.WFolder.Length
             If UpTo > 0 Then
                 For i = 0 To UpTo - 1 Step 1
-                    addfold.d(ExplorerDrag1.WFolder(i), CheckBox1.Checked)
+                    addfold.AddFolder(ExplorerDrag1.WFolder(i), CheckBox1.Checked)
                 Next
             End If
         Catch ex As Exception

@@ -137,7 +137,7 @@ Module Module1
                                     ' becomes "C:\a\report.tar.zip".
                                     dest1 = source1.Substring(0, source1.LastIndexOf(".") + 1) & "zip"
                                 ElseIf IO.Directory.Exists(source1) Then
-                                    Add1.d(source1, True)
+                                    Add1.AddFolder(source1, True)
                                     ' A folder "C:\a\docs" is zipped beside it as "C:\a\docs.zip".
                                     dest1 = source1 & ".zip"
                                 Else

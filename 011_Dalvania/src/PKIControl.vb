@@ -24,7 +24,7 @@ Partial Public Class PKIControl
         Cmb.Items.Clear()
         Try
             SysK = New PKI
-            Items = SysK.GetSysKeys
+            Items = CType(SysK.GetSysKeys, String())
             If Items.Length > 0 Then
                 For Nr = 0 To Items.Length - 1
                     Cmb.Items.Add(Items(Nr))
@@ -71,7 +71,7 @@ Partial Public Class PKIControl
             CmbMyKey.Text = ""
             CmbYourKey.Text = ""
             SK = New PKI
-            Items = SK.GetPublicKeys(Key)
+            Items = CType(SK.GetPublicKeys(Key), String())
             If Items.Length > 0 Then
                 For Nr = 0 To Items.Length - 1
                     CmbMyKey.Items.Add(Items(Nr))

@@ -56,16 +56,16 @@ Partial Public Class SystemCleaner
             'clear the listview
             'add files to add folder agent
             Adf.ResetAll(LVFS)
-            If CheckBox1.Checked = True Then Adf.d(Environment.GetFolderPath(Environment.SpecialFolder.Cookies), False)
-            If CheckBox2.Checked = True Then Adf.d(Environment.GetFolderPath(Environment.SpecialFolder.InternetCache), False)
-            If CheckBox3.Checked = True Then Adf.d(System.IO.Path.GetTempPath(), False)
-            If CheckBox4.Checked = True Then Adf.d(Environment.GetFolderPath(Environment.SpecialFolder.Favorites), False)
-            If CheckBox5.Checked = True Then Adf.d(Environment.GetFolderPath(Environment.SpecialFolder.History), False)
-            If CheckBox6.Checked = True Then Adf.d(Environment.GetFolderPath(Environment.SpecialFolder.Recent), False)
+            If CheckBox1.Checked = True Then Adf.AddFolder(Environment.GetFolderPath(Environment.SpecialFolder.Cookies), False)
+            If CheckBox2.Checked = True Then Adf.AddFolder(Environment.GetFolderPath(Environment.SpecialFolder.InternetCache), False)
+            If CheckBox3.Checked = True Then Adf.AddFolder(System.IO.Path.GetTempPath(), False)
+            If CheckBox4.Checked = True Then Adf.AddFolder(Environment.GetFolderPath(Environment.SpecialFolder.Favorites), False)
+            If CheckBox5.Checked = True Then Adf.AddFolder(Environment.GetFolderPath(Environment.SpecialFolder.History), False)
+            If CheckBox6.Checked = True Then Adf.AddFolder(Environment.GetFolderPath(Environment.SpecialFolder.Recent), False)
             If CheckBox7.Checked = True AndAlso Not NDrives Is Nothing Then
                 Dim i As Integer
                 For i = 0 To NDrives.Length - 1
-                    Adf.d(NDrives(i), False)
+                    Adf.AddFolder(NDrives(i), False)
                 Next
             End If
             'transfer the files from the add folder agent 
