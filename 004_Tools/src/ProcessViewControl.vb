@@ -258,6 +258,7 @@ End Sub
            Dim strUser As String
            Dim strTotal As String
            Dim strPA As String
+           Dim strName As String
 
            Dim p As Process
            Dim col() As Process
@@ -296,9 +297,15 @@ End Sub
                ' lookups depend on.
                mcolProcesses.Add(p, p.Id.ToString)
 
-               tsPriv = p.PrivilegedProcessorTime
-               tsUser = p.UserProcessorTime
-               tsTotal = p.TotalProcessorTime
+               Try
+                   tsPriv = p.PrivilegedProcessorTime
+                   tsUser = p.UserProcessorTime
+                   tsTotal = p.TotalProcessorTime
+                   strName = p.ProcessName
+               Catch exExited As InvalidOperationException
+                   ' The process ended after the snapshot was taken, so it is left out.
+                   Continue For
+               End Try
 
                ' Running sums for the _Total row. A TimeSpan starts at zero, so the first Add
                ' gives the first process's time.
@@ -308,8 +315,10 @@ End Sub
 
                pct = CDbl(tsUser.Ticks / tsTotal.Ticks)
                strUser = pct.ToString("#0%")
+               If tsUser.Ticks = 0 Then strUser = "0%"
                pct = CDbl(tsPriv.Ticks / tsTotal.Ticks)
                strPriv = pct.ToString("#0%")
+               If tsPriv.Ticks = 0 Then strPriv = "0%"
 
                Dim lst(6) As String
                lst(0) = tsTotal.Days.ToString("00")
@@ -323,7 +332,7 @@ End Sub
 
                ' Shows the PID in lower-case hex after the name. For example, PID 255 gives "name
                ' (0xff)", matching the form of PROCESS_NAME_TOTAL.
-               lvi = lvProcesses.Items.Add(p.ProcessName & " (0x" & Hex(p.Id).ToLower & ")", 0)
+               lvi = lvProcesses.Items.Add(strName & " (0x" & Hex(p.Id).ToLower & ")", 0)
                With lvi.SubItems
                    .Add(p.Id.ToString)
                    .Add(strTotal)
@@ -488,10 +497,10 @@ End Sub
        ' Redirects AddNameValuePair to the module detail list.
        mits = lvModDetail.Items
        Try
-           AddNameValuePair("Base Address", Hex(m.BaseAddress.ToInt32).ToLower)
-           AddNameValuePair("Entry Point Address", Hex(m.EntryPointAddress.ToInt32).ToLower)
+           AddNameValuePair("Base Address", Hex(m.BaseAddress.ToInt64).ToLower)
+           AddNameValuePair("Entry Point Address", Hex(m.EntryPointAddress.ToInt64).ToLower)
            AddNameValuePair("File Name", m.FileName)
-           AddNameValuePair("File Version", m.FileVersionInfo.FileVersion.ToString)
+           AddNameValuePair("File Version", m.FileVersionInfo.FileVersion)
            AddNameValuePair("File Description", m.FileVersionInfo.FileDescription)
            AddNameValuePair("Memory Size", m.ModuleMemorySize.ToString("N0"))
        Catch ex As Exception

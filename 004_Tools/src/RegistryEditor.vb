@@ -248,6 +248,8 @@ Public Class RegistryEditor
                         Catch oSEx As Exception
                         End Try
                 End Select
+                ' A first-level key's parent is the hive itself.
+                If ParentSubKey Is Nothing Then ParentKey = RegistryKey.OpenBaseKey(CType([Enum].Parse(GetType(RegistryHive), [NameSpace].Replace("_", "")), RegistryHive), RegistryView.Default)
             End If
             ' MyKey is the key both buttons act on, so it follows the last non-root node that
             ' loaded.

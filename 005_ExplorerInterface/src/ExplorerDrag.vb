@@ -793,13 +793,13 @@ Partial Public Class ExplorerDrag
 
             Dim i As Integer
             Dim d, f As Integer
+            WFiles = New String() {} : WFolder = New String() {}
             For i = 0 To ListView1.Items.Count - 1
                 ' Folders are told apart only by the text "File Folder" in SubItems(3), the Type
                 ' column. Changing the column order or the TypeName text changes how entries are
                 ' sorted into WFolder and WFiles.
                 If ListView1.Items(i).SubItems(3).Text = "File Folder" Then
-                    ' Each array grows by one slot per match. An array with no matches keeps
-                    ' whatever it held before this call.
+                    ' Each array grows by one slot per match. An array with no matches is left empty.
                     ReDim Preserve WFolder(f)
                     WFolder(f) = ListView1.Items(i).Text
                     f = f + 1

@@ -206,7 +206,7 @@ Public Class FtpFunctions
                 DirList = System.Text.Encoding.ASCII.GetString(memoryBytes.ToArray, 0, CInt(memoryBytes.Length))
 
                 strMsg = GetResponse()
-                If strMsg.Substring(0, 4) <> "150 " Then RaiseEvent ErrorOccured(EC.ServerDeniedDirList, "Server denied DirListCommand!")
+                If strMsg.Substring(0, 4) <> "226 " Then RaiseEvent ErrorOccured(EC.ServerDeniedDirList, "Server denied DirListCommand!")
             Catch e As Exception
                 RaiseEvent ErrorOccured(EC.DirListFailed, e.ToString)
             End Try
@@ -391,7 +391,7 @@ Public Class FtpFunctions
                 bytWholeFile = memoryBytes.ToArray
                 Dim strTemp As String
                 Dim fStream As System.IO.FileStream
-                fStream = System.IO.File.OpenWrite("D:\Setup.exe")
+                fStream = System.IO.File.Create(strDest)
                 fStream.Write(bytWholeFile, 0, bytWholeFile.Length)
                 fStream.Close()
                 FtpGetFile = memoryBytes

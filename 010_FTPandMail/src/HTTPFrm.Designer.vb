@@ -108,6 +108,7 @@ Partial Class HTTPFrm
         Me.TabControl3 = New System.Windows.Forms.TabControl
         Me.TabPage7 = New System.Windows.Forms.TabPage
         Me.AxUserControl11 = New AxProject1.AxUserControl1
+        Me.pbx = Me.AxUserControl11
         Me.Label12 = New System.Windows.Forms.Label
         Me.Label10 = New System.Windows.Forms.Label
         Me.Label11 = New System.Windows.Forms.Label

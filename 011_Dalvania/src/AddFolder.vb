@@ -63,7 +63,7 @@ Public Class AddFolder
     Private Function StripFileName(ByVal FileName As String, ByVal FilePath As String) As String
         Try
             Dim ParentLength As Integer = System.IO.Directory.GetParent(FilePath).ToString.Length
-            Dim NewFileName As String = FileName.Substring(ParentLength)
+            Dim NewFileName As String = FileName.Substring(ParentLength).Replace(System.IO.Path.DirectorySeparatorChar, "\"c)
             If NewFileName.StartsWith("\") Then
                 NewFileName = NewFileName.Substring(1)
             End If
@@ -240,7 +240,7 @@ Public Class AddFolder
 
 
     ''' <summary>
-    ''' Shifts later entries down by one. The ReDim leaves one spare slot (upper bound FileNos). The
+    ''' Shifts later entries down by one. The ReDim drops the last slot. The
     ''' view is rebuilt, which also recomputes FilesSize before it is reported.
     ''' </summary>
     Sub RemoveFile(ByVal index As Long, ByVal lv As ListView)
@@ -251,7 +251,7 @@ Public Class AddFolder
                 FileNamess(i) = FileNamess(i + 1)
             Next
             FileNos = FileNos - 1
-            ReDim Preserve FileReturns(FileNos), FileNamess(FileNos)
+            ReDim Preserve FileReturns(FileNos - 1), FileNamess(FileNos - 1)
             PopulateListView(lv)
 
             ' Megabytes cut off after three decimals. Example: 1,572,864 bytes gives

@@ -477,12 +477,9 @@ Partial Public Class CDBurnerNew
         Dim DrNo As Integer
         Try
             DirTree.Nodes.Clear()
-            For DrNo = 0 To Environment.GetLogicalDrives.Length - 1
-                DirName = IO.Directory.GetLogicalDrives()(DrNo)
-                ' Drive type 5 is a CD-ROM drive, so only optical drives are put in the tree.
-                If GetDriveType(DirName) = 5 Then
-                    FillTree(Environment.GetLogicalDrives(DrNo))
-                End If
+            ' The burner's recorders are the CD drives (GetDriveType is Windows only).
+            For Each DirName In cd.RecorderDrives
+                FillTree(DirName)
             Next
         Catch exp As Exception
             Module1.DisplayMesaj(exp.Message)

@@ -480,7 +480,7 @@ Public Class CompressFiles
             Path &= IO.Path.GetFileNameWithoutExtension(ScriptName)
             Path &= ".xsc"
 
-            Dim fss As New FileStream(Path, FileMode.OpenOrCreate)
+            Dim fss As New FileStream(Path, FileMode.Create)
             fss.Write(Bytes, 0, Bytes.Length)
             fss.Flush()
             fss.Close()
@@ -630,8 +630,8 @@ Public Class CompressFiles
                 If IO.File.Exists(ArchivePath) Then IO.File.Delete(ArchivePath)
                 Dim StrArr() As String = Scriptp.Split(Chr(255))
 
-                Dim FileNames(CType((StrArr.Length / 2) - 1, Integer)) As String
-                Dim FilePaths(CType((StrArr.Length / 2) - 1, Integer)) As String
+                Dim FileNames(StrArr.Length \ 2 - 1) As String
+                Dim FilePaths(StrArr.Length \ 2 - 1) As String
 
                 For i = 0 To StrArr.Length - 2 Step 2
 
@@ -789,8 +789,8 @@ Public Class CompressFiles
                 If IO.File.Exists(ArchivePath) Then IO.File.Delete(ArchivePath)
                 Dim StrArr() As String = Scriptp.Split(Chr(255))
 
-                Dim FileNames(CType((StrArr.Length / 2) - 1, Integer)) As String
-                Dim FilePaths(CType((StrArr.Length / 2) - 1, Integer)) As String
+                Dim FileNames(StrArr.Length \ 2 - 1) As String
+                Dim FilePaths(StrArr.Length \ 2 - 1) As String
 
                 For i = 0 To StrArr.Length - 2 Step 2
 

@@ -311,9 +311,9 @@ Public Class DinamicFrm1
                         Case 1
                             frm = New About
                         Case 2
-                            frm = New License
-                        Case 3
                             frm = New DalvaniaFrm
+                        Case 3
+                            frm = New License
                         Case 4
                             Me.Reload(8) 'main menu
                     End Select

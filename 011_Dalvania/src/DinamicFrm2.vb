@@ -482,10 +482,10 @@ Public Class DinamicFrm2
                             F = New About()
 
                         Case 2
-                            F = New License()
+                            F = New DalvaniaFrm
 
                         Case 3
-                            F = New DalvaniaFrm
+                            F = New License()
 
                     End Select
 

@@ -120,6 +120,8 @@ Public Class DinamicFrm3
                             WFrame1.Frame_Form = New FTPandMail.HTTPFrm
                         Case 5
                             WFrame1.Frame_Form = New MyNotepad.SimplePad
+                        Case 6
+                            WFrame1.Frame_Form = New Dalvania.Helpfrm(5)
                     End Select
                 Case 5
                     Select Case r
@@ -337,7 +339,7 @@ Public Class DinamicFrm3
     End Sub
 
     Private Sub TaskItem26_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TaskItem26.Click
-        ItemBarClicked(4, 5)
+        ItemBarClicked(4, 6)
     End Sub
 
     Private Sub TaskItem27_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TaskItem27.Click
@@ -417,11 +419,11 @@ Public Class DinamicFrm3
     End Sub
 
     Private Sub TaskItem46_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TaskItem46.Click
-        ItemBarClicked(7, 2)
+        ItemBarClicked(7, 3)
     End Sub
 
     Private Sub TaskItem47_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TaskItem47.Click
-        ItemBarClicked(7, 3)
+        ItemBarClicked(7, 2)
     End Sub
 
     Private Sub TaskItem48_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TaskItem48.Click

@@ -222,7 +222,7 @@ Public Class DoCompress
             Path = Path & GetFileNameWithoutExtension(ArchiveName)
             Path = Path & ".xsc"
 
-            Dim FsW As New FileStream(Path, FileMode.OpenOrCreate)
+            Dim FsW As New FileStream(Path, FileMode.Create)
             FsW.Write(StrByte, 0, StrByte.Length)
             FsW.Flush()
             FsW.Close()

@@ -81,23 +81,23 @@ Public Class EncDecControl
         RaiseEvent ChangePassword(EPass, EncAlg, EncHash)
     End Sub
 
-    Private Sub MD5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MD5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MD5.CheckedChanged
         If MD5.Checked Then EncHash = 0
     End Sub
 
-    Private Sub RadioButton15_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton15_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton15.CheckedChanged
         If RadioButton15.Checked Then EncHash = 1
     End Sub
 
-    Private Sub RadioButton14_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton14_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton14.CheckedChanged
         If RadioButton14.Checked Then EncHash = 2
     End Sub
 
-    Private Sub RadioButton13_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton13_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton13.CheckedChanged
         If RadioButton13.Checked Then EncHash = 3
     End Sub
 
-    Private Sub RadioButton12_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton12_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton12.CheckedChanged
         If RadioButton12.Checked Then EncHash = 4
     End Sub
 
@@ -127,6 +127,10 @@ Public Class EncDecControl
 
     Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
         If RadioButton2.Checked Then EncAlg = 6
+    End Sub
+
+    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
+        If RadioButton1.Checked Then EncAlg = 7
     End Sub
 
     Public WithEvents symm As SymControl

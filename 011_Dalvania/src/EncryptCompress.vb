@@ -1231,11 +1231,9 @@ Public Class EncryptCompress
     Private Sub MenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem7.Click
         Try
             Dim m As Integer
-            ' The index is read once and used both for addfold and for the row, so the selection
-            ' list and the LVFS rows must stay in the same order.
+            ' addfold drops the entry and rebuilds LVFS from what is left.
             m = Me.LVFS.SelectedItems(0).Index
             addfold.RemoveFile(m, LVFS)
-            Me.LVFS.Items(m).Remove()
 
         Catch ex As Exception
         End Try

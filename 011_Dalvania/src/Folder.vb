@@ -24,7 +24,7 @@ Public Class Folder
 
         'This call is required by the Windows Form Designer.
         InitializeComponent()
-
+        IsDirty = False
     End Sub
 
     ''' <summary>
@@ -86,12 +86,11 @@ Public Class Folder
     ''' <summary>
     ''' Stops polling first, then refreshes once more to pick up entries added since the last tick.
     ''' </summary>
-    Private Sub SynchroDone(ByVal sender As Object, ByVal e As SynchroResults)
+    Private Sub SynchroDone(ByVal sender As Object, ByVal e As SynchroResults) Handles Synchro1.SynchroDone
         Try
             Timer1.Stop()
             RefreshDisplay(Me, System.EventArgs.Empty)
-            ' The message and the Start/Stop button reset happen only when the run's options
-            ' include SyncPromptBeforeClosingWindow.
+            ' The message shows only when the run's options include SyncPromptBeforeClosingWindow.
             If ((e.Options And SyncOptions.SyncPromptBeforeClosingWindow) = SyncOptions.SyncPromptBeforeClosingWindow) Then
                 txtFileOn.Text = ""
                 Select Case e.Status
@@ -100,9 +99,9 @@ Public Class Folder
                     Case SyncStatus.SyncFailed : MsgBox("Copy failed", MsgBoxStyle.Information, Text)
                     Case SyncStatus.SyncNothingToDo : MsgBox("Nothing To Do!", MsgBoxStyle.Information, Text)
                 End Select
-                btnStart.Enabled = True
-                btnStop.Enabled = False
             End If
+            btnStart.Enabled = True
+            btnStop.Enabled = False
         Catch ex As Exception
             DisplayMesaj(ex.Message)
         End Try
@@ -262,7 +261,7 @@ Public Class Folder
             DisplayMesaj(ex.Message)
         End Try
     End Sub
-    Private Sub SomethingChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SomethingChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSource.TextChanged, txtTarget.TextChanged, txtLogFile.TextChanged, txtExclude.TextChanged, chkS.CheckedChanged, chkE.CheckedChanged, chkR.CheckedChanged, chkD.CheckedChanged, chkU.CheckedChanged, chkZ.CheckedChanged, chkN.CheckedChanged, chkY.CheckedChanged, chkW.CheckedChanged, chkG.CheckedChanged, chkL.CheckedChanged
         IsDirty = True
     End Sub
     ''' <summary>

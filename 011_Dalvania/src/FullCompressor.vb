@@ -200,6 +200,10 @@ Public Class FullCompressor
                 cx.CompressAddFiles(addfold.FileReturns, addfold.FileNamess, addfold.ArchiveName, Me.AxzL)
                 cx = Nothing
                 rx.Close()
+                Dim s2(1) As String
+                s2(0) = "Successfully add to archive"
+                s2(1) = "Archive: " & addfold.ArchiveName
+                RaiseEvent FinishScript1(s2)
             End If
 
         Catch ex As Exception
@@ -857,7 +861,7 @@ Public Class FullCompressor
                             ' A merge needs at least two archives in the list and a target name.
                             If addfold.FileNos > 1 And addfold.ArchiveName <> Nothing Then
                                 Dim ah As New ArchiveHeader(addfold.ArchiveName)
-                                ah.MergeArchives(addfold.FileNamess, addfold.ArchiveName, False)
+                                ah.MergeArchives(addfold.FileReturns, addfold.ArchiveName, False)
                                 ah.PopulateFileList(LVFOP)
                             End If
                         Case 4
@@ -920,7 +924,7 @@ Public Class FullCompressor
                                 Dim ah As New ArchiveHeader(addfold.ArchiveName)
                                 ' Identical to the merge on bar 9 except that the last argument is
                                 ' True.
-                                ah.MergeArchives(addfold.FileNamess, addfold.ArchiveName, True)
+                                ah.MergeArchives(addfold.FileReturns, addfold.ArchiveName, True)
                                 ah.PopulateFileList(LVFOP)
                             End If
                         Case 4
@@ -1126,7 +1130,7 @@ Public Class FullCompressor
                                 FZIP2.Show()
                                 FZIP2.CreateArchive(addfold.FileReturns, addfold.FileNamess, addfold.ZArch)
                                 Application.DoEvents()
-                                FZIP2.showarchive(addfold.ArchiveName)
+                                FZIP2.showarchive(addfold.ZArch)
                                 ' The extracted copy is removed only after CreateArchive has
                                 ' returned, because it is the source of the Zip. The True flag
                                 ' deletes its subfolders too.
@@ -1166,7 +1170,7 @@ Public Class FullCompressor
                                 FZIP2.Show()
                                 FZIP2.CreateArchive(addfold.FileReturns, addfold.FileNamess, addfold.ZArch)
                                 Application.DoEvents()
-                                FZIP2.showarchive(addfold.ArchiveName)
+                                FZIP2.showarchive(addfold.ZArch)
                                 System.IO.Directory.Delete(DestinationTemp, True)
                                 addfold.ResetAll(LVFOP)
                             Else
@@ -1577,10 +1581,9 @@ Public Class FullCompressor
     End Sub
     Private Sub MenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem7.Click
         Try
-            ' The index is read before the row is removed, and addfold drops the same entry first.
+            ' addfold drops the entry and rebuilds LVFS from what is left.
             Dim index As Integer = LVFS.SelectedItems(0).Index
             addfold.RemoveFile(index, LVFS)
-            LVFS.Items(index).Remove()
         Catch ex As Exception
             RaiseEvent ErrorMesaj(ex.Message)
         End Try

@@ -821,11 +821,11 @@ Public Class FullCompressor2
                 CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.invisible
                 CgAnimation1.Play()
                 ' A merge needs at least two source archives, so the test is FileNos > 1.
-                ' FileNamess supplies the sources and ArchiveName the target. Bar 10 differs only
+                ' FileReturns supplies the sources and ArchiveName the target. Bar 10 differs only
                 ' in passing True; its caption is "Merge and delete archives".
                 If addfold.FileNos > 1 And addfold.ArchiveName <> Nothing Then
                     Dim ham As New ArchiveHeader(addfold.ArchiveName)
-                    ham.MergeArchives(addfold.FileNamess, addfold.ArchiveName, False)
+                    ham.MergeArchives(addfold.FileReturns, addfold.ArchiveName, False)
                     ham.PopulateFileList(LVFOP)
                 End If
             End If
@@ -849,7 +849,7 @@ Public Class FullCompressor2
                 CgAnimation1.Play()
                 If addfold.FileNos > 1 And addfold.ArchiveName <> Nothing Then
                     Dim ham As New ArchiveHeader(addfold.ArchiveName)
-                    ham.MergeArchives(addfold.FileNamess, addfold.ArchiveName, True)
+                    ham.MergeArchives(addfold.FileReturns, addfold.ArchiveName, True)
                     ham.PopulateFileList(LVFOP)
                 End If
             End If
@@ -994,7 +994,7 @@ Public Class FullCompressor2
                     FZIP2.Show()
                     FZIP2.CreateArchive(addfold.FileReturns, addfold.FileNamess, addfold.ZArch)
                     Application.DoEvents()
-                    FZIP2.showarchive(addfold.ArchiveName)
+                    FZIP2.showarchive(addfold.ZArch)
                     ' The temp folder is removed recursively. Anything already in a temp folder of
                     ' the same name is removed with it.
                     System.IO.Directory.Delete(myTempFld, True)
@@ -1027,7 +1027,7 @@ Public Class FullCompressor2
                     FZIP2.Show()
                     FZIP2.CreateArchive(addfold.FileReturns, addfold.FileNamess, addfold.ZArch)
                     Application.DoEvents()
-                    FZIP2.showarchive(addfold.ArchiveName)
+                    FZIP2.showarchive(addfold.ZArch)
                     System.IO.Directory.Delete(myTempFld, True)
                     addfold.ResetAll(LVFOP)
                 ElseIf addfold.ZArch = Nothing Then

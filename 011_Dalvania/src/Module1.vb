@@ -121,6 +121,10 @@ Module Module1
                                     fileShredder.DeleteFile(fileToShred, 10)
                                 ElseIf IO.Directory.Exists(fileToShred) Then
                                     fileShredder.DeleteFolder(fileToShred, 10)
+                                Else
+                                    ' Tells that the path isn't there instead of a success.
+                                    fileShredder.DeleteFile(fileToShred, 10)
+                                    Exit Select
                                 End If
                                 Dim vMsg As New MsgBoxFrm("Successfully delete: " & vbNewLine & fileToShred)
                                 vMsg.ShowDialog()

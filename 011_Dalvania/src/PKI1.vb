@@ -28,7 +28,7 @@ Partial Class PKI
             str = str + SysKey + Chr(&HFF)
             str = str + PK.PublicKey
             byti = CType(PKIFunctions.ArrayFromString(str), Byte())
-            buf = New FileStream(fn, FileMode.OpenOrCreate)
+            buf = New FileStream(fn, FileMode.Create)
             buf.Write(byti, 0, byti.Length)
             buf.Flush()
             buf.Close()
@@ -70,7 +70,7 @@ Partial Class PKI
             Dim bytes() As Byte
             bytes = CType(PKIFunctions.ArrayFromString(str), Byte())
 
-            buf = New FileStream(fn, FileMode.OpenOrCreate)
+            buf = New FileStream(fn, FileMode.Create)
             buf.Write(bytes, 0, bytes.Length)
             buf.Flush()
             buf.Close()

@@ -36,7 +36,7 @@ Public Class ShredderCtrl
                         Me.lblParentLabel.Enabled = False
                         Me.lblRootLabel.Enabled = False
                         Me.lblLengthLabel.Enabled = True
-                        fil = New FileInfo(.FullPath)
+                        fil = New FileInfo(NodePath(e.Node))
                         Me.lblLength.Text = fil.Length.ToString
                         DisplayFSIProperties(fil)
                         Me.Button1.Enabled = True
@@ -46,7 +46,7 @@ Public Class ShredderCtrl
                         Me.lblLengthLabel.Enabled = False
                         Me.lblParentLabel.Enabled = True
                         Me.lblRootLabel.Enabled = True
-                        dir = New DirectoryInfo(.FullPath)
+                        dir = New DirectoryInfo(NodePath(e.Node))
                         ' Directory-tagged nodes always sit below a drive node, so Parent is never
                         ' Nothing here.
                         Me.lblParent.Text = dir.Parent.Name
@@ -95,7 +95,7 @@ Public Class ShredderCtrl
     Private Sub AddFiles(ByVal nod As TreeNode)
         Dim fileName As String
         Dim nodeFil As TreeNode
-        Dim nodePath As String = nod.FullPath
+        Dim nodePath As String = Me.NodePath(nod)
         Try
             With nod
                 ' Any error, such as access denied, is swallowed. The folder then shows whatever
@@ -115,7 +115,7 @@ Public Class ShredderCtrl
     Private Sub AddFolders(ByVal nod As TreeNode)
         Dim dirName As String
         Dim nodeDir As TreeNode
-        Dim nodePath As String = nod.FullPath
+        Dim nodePath As String = Me.NodePath(nod)
 
         Try
             With nod
@@ -133,6 +133,14 @@ Public Class ShredderCtrl
         Catch
         End Try
     End Sub
+
+    ''' <summary>
+    ''' FullPath joins with "", which gives "/	mp" below the "/" drive; this joins as the system does.
+    ''' </summary>
+    Private Function NodePath(ByVal nod As TreeNode) As String
+        If nod.Parent Is Nothing Then Return nod.Text
+        Return Path.Combine(NodePath(nod.Parent), nod.Text)
+    End Function
 
     Private Sub ClearProperties()
         Me.lblParent.Text = String.Empty
@@ -223,7 +231,7 @@ Public Class ShredderCtrl
 
     Private Overloads Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
-            AddFToList(Me.tvwRoot.SelectedNode.FullPath, CType(Me.tvwRoot.SelectedNode.Tag, ItemType))
+            AddFToList(NodePath(Me.tvwRoot.SelectedNode), CType(Me.tvwRoot.SelectedNode.Tag, ItemType))
         Catch ex As Exception
             Module1.DisplayMesaj(ex.Message)
         End Try
@@ -377,7 +385,7 @@ Public Class ShredderCtrl
 
 
     Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
-        AddFToList(Me.tvwRoot.SelectedNode.FullPath, CType(Me.tvwRoot.SelectedNode.Tag, ItemType))
+        AddFToList(NodePath(Me.tvwRoot.SelectedNode), CType(Me.tvwRoot.SelectedNode.Tag, ItemType))
     End Sub
 
     Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
@@ -395,9 +403,9 @@ Public Class ShredderCtrl
             ' This deletes the selected tree node directly, without using the list. Max is
             ' therefore 1, for one item.
             If Me.tvwRoot.SelectedNode.Tag = ItemType.File Then
-                ShR.DeleteFile(Me.tvwRoot.SelectedNode.FullPath, CyclesNo)
+                ShR.DeleteFile(NodePath(Me.tvwRoot.SelectedNode), CyclesNo)
             Else
-                ShR.DeleteFolder(Me.tvwRoot.SelectedNode.FullPath, CyclesNo)
+                ShR.DeleteFolder(NodePath(Me.tvwRoot.SelectedNode), CyclesNo)
             End If
             AxF.Value = AxF.Max
             AxC.Value = AxC.Max
@@ -516,7 +524,7 @@ Public Class ShredderCtrl
     Private Sub MenuItem12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem12.Click
         Try
             If Me.tvwRoot.SelectedNode.Tag = ItemType.File Then
-                Process.Start(Me.tvwRoot.SelectedNode.FullPath)
+                Process.Start(NodePath(Me.tvwRoot.SelectedNode))
             End If
         Catch ex As Exception
             DisplayMesaj(ex.Message)

@@ -309,7 +309,7 @@ Partial Public Class SteganoForm
             Me.EncryptAlg = Al
             Me.EncryptHash = hs
             ' With no unhide window open, such as during hiding, the settings are only stored.
-            If Ustego Is Nothing Then
+            If Ustego Is Nothing OrElse Ustego.IsDisposed Then
                 Exit Sub
             End If
             Ustego.MainSteganoUnhide1.UnhideFileRun(Ps)
@@ -318,7 +318,9 @@ Partial Public Class SteganoForm
         End Try
     End Sub
     Private Sub fsteganoM_FinishJobQuit() Handles fsteganoM.FinishJobQuit
-        Application.Exit()
+        ' A window opened after hiding (burn, mail, FTP, keeper) ends the job when it closes.
+        Dim nextFrm As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f IsNot Me AndAlso f IsNot fsteganoM AndAlso f.Visible)
+        If nextFrm Is Nothing Then Application.Exit() Else AddHandler nextFrm.FormClosed, Sub() Application.Exit()
     End Sub
 
 End Class

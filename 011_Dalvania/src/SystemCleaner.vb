@@ -216,12 +216,10 @@ Partial Public Class SystemCleaner
     Private Sub MenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem7.Click
         Try
             Dim ItmIX As Integer
-            ' The file is removed from Adf before the list view item, while ItmIX still points at
-            ' the same entry in both. With no selection, SelectedItems(0) throws and the click
-            ' does nothing.
+            ' Adf drops the entry and rebuilds LVFS from what is left. With no selection,
+            ' SelectedItems(0) throws and the click does nothing.
             ItmIX = LVFS.SelectedItems(0).Index
             Adf.RemoveFile(ItmIX, LVFS)
-            LVFS.Items(ItmIX).Remove()
         Catch ex As Exception
         End Try
     End Sub

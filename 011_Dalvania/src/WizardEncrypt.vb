@@ -81,7 +81,7 @@ Public Class WizardEncrypt
                 Else
                     DisplayMesaj("Please save Dalvania secure archive!")
                 End If
-            ElseIf TabControl1.SelectedTab.TabIndex = 2 Then
+            ElseIf TabControl1.SelectedTab.TabIndex = 3 Then
                 ' This is also true when Password is Nothing, since VB string comparison treats
                 ' Nothing as empty.
                 If Password = String.Empty Then
@@ -108,6 +108,8 @@ Public Class WizardEncrypt
                     File.Delete(tempDecr)
                     DisplayMesaj("Done")
                 End If
+            ElseIf TabControl1.SelectedTab.TabIndex = 2 Then
+                Me.Close()
             End If
 
         Catch ex As Exception
@@ -116,9 +118,9 @@ Public Class WizardEncrypt
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
-            If TabControl1.SelectedTab.TabIndex = 2 Then
+            If TabControl1.SelectedTab.TabIndex = 3 Then
                 afiseaza(1)
-            ElseIf TabControl1.SelectedTab.TabIndex = 3 Then
+            ElseIf TabControl1.SelectedTab.TabIndex = 2 Then
                 afiseaza(2)
             Else
                 afiseaza(0)

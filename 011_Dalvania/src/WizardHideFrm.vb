@@ -394,11 +394,9 @@ Public Class WizardHideFrm
 
     Private Sub MenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem7.Click
         Try
-            ' The index is read before anything is removed. addfold.RemoveFile is called first,
-            ' while i still points at the same row, and the list row is removed after it.
+            ' addfold.RemoveFile drops the entry and rebuilds LVFS from what is left.
             Dim i As Integer = LVFS.SelectedItems(0).Index
             Call addfold.RemoveFile(i, LVFS)
-            LVFS.Items(i).Remove()
         Catch ex As Exception
 
         End Try

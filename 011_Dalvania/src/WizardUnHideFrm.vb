@@ -324,11 +324,8 @@ Public Class WizardUnHideFrm
         'handles loading of the  Remove file from list option from Context Menu
         Try
             Dim Index As Integer
-            ' The index is read while the item is still listed. addfold.RemoveFile gets the list
-            ' before the row is removed.
+            ' The rows come from the unpacked archive, not from addfold.
             Index = LVFS.SelectedItems(0).Index
-            'Removing entry from the addfolder variable
-            addfold.RemoveFile(Index, LVFS)
             'Removing entry from the listview
             LVFS.Items(Index).Remove()
         Catch ex As Exception
