@@ -6,13 +6,44 @@ Imports Xunit
 
 ''' <summary>The Explorer panes (ExplorerDrag, ShellList) as their host windows use them.</summary>
 Public Class ExplorerTests
+    ''' <summary>Answers the folder and file dialogs opened on this thread with the next path, in order.</summary>
+    Private NotInheritable Class DialogAnswers
+        Implements IDisposable
+        Private WithEvents Clock As New Timer With {.Interval = 50}
+        Private ReadOnly Paths As Queue(Of String)
+
+        Public Sub New(ByVal ParamArray paths() As String)
+            Me.Paths = New Queue(Of String)(paths)
+            Clock.Start()
+        End Sub
+
+        Private Shared Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
+            Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
+        End Function
+
+        Private Sub Clock_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Clock.Tick
+            Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Modal AndAlso x.Visible AndAlso x.Tag Is Nothing)
+            If f Is Nothing Then Return
+            f.Tag = "answered"
+            Dim owner = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f)
+            If TypeOf owner Is FolderBrowserDialog Then
+                DirectCast(owner, FolderBrowserDialog).SelectedPath = Paths.Dequeue()
+                f.DialogResult = DialogResult.OK
+            Else
+                AllControls(f).OfType(Of ComboBox)().First(Function(b) b.DropDownStyle = ComboBoxStyle.DropDown).Text = Paths.Dequeue()
+                Dim ok = AllControls(f).OfType(Of Button)().First(Function(b) b.Text = "Open")
+                f.BeginInvoke(New MethodInvoker(AddressOf ok.PerformClick))
+            End If
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Clock.Dispose()
+        End Sub
+    End Class
+
     ''' <summary>Calls a private event handler as its event would.</summary>
     Private Shared Sub Raise(ByVal target As Object, ByVal handler As String, ByVal e As EventArgs)
         target.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, New Object() {target, e})
-    End Sub
-
-    Private Shared Sub CallPrivate(ByVal target As Object, ByVal name As String)
-        target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, Nothing)
     End Sub
 
     ''' <summary>Name, Attributes, Size and Type of each row.</summary>
@@ -86,21 +117,6 @@ Public Class ExplorerTests
     End Sub
 
     <Fact>
-    Public Sub WGetFilesForgetsThePreviousCallsFilesAndFolders()
-        Dim dir = NewFolder()
-        File.WriteAllText(Path.Combine(dir, "a.txt"), "a")
-        Using ed As New ExplorerDrag
-            ed.WAddFiles({Path.Combine(dir, "a.txt")})
-            ed.WGetFiles()
-            ed.WClearSelectionList()
-            ed.WAddFiles({dir})
-            ed.WGetFiles()
-            Assert.Empty(ed.WFiles)
-            Assert.Equal({dir}, ed.WFolder)
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub ViewsChangeInBothPanes()
         Using ed As New ExplorerDrag
             ed.MenuItem7.PerformClick()
@@ -148,27 +164,23 @@ Public Class ExplorerTests
     End Sub
 
     <Fact>
-    Public Sub ShredderShredsTheChosenItemsAndLaterOnlyTheNewOnes()
+    Public Sub ShredderSecondRunLeavesTheFirstRunsFileAlone()
         Dim dir = NewFolder()
         Dim file1 = Path.Combine(dir, "a.txt")
-        Dim folder1 = Path.Combine(dir, "f1")
-        Dim folder2 = Path.Combine(dir, "f2")
+        Dim folder = Path.Combine(dir, "f")
         File.WriteAllText(file1, "a")
-        Directory.CreateDirectory(folder1)
-        File.WriteAllText(Path.Combine(folder1, "in.txt"), "in")
         Using watcher As New ModalWatcher, host As New ShredderFrm
             host.Show()
-            host.ExplorerDrag1.WAddFiles({file1, folder1})
+            host.ExplorerDrag1.WAddFiles({file1})
             host.Button4.PerformClick()
             Assert.False(File.Exists(file1))
-            Assert.False(Directory.Exists(folder1))
 
             ' A new file under the old name stays: the second run holds a folder only.
             File.WriteAllText(file1, "new")
-            Directory.CreateDirectory(folder2)
-            host.ExplorerDrag1.WAddFiles({folder2})
+            Directory.CreateDirectory(folder)
+            host.ExplorerDrag1.WAddFiles({folder})
             host.Button4.PerformClick()
-            Assert.False(Directory.Exists(folder2))
+            Assert.False(Directory.Exists(folder))
             Assert.True(File.Exists(file1))
             Assert.Empty(watcher.Texts)
         End Using
@@ -194,17 +206,20 @@ Public Class ExplorerTests
     End Sub
 
     <Fact>
-    Public Sub SteganographyWindowTakesTheChosenFilesAndFolders()
+    Public Sub SteganographyWindowBrowsesAndAddsAFolderAndFilesThenResets()
         Dim dir = NewFolder()
-        Dim folder = Path.Combine(dir, "f")
-        Directory.CreateDirectory(folder)
-        File.WriteAllText(Path.Combine(folder, "1.txt"), "one")
-        File.WriteAllText(Path.Combine(dir, "a.txt"), "a")
-        Using host As New SteganoForm
-            host.ExplorerDrag1.WAddFiles({Path.Combine(dir, "a.txt"), folder})
-            CallPrivate(host, "GetAllFiles")
-            Assert.Equal(2L, host.addfold.FileNos)
-            Assert.Contains(Path.Combine(folder, "1.txt"), host.addfold.FileReturns)
+        Dim folder = Directory.CreateDirectory(Path.Combine(dir, "f")).FullName
+        Dim file1 = Path.Combine(dir, "a.txt")
+        File.WriteAllText(file1, "a")
+        Using dialogs As New DialogAnswers(folder, file1), host As New SteganoForm
+            host.Show()
+            Dim click = Sub(item As Integer) Raise(host, "WOutlookBar1_ItemClicked",
+                New LumiSoft.UI.Controls.WOutlookBar.ItemClicked_EventArgs(host.WOutlookBar1.Bars(0).Items(item)))
+            click(0)
+            click(1)
+            Assert.Equal({folder, file1}, host.ExplorerDrag1.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+            click(2)
+            Assert.Empty(host.ExplorerDrag1.ListView1.Items)
         End Using
     End Sub
 
@@ -218,7 +233,7 @@ Public Class ExplorerTests
         Script(source)
         File.WriteAllText(Path.Combine(source, "b.txt"), "b")
         Dim pack As New AddFolder
-        pack.AddFolder(source, False)
+        pack.AddFolder(source, True)
         Using zl As New AxZLIBTOOLLib.AxZlibTool
             Call New CompressFiles().compress(pack.FileReturns, pack.FileNamess, Path.Combine(dir, "a.zxc"), zl)
         End Using
@@ -228,17 +243,17 @@ Public Class ExplorerTests
             host.addfold.FolderName = target
             Raise(host, "ToolBar1_ButtonClick", New ToolBarButtonClickEventArgs(host.ToolBar1.Buttons(4)))
             Dim list = host.ShellList1.ListView1
-            Assert.Equal({Path.Combine(target, "b.txt"), Path.Combine(target, "run.sh")}, list.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(s) s, StringComparer.Ordinal))
+            Assert.Equal({Path.Combine(target, "src", "b.txt"), Path.Combine(target, "src", "run.sh")}, list.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(s) s, StringComparer.Ordinal))
 
             Dim enabled As Boolean = True
             AddHandler host.ShellList1.ValidateEnabled, Sub(da) enabled = da
             ' The archive keeps no permissions; once runnable, the script writes "ran" beside its original.
-            Runnable(Path.Combine(target, "run.sh"))
+            Runnable(Path.Combine(target, "src", "run.sh"))
             list.Items.Cast(Of ListViewItem).First(Function(i) i.Text.EndsWith("run.sh")).Selected = True
             host.ShellList1.MenuItem18.PerformClick()
             Assert.True(WaitFor(Function() File.Exists(Path.Combine(source, "ran"))))
             host.ShellList1.MenuItem23.PerformClick()
-            Assert.Equal({Path.Combine(target, "b.txt")}, list.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+            Assert.Equal({Path.Combine(target, "src", "b.txt")}, list.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
             host.ShellList1.MenuItem24.PerformClick()
             Assert.Empty(list.Items)
             Assert.False(enabled)

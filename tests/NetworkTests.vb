@@ -248,7 +248,7 @@ Public Class NetworkTests
         Dim www = NewFolder(), name = "dl-" & Guid.NewGuid().ToString("N") & ".bin"
         Dim bytes = RandomBytes(200000)
         File.WriteAllBytes(Path.Combine(www, name), bytes)
-        Dim saved = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, name)
+        Dim saved = AppDomain.CurrentDomain.BaseDirectory & name
         Using srv As New LoopbackServer("-m http.server {port} --bind 127.0.0.1 -d " & www)
             Dim url = "http://127.0.0.1:" & srv.Port & "/" & name
             Using h = OpenHttp(url)
@@ -312,7 +312,7 @@ Public Class NetworkTests
         Dim www = NewFolder(), name = "auth-" & Guid.NewGuid().ToString("N") & ".bin"
         Dim bytes = RandomBytes(1000)
         File.WriteAllBytes(Path.Combine(www, name), bytes)
-        Dim saved = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, name)
+        Dim saved = AppDomain.CurrentDomain.BaseDirectory & name
         Using site As New LoopbackServer("{servers}/http_auth_server.py auth {port} " & www & " web pass"),
               proxy As New LoopbackServer("{servers}/http_auth_server.py proxy {port} " & www & " px pxpass"),
               h = OpenHttp("http://127.0.0.1:" & site.Port & "/" & name)

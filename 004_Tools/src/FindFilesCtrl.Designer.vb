@@ -72,16 +72,16 @@ Partial Class FindFilesCtrl
         Me.Label1.ForeColor = System.Drawing.Color.SteelBlue
         Me.Label1.Location = New System.Drawing.Point(8, 10)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(96, 20)
+        Me.Label1.Size = New System.Drawing.Size(80, 20)
         Me.Label1.TabIndex = 0
         Me.Label1.Text = "Look in:"
         '
         'TextBox1
         '
         Me.TextBox1.ForeColor = System.Drawing.Color.SteelBlue
-        Me.TextBox1.Location = New System.Drawing.Point(104, 8)
+        Me.TextBox1.Location = New System.Drawing.Point(88, 8)
         Me.TextBox1.Name = "TextBox1"
-        Me.TextBox1.Size = New System.Drawing.Size(440, 20)
+        Me.TextBox1.Size = New System.Drawing.Size(328, 20)
         Me.TextBox1.TabIndex = 1
         Me.TextBox1.Text = ""
         '
@@ -89,9 +89,9 @@ Partial Class FindFilesCtrl
         '
         Me.Button1.BackColor = System.Drawing.Color.WhiteSmoke
         Me.Button1.ForeColor = System.Drawing.Color.SteelBlue
-        Me.Button1.Location = New System.Drawing.Point(552, 6)
+        Me.Button1.Location = New System.Drawing.Point(424, 6)
         Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(96, 24)
+        Me.Button1.Size = New System.Drawing.Size(80, 24)
         Me.Button1.TabIndex = 2
         Me.Button1.Text = "Browse..."
         '
@@ -100,16 +100,16 @@ Partial Class FindFilesCtrl
         Me.Label2.ForeColor = System.Drawing.Color.SteelBlue
         Me.Label2.Location = New System.Drawing.Point(8, 42)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(96, 20)
+        Me.Label2.Size = New System.Drawing.Size(80, 20)
         Me.Label2.TabIndex = 3
         Me.Label2.Text = "Name pattern:"
         '
         'TextBox2
         '
         Me.TextBox2.ForeColor = System.Drawing.Color.SteelBlue
-        Me.TextBox2.Location = New System.Drawing.Point(104, 40)
+        Me.TextBox2.Location = New System.Drawing.Point(88, 40)
         Me.TextBox2.Name = "TextBox2"
-        Me.TextBox2.Size = New System.Drawing.Size(200, 20)
+        Me.TextBox2.Size = New System.Drawing.Size(152, 20)
         Me.TextBox2.TabIndex = 4
         Me.TextBox2.Text = "*"
         '
@@ -118,9 +118,9 @@ Partial Class FindFilesCtrl
         Me.CheckBox1.Checked = True
         Me.CheckBox1.CheckState = System.Windows.Forms.CheckState.Checked
         Me.CheckBox1.ForeColor = System.Drawing.Color.SteelBlue
-        Me.CheckBox1.Location = New System.Drawing.Point(320, 40)
+        Me.CheckBox1.Location = New System.Drawing.Point(248, 38)
         Me.CheckBox1.Name = "CheckBox1"
-        Me.CheckBox1.Size = New System.Drawing.Size(144, 24)
+        Me.CheckBox1.Size = New System.Drawing.Size(168, 24)
         Me.CheckBox1.TabIndex = 5
         Me.CheckBox1.Text = "Include subfolders"
         '
@@ -128,9 +128,9 @@ Partial Class FindFilesCtrl
         '
         Me.Button2.BackColor = System.Drawing.Color.WhiteSmoke
         Me.Button2.ForeColor = System.Drawing.Color.SteelBlue
-        Me.Button2.Location = New System.Drawing.Point(552, 38)
+        Me.Button2.Location = New System.Drawing.Point(424, 38)
         Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(96, 24)
+        Me.Button2.Size = New System.Drawing.Size(80, 24)
         Me.Button2.TabIndex = 6
         Me.Button2.Text = "Find now"
         '
@@ -138,9 +138,9 @@ Partial Class FindFilesCtrl
         '
         Me.Button3.BackColor = System.Drawing.Color.WhiteSmoke
         Me.Button3.ForeColor = System.Drawing.Color.SteelBlue
-        Me.Button3.Location = New System.Drawing.Point(656, 38)
+        Me.Button3.Location = New System.Drawing.Point(512, 38)
         Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(128, 24)
+        Me.Button3.Size = New System.Drawing.Size(96, 24)
         Me.Button3.TabIndex = 7
         Me.Button3.Text = "Open folder"
         '

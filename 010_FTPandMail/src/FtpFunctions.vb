@@ -49,6 +49,7 @@ Public Class FtpFunctions
     Private mConnected As Boolean = False
 
     Private mFTPResponse As String
+    Private mPendingReply As String = ""
 
     Public ReadOnly Property ServerAddress() As IPAddress
         Get
@@ -140,12 +141,20 @@ Public Class FtpFunctions
     End Sub
 
     Private Function GetResponse() As String
-        Dim responseMsg As String
-        Do
+        Dim responseMsg As String = mPendingReply
+        Do While responseMsg = "" Or mNetStream.DataAvailable
             ReDim mBytes(mTCPClient.ReceiveBufferSize)
             intBytesRec = mNetStream.Read(mBytes, 0, mTCPClient.ReceiveBufferSize)
             responseMsg &= Encoding.ASCII.GetString(mBytes, 0, intBytesRec)
-        Loop While (mNetStream.DataAvailable)
+            If intBytesRec = 0 Then Exit Do
+        Loop
+        ' A second reply read together with this one (e.g. 226 with 150) is kept for the next call
+        mPendingReply = ""
+        Dim lineEnd As Integer = responseMsg.IndexOf(vbLf)
+        If responseMsg.Length > 4 AndAlso responseMsg.Chars(3) = " "c AndAlso lineEnd > 0 AndAlso lineEnd < responseMsg.Length - 1 Then
+            mPendingReply = responseMsg.Substring(lineEnd + 1)
+            responseMsg = responseMsg.Substring(0, lineEnd + 1)
+        End If
         If responseMsg.Length > 0 Then
 
             RaiseEvent ServerReplied(responseMsg)

@@ -93,6 +93,8 @@ Public Class BaseCompressor2
         Try
             Dim i As Integer
             Dim al As Long
+            ' The archive holds what the selection list holds now, not what an earlier archive took.
+            addfold.FileNos = 0
             ExplorerDrag1.WGetFiles()
             al = ExplorerDrag1.WFiles.Length
             If al > 0 Then

@@ -242,6 +242,11 @@ Public Class FullCompressor2
     ''' initbar. Branches that leave through Exit Sub skip the animation reset at the end.
     ''' </summary>
     Private Sub WOutlookBar1_ItemClicked(ByVal sender As Object, ByVal e As LumiSoft.UI.Controls.WOutlookBar.ItemClicked_EventArgs) Handles WOutlookBar1.ItemClicked
+        ' The files to pack are the ones in the Explorer pane's selection list.
+        If e.Item.Bar.Index = 1 Or e.Item.Bar.Index = 2 Or e.Item.Bar.Index = 5 Or e.Item.Bar.Index = 9 Or e.Item.Bar.Index = 10 Or e.Item.Bar.Index = 11 Then
+            addfold.FileNos = 0
+            GetAllFiles()
+        End If
         If e.Item.Bar.Index = 0 Then
             If e.Item.Index = 0 Then
                 CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.webcamer
@@ -710,9 +715,9 @@ Public Class FullCompressor2
             ElseIf e.Item.Index = 2 Then
                 If addfold.FileNos > 0 Then
                     Dim tmparch As String
-                    ' The archive is placed next to the selected folder. For example, a TempFld of
+                    ' The archive is placed next to the selected folder. For example, an FN of
                     ' "C:\data\photos" gives "C:\data\photos.zxc".
-                    tmparch = addfold.TempFld + ".zxc"
+                    tmparch = addfold.FN + ".zxc"
                     addfold.ArchiveName = tmparch
                     CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.search_folder
                     CgAnimation1.Play()

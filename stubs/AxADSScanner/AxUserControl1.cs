@@ -34,7 +34,7 @@ namespace AxADSScanner
             list.Columns.Add("File", 330);
             list.Columns.Add("Stream", 160);
             list.Columns.Add("Size (bytes)", 90, HorizontalAlignment.Right);
-            status.Dock = DockStyle.Bottom;
+            status.Dock = DockStyle.Top;
             status.Height = 20;
             Controls.Add(list);
             Controls.Add(status);
