@@ -19,7 +19,9 @@ Public Class BackupTests
         Return frm.Controls.OfType(Of CDBurnerNew)().First()
     End Function
 
+    ''' <summary>A run with /w, whose end message resets the Start button for the next run.</summary>
     Private Shared Sub Synchronize(ByVal p As Folder)
+        p.chkW.Checked = True
         p.btnStart.PerformClick()
         Assert.True(WaitFor(Function() p.btnStart.Enabled))
     End Sub

@@ -19,6 +19,7 @@ Friend NotInheritable Class WindowWatch
     Public ReadOnly Texts As New List(Of String)
     Public Answer As DialogResult = DialogResult.Cancel
     Public OnModal As Func(Of Form, Boolean)
+    Private ReadOnly Answered As New HashSet(Of Form)
 
     Public Sub New()
         Clock.Start()
@@ -41,7 +42,17 @@ Friend NotInheritable Class WindowWatch
 
     Private Sub Clock_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Clock.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f.IsDisposed OrElse Not (f.Modal AndAlso f.Visible) OrElse f.DialogResult <> DialogResult.None Then Continue For
+            If f.IsDisposed OrElse Not (f.Modal AndAlso f.Visible) OrElse Answered.Contains(f) Then Continue For
+            ' answered once each time it is shown
+            Answered.Add(f)
+            Dim shownForm = f
+            Dim hidden As EventHandler = Nothing
+            hidden = Sub()
+                         If shownForm.Visible Then Return
+                         Answered.Remove(shownForm)
+                         RemoveHandler shownForm.VisibleChanged, hidden
+                     End Sub
+            AddHandler f.VisibleChanged, hidden
             Types.Add(f.GetType().Name)
             Texts.Add(ModalWatcher.TextOf(f))
             Dim all = Descendants(f)

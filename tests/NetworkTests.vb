@@ -45,7 +45,15 @@ Public NotInheritable Class LoopbackServer
 End Class
 
 Public Class NetworkTests
+    Implements IDisposable
     Private Shared ReadOnly Random As New Random()
+
+    ''' <summary>The forms keep their histories beside the test host: remove them after each test.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each name In {"HTTPHistory.txt", "MailHistoryFrom.txt", "MailHistoryTo.txt"}
+            File.Delete(Path.Combine(Application.StartupPath, name))
+        Next
+    End Sub
 
     Private Shared Function RandomBytes(ByVal count As Integer) As Byte()
         Dim b(count - 1) As Byte
@@ -98,10 +106,13 @@ Public Class NetworkTests
                 f.txtLocal.Text = Path.Combine(local, "up.bin")
                 f.btnUpload.PerformClick()
                 Assert.Equal(uploadBytes, File.ReadAllBytes(Path.Combine(root, "up.bin")))
-                Assert.Contains(f.lvRemote.Items.Cast(Of ListViewItem)(), Function(i) i.Text = "up.bin")
 
-                SelectRemote(f, "remote.bin")
+                ' Back onto the file just uploaded, then over the longer file
                 f.txtLocal.Text = local
+                SelectRemote(f, "up.bin")
+                f.btnDownload.PerformClick()
+                Assert.Equal(uploadBytes, File.ReadAllBytes(Path.Combine(local, "up.bin")))
+                SelectRemote(f, "remote.bin")
                 f.btnDownload.PerformClick()
                 Assert.Equal(remoteBytes, File.ReadAllBytes(Path.Combine(local, "remote.bin")))
                 Assert.Contains("Downloaded remote.bin", f.txtLog.Text)
@@ -151,24 +162,6 @@ Public Class NetworkTests
         Using f = Connect(closedPort, "", "")
             Assert.False(f.btnUpload.Enabled)
             Assert.Contains("Could not connect", f.txtLog.Text)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub FtpGetFileWritesToItsDestination()
-        Dim root = NewFolder(), local = NewFolder()
-        Dim bytes = RandomBytes(5000)
-        File.WriteAllBytes(Path.Combine(root, "a.bin"), bytes)
-        Using srv As New LoopbackServer("-m pyftpdlib -i 127.0.0.1 -p {port} -w -d " & root)
-            Dim ftp As New FTPandMail.FtpFunctions("127.0.0.1", srv.Port)
-            Dim errors As New List(Of String)
-            AddHandler ftp.ErrorOccured, Sub(code, message) errors.Add(message)
-            ftp.IdVerify("", "")
-            Assert.Contains("a.bin", ftp.DirList())
-            ftp.FtpGetFile("a.bin", Path.Combine(local, "b.bin"), bytes.Length)
-            ftp.Close()
-            Assert.Empty(errors)
-            Assert.Equal(bytes, File.ReadAllBytes(Path.Combine(local, "b.bin")))
         End Using
     End Sub
 

@@ -351,6 +351,7 @@ Public Class FtpFunctions
                 ReDim mBytes(FileLen(strFN))
                 fStream = System.IO.File.OpenRead(strFN)
                 intBytesRec = fStream.Read(mBytes, 0, FileLen(strFN))
+                fStream.Close()
 
                 memoryBytes.Write(mBytes, 0, mBytes.Length - 1)
                 memoryBytes.WriteTo(mDataStream)

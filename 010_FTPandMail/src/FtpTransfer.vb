@@ -336,19 +336,19 @@ Public Class FtpTransfer
         Me.btnUpload.Text = "Upload"
         Me.btnUpload.Location = New System.Drawing.Point(8, 68)
         Me.btnDownload.Text = "Download"
-        Me.btnDownload.Location = New System.Drawing.Point(100, 68)
+        Me.btnDownload.Location = New System.Drawing.Point(112, 68)
         Me.btnMakeFolder.Text = "Make folder"
-        Me.btnMakeFolder.Location = New System.Drawing.Point(192, 68)
+        Me.btnMakeFolder.Location = New System.Drawing.Point(216, 68)
         Me.btnRemoveFolder.Text = "Remove folder"
-        Me.btnRemoveFolder.Location = New System.Drawing.Point(284, 68)
+        Me.btnRemoveFolder.Location = New System.Drawing.Point(320, 68)
         Me.btnRename.Text = "Rename"
-        Me.btnRename.Location = New System.Drawing.Point(376, 68)
+        Me.btnRename.Location = New System.Drawing.Point(424, 68)
         Me.btnDelete.Text = "Delete"
-        Me.btnDelete.Location = New System.Drawing.Point(468, 68)
+        Me.btnDelete.Location = New System.Drawing.Point(528, 68)
         Me.btnRefresh.Text = "Refresh"
-        Me.btnRefresh.Location = New System.Drawing.Point(560, 68)
+        Me.btnRefresh.Location = New System.Drawing.Point(632, 68)
         For Each b As Button In New Button() {Me.btnUpload, Me.btnDownload, Me.btnMakeFolder, Me.btnRemoveFolder, Me.btnRename, Me.btnDelete, Me.btnRefresh}
-            b.Size = New System.Drawing.Size(88, 24)
+            b.Size = New System.Drawing.Size(100, 24)
         Next
         '
         'lblRemote

@@ -90,7 +90,8 @@ Public Class Folder
         Try
             Timer1.Stop()
             RefreshDisplay(Me, System.EventArgs.Empty)
-            ' The message shows only when the run's options include SyncPromptBeforeClosingWindow.
+            ' The message and the Start/Stop button reset happen only when the run's options
+            ' include SyncPromptBeforeClosingWindow.
             If ((e.Options And SyncOptions.SyncPromptBeforeClosingWindow) = SyncOptions.SyncPromptBeforeClosingWindow) Then
                 txtFileOn.Text = ""
                 Select Case e.Status
@@ -99,9 +100,9 @@ Public Class Folder
                     Case SyncStatus.SyncFailed : MsgBox("Copy failed", MsgBoxStyle.Information, Text)
                     Case SyncStatus.SyncNothingToDo : MsgBox("Nothing To Do!", MsgBoxStyle.Information, Text)
                 End Select
+                btnStart.Enabled = True
+                btnStop.Enabled = False
             End If
-            btnStart.Enabled = True
-            btnStop.Enabled = False
         Catch ex As Exception
             DisplayMesaj(ex.Message)
         End Try

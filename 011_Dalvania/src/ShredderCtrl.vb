@@ -135,7 +135,7 @@ Public Class ShredderCtrl
     End Sub
 
     ''' <summary>
-    ''' FullPath joins with "", which gives "/	mp" below the "/" drive; this joins as the system does.
+    ''' FullPath joins with "\", which gives "/\tmp" below the "/" drive; this joins as the system does.
     ''' </summary>
     Private Function NodePath(ByVal nod As TreeNode) As String
         If nod.Parent Is Nothing Then Return nod.Text

@@ -226,6 +226,7 @@ Public Class WizardShreddder
         Ch.GetTimer()
         LblFile.Text = ""
         LblStatus.Text = "Finished in: " & Ch.ElapsedTime
+        Label1.Text = "The selected files and folders are deleted. Press Finish button."
         LVFS.Items.Clear()
         Button2.Text = "Finish"
         Button2.Enabled = True

@@ -33,9 +33,9 @@ Public Class MainSteganoUnhide
         AddRow("Carrier picture:", txtCarrier, btnCarrier, 52)
         AddRow("Destination folder:", txtFolder, btnFolder, 84)
         btnValidate.Text = "Validate selection"
-        btnValidate.SetBounds(104, 118, 120, 26)
+        btnValidate.SetBounds(8, 118, 120, 26)
         btnClose.Text = "Close"
-        btnClose.SetBounds(232, 118, 90, 26)
+        btnClose.SetBounds(134, 118, 90, 26)
         Me.Controls.AddRange(New Control() {btnValidate, btnClose})
         Me.Size = New Size(496, 152)
         Me.ResumeLayout(False)

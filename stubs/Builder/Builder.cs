@@ -247,7 +247,8 @@ namespace FTPandMail
                 {
                     string attribute = a.Groups["name"].Value.ToLowerInvariant();
                     if ((attribute == "href") != (name == "link")) return a.Value;
-                    string target = Target(a.Groups["v"].Value, baseUri, job, page && AllowRecursiveFileRetrieval, depth, prefix);
+                    // Frames are pages: saved only when recursive retrieval is allowed, else pointed at their address
+                    string target = Target(a.Groups["v"].Value, baseUri, page && !AllowRecursiveFileRetrieval ? null : job, page, depth, prefix);
                     return target == null ? a.Value : a.Groups["name"].Value + "=\"" + target + "\"";
                 });
             });

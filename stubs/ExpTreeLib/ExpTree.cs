@@ -55,7 +55,7 @@ namespace ExplorerInterface
             set
             {
                 Build(value);
-                Select(tree.Nodes[0]);
+                SelectNode(tree.Nodes[0]);
             }
         }
 
@@ -71,7 +71,7 @@ namespace ExplorerInterface
             string selected = SelectedItem == null ? null : SelectedItem.Path;
             Build(new CShItem((rootItem ?? root ?? CShItem.GetDeskTop()).Path));
             TreeNode node = selected == null ? null : Find(selected);
-            Select(node ?? tree.Nodes[0]);
+            SelectNode(node ?? tree.Nodes[0]);
         }
 
         /// <summary>Opens the tree down to the item's folder and selects it; False when it is not under the root.</summary>
@@ -80,7 +80,7 @@ namespace ExplorerInterface
             TreeNode node = Find(item.Path);
             if (node == null) return false;
             node.Expand();
-            Select(node);
+            SelectNode(node);
             return true;
         }
 
@@ -92,10 +92,10 @@ namespace ExplorerInterface
 
         private void Build(CShItem item)
         {
+            TreeNode node = NewNode(item);
             root = item;
             tree.BeginUpdate();
             tree.Nodes.Clear();
-            TreeNode node = NewNode(item);
             tree.Nodes.Add(node);
             node.Expand();
             tree.EndUpdate();
@@ -146,7 +146,7 @@ namespace ExplorerInterface
 
         /// <summary>Selects the node and raises ExpTreeNodeSelected once, also when the TreeView has no handle yet
         /// and raises no AfterSelect, or when the node was selected already.</summary>
-        private void Select(TreeNode node)
+        private void SelectNode(TreeNode node)
         {
             raised = false;
             tree.SelectedNode = node;
