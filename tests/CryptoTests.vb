@@ -48,9 +48,7 @@ Public NotInheritable Class SecureDialogs
         Dim hashes = {c.MD5, c.RadioButton15, c.RadioButton14, c.RadioButton13, c.RadioButton12}
         ciphers(cipher).PerformClick()
         hashes(hash).PerformClick()
-        c.SymControl1.TxtPassword.Text = password
-        c.SymControl1.TxtConfirm.Text = password
-        c.SymControl1.BtnValidate.PerformClick()
+        Validate(c.SymControl1, password)
     End Sub
 
     Private Sub Clock_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Clock.Tick
@@ -103,6 +101,21 @@ Public Module CryptoSupport
         Handle(target, handler, bar, New ToolBarButtonClickEventArgs(bar.Buttons(index)))
     End Sub
 
+    ''' <summary>Lists the scripts of a script bar, runs the named one and deletes its file.</summary>
+    Public Sub RunScript(ByVal ec As EncryptCompress, ByVal bar As Integer, ByVal script As String)
+        ClickBar(ec, bar)
+        Dim items = ec.WOutlookBar1.Bars(bar).Items
+        ClickItem(ec, bar, Enumerable.Range(0, items.Count).First(Function(i) items(i).Caption = script))
+        File.Delete(Path.Combine(Application.StartupPath, "Scripts", script))
+    End Sub
+
+    ''' <summary>Types the password and its confirmation into a password panel and validates it.</summary>
+    Public Sub Validate(ByVal sym As SymControl, ByVal password As String, Optional ByVal confirmation As String = Nothing)
+        sym.TxtPassword.Text = password
+        sym.TxtConfirm.Text = If(confirmation, password)
+        sym.BtnValidate.PerformClick()
+    End Sub
+
     ''' <summary>A folder "src" with a text file, a binary file and a subfolder file.</summary>
     Public Function MakeFiles(ByVal root As String) As String
         Dim src = Path.Combine(root, "src")
@@ -148,10 +161,7 @@ Public Class CryptoTests
             ClickItem(ec, 1, 6)
             File.Delete(archive)
 
-            ClickBar(ec, 3)
-            Dim script = Enumerable.Range(0, ec.WOutlookBar1.Bars(3).Items.Count).First(Function(i) ec.WOutlookBar1.Bars(3).Items(i).Caption = "A" & name & ".xsc")
-            ClickItem(ec, 3, script)
-            File.Delete(Path.Combine(Application.StartupPath, "Scripts", "A" & name & ".xsc"))
+            RunScript(ec, 3, "A" & name & ".xsc")
             Assert.True(File.Exists(archive), dialogs.AllText)
 
             ClickBar(ec, 0)
@@ -185,8 +195,7 @@ Public Class CryptoTests
             ClickItem(ec, 2, 4)
             File.Delete(archive)
 
-            ClickBar(ec, 5)
-            ClickItem(ec, 5, Enumerable.Range(0, ec.WOutlookBar1.Bars(5).Items.Count).First(Function(i) ec.WOutlookBar1.Bars(5).Items(i).Caption = "E" & name & ".xsc"))
+            RunScript(ec, 5, "E" & name & ".xsc")
             Assert.True(File.Exists(archive), dialogs.AllText)
 
             ClickBar(ec, 0)
@@ -195,11 +204,7 @@ Public Class CryptoTests
             dialogs.Paths.Enqueue(out)
             ClickItem(ec, 0, 1)
             ClickItem(ec, 0, 4)
-            ClickBar(ec, 4)
-            ClickItem(ec, 4, Enumerable.Range(0, ec.WOutlookBar1.Bars(4).Items.Count).First(Function(i) ec.WOutlookBar1.Bars(4).Items(i).Caption = "B" & name & ".xsc"))
-            For Each t In "EB"
-                File.Delete(Path.Combine(Application.StartupPath, "Scripts", t & name & ".xsc"))
-            Next
+            RunScript(ec, 4, "B" & name & ".xsc")
             AssertSame(src, Path.Combine(out, "src"), "a.txt", "b.bin", Path.Combine("sub", "c.txt"))
         End Using
     End Sub
@@ -280,9 +285,7 @@ Public Class CryptoTests
             Dim be = enc.BaseEncrypt1
             dialogs.Paths.Enqueue(Path.Combine(src, "b.bin"))
             ClickButton(be, "TB1_ButtonClick", be.TB1, 1)
-            be.SymControl1.TxtPassword.Text = "BasicPass"
-            be.SymControl1.TxtConfirm.Text = "BasicPass"
-            be.SymControl1.BtnValidate.PerformClick()
+            Validate(be.SymControl1, "BasicPass")
             dialogs.Paths.Enqueue(archive)
             ClickButton(be, "TB1_ButtonClick", be.TB1, 6)
             ClickButton(be, "TB1_ButtonClick", be.TB1, 8)
@@ -294,9 +297,7 @@ Public Class CryptoTests
             ClickButton(bd, "ToolBar1_ButtonClick", bd.ToolBar1, 0)
             dialogs.Paths.Enqueue(out)
             ClickButton(bd, "ToolBar1_ButtonClick", bd.ToolBar1, 2)
-            bd.SymControl1.TxtPassword.Text = "BasicPass"
-            bd.SymControl1.TxtConfirm.Text = "BasicPass"
-            bd.SymControl1.BtnValidate.PerformClick()
+            Validate(bd.SymControl1, "BasicPass")
             ClickButton(bd, "ToolBar1_ButtonClick", bd.ToolBar1, 4)
             AssertSame(src, out, "b.bin")
             Assert.Equal(1, bd.LVFS.Items.Count)
@@ -315,9 +316,7 @@ Public Class CryptoTests
             dialogs.Paths.Enqueue(archive)
             we.Button8.PerformClick()
             we.Button2.PerformClick()
-            we.SymControl1.TxtPassword.Text = "WizPass"
-            we.SymControl1.TxtConfirm.Text = "WizPass"
-            we.SymControl1.BtnValidate.PerformClick()
+            Validate(we.SymControl1, "WizPass")
             Assert.True(File.Exists(archive))
             we.Button2.PerformClick()
             Assert.True(we.IsDisposed)
@@ -329,9 +328,7 @@ Public Class CryptoTests
             dialogs.Paths.Enqueue(out)
             wd.Button5.PerformClick()
             wd.Button2.PerformClick()
-            wd.SymControl1.TxtPassword.Text = "WizPass"
-            wd.SymControl1.TxtConfirm.Text = "WizPass"
-            wd.SymControl1.BtnValidate.PerformClick()
+            Validate(wd.SymControl1, "WizPass")
             AssertSame(src, out, "a.txt")
             Assert.Equal("Finish", wd.Button2.Text)
             wd.Button2.PerformClick()
@@ -410,16 +407,12 @@ Public Class CryptoTests
             wd.Button2.PerformClick()
             wd.TextBox2.Text = out
             wd.Button2.PerformClick()
-            wd.SymControl1.TxtPassword.Text = "WrongPass"
-            wd.SymControl1.TxtConfirm.Text = "WrongPass"
-            wd.SymControl1.BtnValidate.PerformClick()
+            Validate(wd.SymControl1, "WrongPass")
             ' Usually "Incorect hash!"; a wrong key can also misread the header's cipher digit and fail on that.
             Assert.NotEmpty(dialogs.Texts)
             Assert.Empty(Directory.GetFileSystemEntries(out))
             Assert.Same(wd.TabPage3, wd.TabControl1.SelectedTab)
-            wd.SymControl1.TxtPassword.Text = "RightPass"
-            wd.SymControl1.TxtConfirm.Text = "RightPass"
-            wd.SymControl1.BtnValidate.PerformClick()
+            Validate(wd.SymControl1, "RightPass")
             AssertSame(src, out, "a.txt")
         End Using
     End Sub
@@ -432,9 +425,7 @@ Public Class CryptoTests
             AddHandler sym.ValidatePassword, Sub(p) given.Add(p)
             frm.Show()
             For Each pair In {({"ab", "ab"}), ({"abc", "abd"}), ({"abc", "abc"})}
-                sym.TxtPassword.Text = pair(0)
-                sym.TxtConfirm.Text = pair(1)
-                sym.BtnValidate.PerformClick()
+                Validate(sym, pair(0), pair(1))
                 WaitFor(Function() dialogs.Texts.Count >= 2 OrElse given.Count > 0, 300)
             Next
             Assert.Equal({"abc"}, given)
@@ -458,9 +449,7 @@ Public Class CryptoTests
             we.Button1.PerformClick()
             Assert.Same(we.TabPage2, we.TabControl1.SelectedTab)
             we.Button2.PerformClick()
-            we.SymControl1.TxtPassword.Text = "OncePass"
-            we.SymControl1.TxtConfirm.Text = "OncePass"
-            we.SymControl1.BtnValidate.PerformClick()
+            Validate(we.SymControl1, "OncePass")
             Dim made = File.ReadAllBytes(archive)
             we.Button2.PerformClick()
             Assert.True(we.IsDisposed)

@@ -455,7 +455,7 @@ Public Class PasswordKeeper
             ' Index 3 is the "Document" column and index 4 is "Description".
             vs(3) = ".exc"
             vs(5) = "Thats all"
-            ' Under Mono the grid no longer moves its current row once a row is added to the empty table it shows.
+            ' Mono's grid stops moving its current row once a row is added to the empty table it shows.
             GrdMenu.DataSource = Nothing
             dsMenu.Tables(0).Rows.Add(vs)
             SaveToXml()
