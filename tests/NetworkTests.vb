@@ -165,6 +165,53 @@ Public Class NetworkTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' A server that sends the LIST replies 125 and 226 in one packet, then waits 3 s and hangs up: the listing
+    ''' must come back without errors (it used to wait for a third reply and fail when the server hung up).
+    ''' </summary>
+    <Fact>
+    Public Sub FtpDirListTakesTwoRepliesThatArriveTogether()
+        Dim control As New TcpListener(IPAddress.Loopback, 0), data As New TcpListener(IPAddress.Loopback, 0)
+        control.Start()
+        data.Start()
+        Dim dataPort = CType(data.LocalEndpoint, IPEndPoint).Port
+        Dim server As New Threading.Thread(
+            Sub()
+                Using c = control.AcceptTcpClient(), reader As New StreamReader(c.GetStream()), writer As New StreamWriter(c.GetStream())
+                    writer.AutoFlush = True
+                    writer.Write("220 ready" & vbCrLf)
+                    c.ReceiveTimeout = 3000
+                    Try
+                        Do
+                            Dim command = reader.ReadLine()
+                            If command Is Nothing Then Exit Do
+                            If command.StartsWith("USER") Then writer.Write("331 ok" & vbCrLf)
+                            If command.StartsWith("PASS") Then writer.Write("230 ok" & vbCrLf)
+                            If command.StartsWith("PASV") Then writer.Write("227 Passive (127,0,0,1," & (dataPort \ 256) & "," & (dataPort Mod 256) & ")" & vbCrLf)
+                            If command.StartsWith("LIST") Then
+                                Using d = data.AcceptTcpClient()
+                                    d.GetStream().Write(Text.Encoding.ASCII.GetBytes("-rw-r--r-- 1 u g 5 Jan 01 10:00 a.bin" & vbCrLf), 0, 39)
+                                End Using
+                                writer.Write("125 start" & vbCrLf & "226 done" & vbCrLf)
+                            End If
+                        Loop
+                    Catch ex As IOException
+                    End Try
+                End Using
+            End Sub)
+        server.Start()
+        Dim ftp As New FTPandMail.FtpFunctions("127.0.0.1", CType(control.LocalEndpoint, IPEndPoint).Port)
+        Dim errors As New List(Of String)
+        AddHandler ftp.ErrorOccured, Sub(code, message) errors.Add(message)
+        ftp.IdVerify("", "")
+        Dim listing = ftp.DirList()
+        server.Join()
+        control.Stop()
+        data.Stop()
+        Assert.Contains("a.bin", listing)
+        Assert.Empty(errors)
+    End Sub
+
     Private Shared Function StartMail(ByVal folder As String) As LoopbackServer
         Return New LoopbackServer("{servers}/smtp_server.py {port} " & folder & " me@127.0.0.1 secret")
     End Function

@@ -1,7 +1,6 @@
 // Stand-in for MyNotepad.TextPrintDocument (from the absent MyNotepad assembly): a PrintDocument that prints
 // plain text in one font, wrapping long lines at the margins and going on to as many pages as it needs.
 using System;
-using System.Collections.Generic;
 using System.Drawing;
 using System.Drawing.Printing;
 using System.IO;
