@@ -102,20 +102,29 @@ Public Class InterfaceTests
         Return String.Join(";", Windows.Split(";"c).Select(Function(e) e.Trim() & " " & If(modes.ContainsKey(e.Trim().Split(" "c)(0)), modes(e.Trim().Split(" "c)(0)), usual)))
     End Function
 
-    ''' <summary>Runs a job on a UI thread of its own, so that Application.Exit only ends that thread's windows.</summary>
+    ''' <summary>
+    ''' Runs a job on a UI thread of its own, in a message loop with a main window, as the program runs: Mono's
+    ''' Application.Exit posts its quit message to the main window of the calling thread (without one, to a
+    ''' window of the first UI thread, which would end the next modal window of another test). After a quit,
+    ''' no message may be pumped before the loop gets it (Application.DoEvents would take it).
+    ''' </summary>
     Private Shared Sub OnUiThread(ByVal job As Action)
         Dim failure As Exception = Nothing
         Dim earlier = Application.OpenForms.Cast(Of Form).ToList()
         Dim t As New Thread(Sub()
-                                Try
-                                    job()
-                                Catch ex As Exception
-                                    failure = ex
-                                Finally
-                                    For Each f As Form In Application.OpenForms.Cast(Of Form).Except(earlier).ToList()
-                                        f.Dispose()
-                                    Next
-                                End Try
+                                Dim main As New Form With {.FormBorderStyle = FormBorderStyle.None, .ShowInTaskbar = False, .StartPosition = FormStartPosition.Manual, .Bounds = New Rectangle(-50, -50, 1, 1)}
+                                AddHandler main.Shown, Sub()
+                                                           Try
+                                                               job()
+                                                           Catch ex As Exception
+                                                               failure = ex
+                                                           Finally
+                                                               For Each f As Form In Application.OpenForms.Cast(Of Form).Except(earlier).ToList()
+                                                                   f.Dispose()
+                                                               Next
+                                                           End Try
+                                                       End Sub
+                                Application.Run(main)
                             End Sub)
         t.SetApartmentState(ApartmentState.STA)
         t.Start()
@@ -241,7 +250,6 @@ Public Class InterfaceTests
                 Assert.True(classic.Visible)
                 watch.Answer = DialogResult.Yes
                 launcher.MenuItem9.PerformClick()
-                WaitFor(Function() Shown().Count = 0, 3000)
             End Using
             Assert.Empty(Shown())
         End Sub)
@@ -268,7 +276,6 @@ Public Class InterfaceTests
             Dim xp As New DinamicFrm3
             xp.Show()
             ClickToolBar(classic, classic.ToolBar1, "9")
-            WaitFor(Function() Shown().Count = 0, 3000)
             Assert.Empty(Shown())
         End Sub)
     End Sub
@@ -304,7 +311,6 @@ Public Class InterfaceTests
             xp = New DinamicFrm3
             xp.Show()
             ClickTask(xp.TaskItem51)
-            WaitFor(Function() Shown().Count = 0, 3000)
             Assert.Empty(Shown())
         End Sub)
     End Sub
@@ -345,7 +351,6 @@ Public Class InterfaceTests
             Dim last As New DinamicFrm1(8)
             last.Show()
             last.ElongatedButton1.PerformClick()
-            WaitFor(Function() Shown().Count = 0, 3000)
             Assert.Empty(Shown())
         End Sub)
     End Sub
@@ -370,7 +375,6 @@ Public Class InterfaceTests
             all = New DinamicFrm2
             all.Show()
             ClickToolBar(all, all.ToolBar1, "3")
-            WaitFor(Function() Shown().Count = 0, 3000)
             Assert.Empty(Shown())
         End Sub)
     End Sub
