@@ -8,60 +8,6 @@ Imports Outlook = LumiSoft.UI.Controls.WOutlookBar
 
 Public Class ArchiveTests
 
-    ''' <summary>
-    ''' Answers the windows a job opens on this thread: a file or folder dialog gets the next of Paths,
-    ''' any other modal window (MsgBoxFrm, MsgBox) is closed with Answer and its text kept.
-    ''' </summary>
-    Private NotInheritable Class Dialogs
-        Implements IDisposable
-        Private WithEvents Clock As New Timer With {.Interval = 50}
-        Private ReadOnly Answered As New HashSet(Of Form)
-        Public ReadOnly Texts As New List(Of String)
-        Public ReadOnly Paths As New Queue(Of String)
-        Public Answer As DialogResult = DialogResult.OK
-
-        Public Sub New(ByVal ParamArray paths() As String)
-            For Each p In paths
-                Me.Paths.Enqueue(p)
-            Next
-            Clock.Start()
-        End Sub
-
-        Public ReadOnly Property AllText As String
-            Get
-                Return String.Join(vbLf, Texts)
-            End Get
-        End Property
-
-        Private Shared Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
-            Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
-        End Function
-
-        Private Sub Clock_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Clock.Tick
-            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                If f.IsDisposed OrElse Not f.Visible OrElse Not f.Modal OrElse Answered.Contains(f) Then Continue For
-                Answered.Add(f)
-                Dim owner = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f)
-                If TypeOf owner Is FolderBrowserDialog Then
-                    DirectCast(owner, FolderBrowserDialog).SelectedPath = Paths.Dequeue()
-                    f.DialogResult = DialogResult.OK
-                ElseIf TypeOf owner Is FileDialog Then
-                    AllControls(f).OfType(Of ComboBox)().First(Function(b) b.DropDownStyle = ComboBoxStyle.DropDown).Text = Paths.Dequeue()
-                    Dim ok = AllControls(f).OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save")
-                    f.BeginInvoke(New MethodInvoker(AddressOf ok.PerformClick))
-                Else
-                    Texts.Add(ModalWatcher.TextOf(f))
-                    f.DialogResult = Answer
-                End If
-            Next
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Clock.Stop()
-            Clock.Dispose()
-        End Sub
-    End Class
-
 #Region "helpers"
 
     ''' <summary>Runs a Handles sub of a form or control, as its event would.</summary>
@@ -151,7 +97,7 @@ Public Class ArchiveTests
         Dim root = NewFolder(), src = MakeSource(root), arc = Path.Combine(root, "arc"), zxc = Path.Combine(arc, "a.zxc"), out = Path.Combine(root, "out")
         Directory.CreateDirectory(out)
         Directory.CreateDirectory(arc)
-        Using d As New Dialogs(src, zxc, zxc, out), ar As New Archive()
+        Using d As New JobDriver(src, zxc, zxc, out), ar As New Archive()
             ar.Show()
             Dim fc = ar.FullCompressor1
             ClickItem(fc, 1, 0)
@@ -180,7 +126,7 @@ Public Class ArchiveTests
     <Fact>
     Public Sub AdvancedInterfaceHandsTheArchiveOnAndWritesBatchFiles()
         Dim root = NewFolder(), src = MakeSource(root), zxc = Path.Combine(root, "a.zxc"), out = Path.Combine(root, "out")
-        Using d As New Dialogs(), ar As New Archive()
+        Using d As New JobDriver(), ar As New Archive()
             Dim fc = ar.FullCompressor1
             fc.addfold.AddFolder(src, True)
             fc.addfold.ArchiveName = zxc
@@ -216,7 +162,7 @@ Public Class ArchiveTests
     Public Sub AdvancedInterfaceAddsRemovesAndExtractsFiles()
         Dim root = NewFolder(), src = MakeSource(root), zxc = Path.Combine(root, "a.zxc"), out = Path.Combine(root, "out")
         Directory.CreateDirectory(out)
-        Using d As New Dialogs(zxc, zxc, zxc, out), ar As New Archive()
+        Using d As New JobDriver(zxc, zxc, zxc, out), ar As New Archive()
             Dim fc = ar.FullCompressor1
             fc.addfold.AddFiles({Path.Combine(src, "a.txt")})
             fc.addfold.ArchiveName = zxc
@@ -245,7 +191,7 @@ Public Class ArchiveTests
     Public Sub AdvancedInterfaceFolderCompressAndItsFAndDScripts()
         Dim root = NewFolder(), name = "f" & Guid.NewGuid().ToString("N"), src = MakeSource(root, name), zxc = src & ".zxc", out = Path.Combine(root, "out")
         Try
-            Using d As New Dialogs(src), ar As New Archive()
+            Using d As New JobDriver(src), ar As New Archive()
                 Dim fc = ar.FullCompressor1
                 ClickBar(fc, 5)
                 ClickItem(fc, 5, 0)
@@ -299,7 +245,7 @@ Public Class ArchiveTests
     Public Sub AdvancedInterfaceZipBarsCreateUnpackConvertAndMerge()
         Dim root = NewFolder(), src = MakeSource(root), z = "z" & Guid.NewGuid().ToString("N"), zip = Path.Combine(root, z & ".zip"), out = Path.Combine(root, "out")
         Directory.CreateDirectory(out)
-        Using d As New Dialogs(src, zip, zip, out, zip), ar As New Archive()
+        Using d As New JobDriver(src, zip, zip, out, zip), ar As New Archive()
             Dim fc = ar.FullCompressor1
             ClickBar(fc, 11)
             ClickItem(fc, 11, 0)
@@ -377,7 +323,7 @@ Public Class ArchiveTests
     Public Sub SimplifiedInterfacesCompressAndUnpack()
         Dim root = NewFolder(), src = MakeSource(root), zxc = Path.Combine(root, "a.zxc"), out = Path.Combine(root, "out")
         Directory.CreateDirectory(out)
-        Using d As New Dialogs(src, zxc, zxc, out), c As New BaseCFrm(), u As New BaseDFrm()
+        Using d As New JobDriver(src, zxc, zxc, out), c As New BaseCFrm(), u As New BaseDFrm()
             Dim bc = c.BaseCompressor11
             ClickButton(bc, "TB1_ButtonClick", bc.TB1, 0)
             ClickButton(bc, "TB1_ButtonClick", bc.TB1, 6)
@@ -397,7 +343,7 @@ Public Class ArchiveTests
     Public Sub ExplorerStyleWindowsCompressAndUnpack()
         Dim root = NewFolder(), src = MakeSource(root), zxc = Path.Combine(root, "a.zxc"), out = Path.Combine(root, "out")
         Directory.CreateDirectory(out)
-        Using d As New Dialogs(zxc, zxc, out), c As New BaseCompressor2(), u As New BaseDecompress2()
+        Using d As New JobDriver(zxc, zxc, out), c As New BaseCompressor2(), u As New BaseDecompress2()
             c.ExplorerDrag1.WAddFiles({Path.Combine(src, "sub"), Path.Combine(src, "a.txt")})
             ClickButton(c, "TB1_ButtonClick", c.TB1, 1)
             ClickButton(c, "TB1_ButtonClick", c.TB1, 2)
@@ -420,7 +366,7 @@ Public Class ArchiveTests
     Public Sub WizardsPackAndUnpack()
         Dim root = NewFolder(), src = MakeSource(root), zxc = Path.Combine(root, "a.zxc"), out = Path.Combine(root, "out")
         Directory.CreateDirectory(out)
-        Using d As New Dialogs(src), cw As New CompressWizard(), dw As New DecompressWizard()
+        Using d As New JobDriver(src), cw As New CompressWizard(), dw As New DecompressWizard()
             cw.Show()
             dw.Show()
             cw.Button7.PerformClick()
@@ -524,7 +470,7 @@ Public Class ArchiveTests
     Public Sub VerbsAXAndCPackAddAndUnpackBeside()
         Dim root = NewFolder(), src = MakeSource(root), extra = Path.Combine(root, "extra.txt")
         File.WriteAllText(extra, "added later")
-        Using d As New Dialogs(src & ".zxc")
+        Using d As New JobDriver(src & ".zxc")
             Module1.Main({" A " & src})
             Module1.Main({" X " & extra})
             Directory.Move(src, src & "-old")
@@ -539,7 +485,7 @@ Public Class ArchiveTests
     Public Sub ArchivePathArgumentUnpacksToAChosenFolder()
         Dim root = NewFolder(), src = MakeSource(root), out = Path.Combine(root, "out")
         Directory.CreateDirectory(out)
-        Using d As New Dialogs(out)
+        Using d As New JobDriver(out)
             Module1.Main({" A " & src})
             Module1.Main({src & ".zxc"})
             Assert.Contains("Unpacked in: " & out, d.AllText)

@@ -6,41 +6,6 @@ Imports Xunit
 
 ''' <summary>The Explorer panes (ExplorerDrag, ShellList) as their host windows use them.</summary>
 Public Class ExplorerTests
-    ''' <summary>Answers the folder and file dialogs opened on this thread with the next path, in order.</summary>
-    Private NotInheritable Class DialogAnswers
-        Implements IDisposable
-        Private WithEvents Clock As New Timer With {.Interval = 50}
-        Private ReadOnly Paths As Queue(Of String)
-
-        Public Sub New(ByVal ParamArray paths() As String)
-            Me.Paths = New Queue(Of String)(paths)
-            Clock.Start()
-        End Sub
-
-        Private Shared Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
-            Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
-        End Function
-
-        Private Sub Clock_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Clock.Tick
-            Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Modal AndAlso x.Visible AndAlso x.Tag Is Nothing)
-            If f Is Nothing Then Return
-            f.Tag = "answered"
-            Dim owner = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f)
-            If TypeOf owner Is FolderBrowserDialog Then
-                DirectCast(owner, FolderBrowserDialog).SelectedPath = Paths.Dequeue()
-                f.DialogResult = DialogResult.OK
-            Else
-                AllControls(f).OfType(Of ComboBox)().First(Function(b) b.DropDownStyle = ComboBoxStyle.DropDown).Text = Paths.Dequeue()
-                Dim ok = AllControls(f).OfType(Of Button)().First(Function(b) b.Text = "Open")
-                f.BeginInvoke(New MethodInvoker(AddressOf ok.PerformClick))
-            End If
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Clock.Dispose()
-        End Sub
-    End Class
-
     ''' <summary>Calls a private event handler as its event would.</summary>
     Private Shared Sub Raise(ByVal target As Object, ByVal handler As String, ByVal e As EventArgs)
         target.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, New Object() {target, e})
@@ -211,7 +176,7 @@ Public Class ExplorerTests
         Dim folder = Directory.CreateDirectory(Path.Combine(dir, "f")).FullName
         Dim file1 = Path.Combine(dir, "a.txt")
         File.WriteAllText(file1, "a")
-        Using dialogs As New DialogAnswers(folder, file1), host As New SteganoForm
+        Using dialogs As New JobDriver(folder, file1), host As New SteganoForm
             host.Show()
             Dim click = Sub(item As Integer) Raise(host, "WOutlookBar1_ItemClicked",
                 New LumiSoft.UI.Controls.WOutlookBar.ItemClicked_EventArgs(host.WOutlookBar1.Bars(0).Items(item)))

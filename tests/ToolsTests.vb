@@ -5,68 +5,6 @@ Imports Microsoft.Win32
 Imports Xunit
 Imports Dalvania
 
-''' <summary>
-''' Answers the modal windows of the system tools on this thread: a folder or file dialog gets the next
-''' path of Paths and is confirmed; any other modal window has its text kept and is answered OK.
-''' </summary>
-Friend NotInheritable Class ToolDialogs
-    Implements IDisposable
-    Private WithEvents Clock As New Timer With {.Interval = 50}
-    Public ReadOnly Paths As New Queue(Of String)
-    Public ReadOnly Texts As New List(Of String)
-
-    Public Sub New(ByVal ParamArray paths As String())
-        For Each p In paths
-            Me.Paths.Enqueue(p)
-        Next
-        Clock.Start()
-    End Sub
-
-    Public ReadOnly Property AllText As String
-        Get
-            Return String.Join(vbLf, Texts)
-        End Get
-    End Property
-
-    Private Shared Function Descendants(ByVal c As Control) As List(Of Control)
-        Dim all As New List(Of Control)
-        For Each child As Control In c.Controls
-            all.Add(child)
-            all.AddRange(Descendants(child))
-        Next
-        Return all
-    End Function
-
-    Private Sub Clock_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Clock.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not (f.Modal AndAlso f.Visible) Then Continue For
-            Dim all = Descendants(f)
-            ' Mono's dialogs: the folder dialog holds a FolderBrowserTreeView, the file dialog an
-            ' editable file name box.
-            Dim tree = all.FirstOrDefault(Function(c) c.GetType().Name = "FolderBrowserTreeView")
-            Dim name = all.OfType(Of ComboBox).FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
-            If (tree IsNot Nothing OrElse name IsNot Nothing) AndAlso Paths.Count = 0 Then
-                f.DialogResult = DialogResult.Cancel
-            ElseIf tree IsNot Nothing Then
-                Dim dialog = tree.GetType().GetField("parentDialog", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(tree)
-                CType(dialog, FolderBrowserDialog).SelectedPath = Paths.Dequeue()
-                all.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
-            ElseIf name IsNot Nothing Then
-                name.Text = Paths.Dequeue()
-                all.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
-            Else
-                Texts.Add(ModalWatcher.TextOf(f))
-                f.DialogResult = DialogResult.OK
-            End If
-        Next
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Clock.Stop()
-        Clock.Dispose()
-    End Sub
-End Class
-
 Public Class ToolsTests
 
     Private Shared Function Rows(ByVal list As ListView) As List(Of ListViewItem)
@@ -100,7 +38,7 @@ Public Class ToolsTests
 
     <Fact>
     Public Sub TaskManagerRefreshesShowsDetailsAndModulesAndEndsAProcess()
-        Using dialogs As New ToolDialogs(), frm As New ToolsProcessViewFrm()
+        Using dialogs As New JobDriver(), frm As New ToolsProcessViewFrm()
             frm.Show()
             Dim view = frm.ProcessViewControl1
             Dim sleeper = Process.Start("sleep", "300")
@@ -139,7 +77,7 @@ Public Class ToolsTests
         Dim program = Path.Combine(folder, "program.sh"), pidFile = Path.Combine(folder, "pid")
         File.WriteAllText(program, "#!/bin/sh" & vbLf & "echo $$ > """ & pidFile & """" & vbLf & "exec sleep 60" & vbLf)
         Run("chmod", "+x """ & program & """")
-        Using dialogs As New ToolDialogs(program), frm As New ToolsProcessViewFrm()
+        Using dialogs As New JobDriver(program), frm As New ToolsProcessViewFrm()
             frm.Show()
             frm.ProcessViewControl1.MenuItem5.PerformClick()
             Assert.True(WaitFor(Function() File.Exists(pidFile) AndAlso File.ReadAllText(pidFile).Trim() <> ""))
@@ -155,7 +93,7 @@ Public Class ToolsTests
 
     <Fact>
     Public Sub ServicesManagerOpensAndShowsMonosError()
-        Using dialogs As New ToolDialogs(), frm As New ToolsServicesFrm()
+        Using dialogs As New JobDriver(), frm As New ToolsServicesFrm()
             frm.Show()
             Assert.True(WaitFor(Function() dialogs.Texts.Count > 0))
             Assert.Contains("not implemented", dialogs.AllText)
@@ -166,7 +104,7 @@ Public Class ToolsTests
     <Fact>
     Public Sub EnvironmentViewerListsFoldersVariablesAndSystemInformation()
         Environment.SetEnvironmentVariable("DALVANIA_TOOLS_TEST", "forty-two")
-        Using dialogs As New ToolDialogs(), frm As New ToolsEnvironmentFrm()
+        Using dialogs As New JobDriver(), frm As New ToolsEnvironmentFrm()
             frm.Show()
             Dim tree = frm.EnvironCtrl1.TreeView1, list = frm.EnvironCtrl1.ListView1
             ' System properties (the first node, selected when shown): the Environment rows, then Mono's WMI error.
@@ -196,7 +134,7 @@ Public Class ToolsTests
             made.SetValue("Count", 7, RegistryValueKind.DWord)
         End Using
         Try
-            Using dialogs As New ToolDialogs(), frm As New ToolsRegistryFrm()
+            Using dialogs As New JobDriver(), frm As New ToolsRegistryFrm()
                 frm.Show()
                 Dim editor = frm.RegistryEditor1
                 Dim user = editor.RegTree.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Current_User")
@@ -233,7 +171,7 @@ Public Class ToolsTests
             EventLog.CreateEventSource("DalvaniaTests", "DalvaniaLog")
             EventLog.WriteEntry("DalvaniaTests", "first entry", EventLogEntryType.Information, 11)
             EventLog.WriteEntry("DalvaniaTests", "second entry" & vbLf & "on two lines", EventLogEntryType.Error, 12)
-            Using dialogs As New ToolDialogs(), frm As New ToolsEventsLogFrm()
+            Using dialogs As New JobDriver(), frm As New ToolsEventsLogFrm()
                 frm.Show()
                 Dim viewer = frm.Evctrl1
                 Dim node = viewer.TreeView1.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "DalvaniaLog")
@@ -263,7 +201,7 @@ Public Class ToolsTests
         File.WriteAllText(Path.Combine(folder, "plain.txt"), "no streams")
         Run("setfattr", "-n user.hidden -v secret """ & marked & """")
         Run("setfattr", "-n user.note -v 1234567890 """ & deeper & """")
-        Using dialogs As New ToolDialogs(folder, marked, marked), frm As New ToolsADSFrm()
+        Using dialogs As New JobDriver(folder, marked, marked), frm As New ToolsADSFrm()
             frm.Show()
             Assert.True(frm.ToolBar1.Enabled)
             Dim found = frm.aaxps.Controls.OfType(Of ListView).Single()
@@ -282,7 +220,7 @@ Public Class ToolsTests
 
     <Fact>
     Public Sub AdsScannerAsksForAFolderBeforeScanning()
-        Using dialogs As New ToolDialogs(), frm As New ToolsADSFrm()
+        Using dialogs As New JobDriver(), frm As New ToolsADSFrm()
             frm.Show()
             ClickTool(frm, "1")
             Assert.Contains("Select from where to start the search!", dialogs.AllText)
@@ -291,7 +229,7 @@ Public Class ToolsTests
 
     <Fact>
     Public Sub WindowsViewerListsTheProcessesMainWindows()
-        Using dialogs As New ToolDialogs(), frm As New ToolsWindowsFrm()
+        Using dialogs As New JobDriver(), frm As New ToolsWindowsFrm()
             frm.Show()
             Dim watch = frm.WindowWatchCtrl1
             watch.ListView1.Items.Add("stale")
@@ -317,7 +255,7 @@ Public Class ToolsTests
         Dim searchPath = Environment.GetEnvironmentVariable("PATH")
         Environment.SetEnvironmentVariable("PATH", opener & ":" & searchPath)
         Try
-            Using dialogs As New ToolDialogs(folder), frm As New ToolsFindFilesFrm()
+            Using dialogs As New JobDriver(folder), frm As New ToolsFindFilesFrm()
                 frm.Show()
                 Dim find = frm.FindFilesCtrl1
                 find.Button1.PerformClick()
@@ -344,7 +282,7 @@ Public Class ToolsTests
 
     <Fact>
     Public Sub FindFilesReportsAMissingOrUnknownFolder()
-        Using dialogs As New ToolDialogs(), frm As New ToolsFindFilesFrm()
+        Using dialogs As New JobDriver(), frm As New ToolsFindFilesFrm()
             frm.Show()
             Dim find = frm.FindFilesCtrl1
             find.Button2.PerformClick()
