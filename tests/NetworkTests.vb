@@ -304,7 +304,7 @@ Public Class NetworkTests
     End Sub
 
     <Fact>
-    Public Sub HttpFrmViewsThePageAsTextAndRemovesTagsFromTheHtml()
+    Public Sub HttpFrmViewsThePageAsTextRemovesTagsSavesAsTextAndPreviews()
         Using srv As New LoopbackServer("-m http.server {port} --bind 127.0.0.1 -d " & Site())
             Using h = OpenHttp("http://127.0.0.1:" & srv.Port & "/page.htm")
                 Click(h.ToolBar1, h.ToolBarButton4)
@@ -318,6 +318,19 @@ Public Class NetworkTests
                 Click(h.ToolBar2, h.ToolBarButton14)
                 Assert.Contains("Some bold text.", h.RichTextBox1.Text)
                 Assert.DoesNotContain("<", h.RichTextBox1.Text)
+
+                Dim saved = Path.Combine(NewFolder(), "page.txt")
+                Dim previewed As Boolean
+                Using driver = New JobDriver(saved).On(Of PrintPreviewDialog)(Sub(f)
+                                                                                 previewed = True
+                                                                                 f.Close()
+                                                                             End Sub)
+                    Click(h.ToolBar2, h.ToolBarButton12)
+                    Click(h.ToolBar2, h.ToolBarButton8)
+                    Assert.True(previewed)
+                    Assert.DoesNotContain("error occurred", driver.AllText)
+                End Using
+                Assert.Equal(h.RichTextBox1.Text, File.ReadAllText(saved).Replace(vbCrLf, vbLf).TrimEnd())
             End Using
         End Using
     End Sub
