@@ -418,7 +418,7 @@ Public Class ArchiveTests
         Dim root = NewFolder(), name = "t" & Guid.NewGuid().ToString("N"), src = MakeSource(root, name)
         Dim zxc = Path.Combine(root, name & ".zxc"), out = Path.Combine(root, "out"), out2 = Path.Combine(root, "out2")
         Try
-            Using w As New ModalWatcher(), bc As New BaseCompressor(), bd As New BaseDecompress(), tc As New TreeCompressor(), fc2 As New FullCompressor2()
+            Using w As New JobDriver(zxc, src, zxc, zxc), bc As New BaseCompressor(), bd As New BaseDecompress(), tc As New TreeCompressor(), fc2 As New FullCompressor2()
                 bc.FC.FilePaths = {Path.Combine(src, "a.txt"), Path.Combine(src, "b.bin")}
                 bc.FC.FileNames = {"a.txt", "b.bin"}
                 bc.FC.ArchiveName = zxc
@@ -440,6 +440,13 @@ Public Class ArchiveTests
                 fc2.addfold.FolderName = out2
                 ClickItem(fc2, fc2.WOutlookBar1, 0, 3)
                 Assert.Equal({"Succsesfully save the script"}, w.Texts.Select(Function(t) t.Split(ChrW(10))(1)))
+                ' The merge and zip bars pick and reset their sources in the Explorer pane, as bar 1 does.
+                Dim listed = Function() fc2.ExplorerDrag1.ListView1.Items.Count
+                fc2.ExplorerDrag1.WClearSelectionList()
+                For Each click In {({9, 0, 1}), ({10, 1, 0}), ({11, 0, 1}), ({11, 1, 2}), ({11, 3, 0}), ({10, 0, 1}), ({9, 1, 0})}
+                    ClickItem(fc2, fc2.WOutlookBar1, click(0), click(1))
+                    Assert.Equal(click(2), listed())
+                Next
             End Using
             Assert.Equal(File.ReadAllBytes(Path.Combine(src, "b.bin")), File.ReadAllBytes(Path.Combine(out, "b.bin")))
             AssertSameTree(src, Path.Combine(out2, name))
@@ -498,6 +505,8 @@ Public Class ArchiveTests
         Dim root = NewFolder(), src = MakeSource(root), there = Path.Combine(root, "there")
         Directory.CreateDirectory(there)
         Using w As New ModalWatcher()
+            Module1.Main({" Z " & Path.Combine(root, "missing")})
+            Assert.Empty(w.Texts)
             Module1.Main({" Z " & src})
             File.Move(src & ".zip", Path.Combine(there, "src.zip"))
             Module1.Main({" U " & Path.Combine(there, "src.zip")})

@@ -811,12 +811,12 @@ Public Class FullCompressor2
             If e.Item.Index = 0 Then
                 CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.webcamer
                 CgAnimation1.Play()
-
+                ExplorerDrag1.WBrowseFiles()
 
             ElseIf e.Item.Index = 1 Then
                 CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.welcome
                 CgAnimation1.Play()
-
+                ExplorerDrag1.WClearSelectionList()
 
             ElseIf e.Item.Index = 2 Then
                 CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.webcamer
@@ -838,12 +838,12 @@ Public Class FullCompressor2
             If e.Item.Index = 0 Then
                 CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.webcamer
                 CgAnimation1.Play()
-
+                ExplorerDrag1.WBrowseFiles()
 
             ElseIf e.Item.Index = 1 Then
                 CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.welcome
                 CgAnimation1.Play()
-
+                ExplorerDrag1.WClearSelectionList()
 
             ElseIf e.Item.Index = 2 Then
                 CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.webcamer
@@ -862,9 +862,11 @@ Public Class FullCompressor2
             If e.Item.Index = 0 Then
                 CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.folder_emty
                 CgAnimation1.Play()
+                ExplorerDrag1.WBrowseFolder()
             ElseIf e.Item.Index = 1 Then
                 CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.webcamer
                 CgAnimation1.Play()
+                ExplorerDrag1.WBrowseFiles()
             ElseIf e.Item.Index = 2 Then
                 CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.webcamer
                 CgAnimation1.Play()
@@ -872,6 +874,7 @@ Public Class FullCompressor2
             ElseIf e.Item.Index = 3 Then
                 CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.welcome
                 CgAnimation1.Play()
+                ExplorerDrag1.WClearSelectionList()
             ElseIf e.Item.Index = 4 Then
                 If addfold.FileNos > 0 And addfold.ArchiveName <> Nothing Then
                     CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.search_folder

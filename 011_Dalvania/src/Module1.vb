@@ -146,6 +146,7 @@ Module Module1
                                     dest1 = source1 & ".zip"
                                 Else
                                     Application.Exit()
+                                    Exit Sub
                                 End If
                                 Dim cancel1 As New CancelFrm
                                 cancel1.Show()
