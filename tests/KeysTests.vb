@@ -178,7 +178,9 @@ Public Class KeysTests
             Dim rows = Table(pk).Rows.Cast(Of DataRow)().Select(Function(r) r(0) & "|" & r(2)).ToList()
             Assert.Equal({archive & "|KeeperPass", "mail.example.org|mail-pw", "shop.example.org|changed-pw", archive & "|NewKeeperPass"}, rows)
             pk.TaskItem3.PerformClick()
+            pk.TaskItem7.PerformClick()
             Assert.False(File.Exists(archive))
+            Assert.False(File.Exists(Path.Combine(Path.GetTempPath(), "keeper.xml")))
         End Using
     End Sub
 

@@ -313,6 +313,10 @@ Public Class PasswordKeeper
                 GrdMenu.Refresh()
                 ' Clear removes the rows but keeps the table and its columns.
                 dsMenu.Clear()
+                ' Nothing is left to save: exit and close must not write the removed files again.
+                dirty = False
+                TmpXmlFile = Nothing
+                EncFileName = Nothing
 
             Catch ex As Exception
                 DisplayMesaj(ex.Message)
