@@ -261,8 +261,11 @@ Public Class NetworkTests
             SendFromMailFrm(m, srv.Port, "wrong")
             Assert.True(WaitFor(Function() watch.Texts.Count > 0))
             Assert.Contains("535", watch.AllText)
+            Assert.Empty(Directory.GetFiles(received))
+            ' Sent again from the same window, the message names each recipient once.
+            SendFromMailFrm(m, srv.Port, "secret")
         End Using
-        Assert.Empty(Directory.GetFiles(received))
+        Assert.Equal({"me@127.0.0.1", "you@127.0.0.1", "cc@127.0.0.1", "hidden@127.0.0.1"}, File.ReadAllLines(Path.Combine(received, "1.rcpt")))
     End Sub
 
     Private Shared Function Site() As String

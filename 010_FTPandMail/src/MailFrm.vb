@@ -108,6 +108,8 @@ Partial Public Class MailFrm
                     Exit Sub
                 End Try
 
+                ' Each send builds its message afresh, so a resend doesn't repeat recipients or files.
+                EmMessage = New DotNetOpenMail.EmailMessage
                 EmMessage.FromAddress = New DotNetOpenMail.EmailAddress(txtFrom.Text.Trim)
                 EmMessage.AddToAddress(txtTo.Text.Trim)
 
