@@ -204,7 +204,9 @@ Public Class CryptoTests
             dialogs.Paths.Enqueue(out)
             ClickItem(ec, 0, 1)
             ClickItem(ec, 0, 4)
+            Dim temp = Directory.GetFiles(Path.GetTempPath())
             RunScript(ec, 4, "B" & name & ".xsc")
+            Assert.Empty(Directory.GetFiles(Path.GetTempPath()).Except(temp))
             AssertSame(src, Path.Combine(out, "src"), "a.txt", "b.bin", Path.Combine("sub", "c.txt"))
         End Using
     End Sub

@@ -853,6 +853,7 @@ Public Class CompressFiles
             TmpName = IO.Path.GetTempFileName()
             cd.Decrypt(ArchivePath, TmpName, p)
             DeCompress(TmpName, FolderPath, CompOCX)
+            IO.File.Delete(TmpName)
             DisplayMesaj("Done!")
         Catch Ex As Exception
             DisplayMesaj(Ex.Message)
