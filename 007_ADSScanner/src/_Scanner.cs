@@ -128,11 +128,10 @@ namespace ADSScanner {
             bool lockTaken = false;
             try {
                 System.Threading.Monitor.Enter(this, ref lockTaken);
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 int index = 0;
-                // This loop needs the helper list that Init creates, so call remove only after an
-                // add and before the last handler has gone. If no helper holds an equal delegate,
-                // nothing changes.
+                // When the helper list that Init creates does not exist, count is zero and the loop is
+                // skipped. If no helper holds an equal delegate, nothing changes.
                 if (index < count) {
                     do {
                         __FTPDownload_SinkHelper helper = (__FTPDownload_SinkHelper)m_aEventSinkHelpers[index];
@@ -189,7 +188,7 @@ namespace ADSScanner {
             bool lockTaken = false;
             try {
                 System.Threading.Monitor.Enter(this, ref lockTaken);
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 int index = 0;
                 if (index < count) {
                     do {
@@ -240,7 +239,7 @@ namespace ADSScanner {
             bool lockTaken = false;
             try {
                 System.Threading.Monitor.Enter(this, ref lockTaken);
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 int index = 0;
                 if (index < count) {
                     do {
@@ -330,7 +329,7 @@ namespace ADSScanner {
             bool lockTaken = false;
             try {
                 System.Threading.Monitor.Enter(this, ref lockTaken);
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 int index = 0;
                 if (index < count) {
                     do {
@@ -381,7 +380,7 @@ namespace ADSScanner {
             bool lockTaken = false;
             try {
                 System.Threading.Monitor.Enter(this, ref lockTaken);
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 int index = 0;
                 if (index < count) {
                     do {
