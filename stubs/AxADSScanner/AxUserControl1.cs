@@ -1,5 +1,5 @@
 // Stands in for AxADSScanner.AxUserControl1, the Windows Forms wrapper of the VB6 ActiveX control
-// "ADSScanner.UserControl1" (001_AxADSScanner), the alternate data stream scanner. Mono has no ActiveX
+// "ADSScanner.UserControl1" (AxADSScanner/src), the alternate data stream scanner. Mono has no ActiveX
 // and Linux has no alternate data streams: a file's streams here are its user.* extended attributes,
 // read with listxattr/getxattr from libc. The control lists the streams it finds with their sizes.
 using System;

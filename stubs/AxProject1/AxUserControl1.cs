@@ -1,5 +1,5 @@
 // Stands in for AxProject1.AxUserControl1, the Windows Forms wrapper of the VB6 ActiveX progress bar
-// "Project1.UserControl1" (002_AxProject1). Mono has no ActiveX, so this is a managed control that
+// "Project1.UserControl1" (AxProject1/src). Mono has no ActiveX, so this is a managed control that
 // draws Value between Min and Max as a filled bar.
 using System;
 using System.ComponentModel;
