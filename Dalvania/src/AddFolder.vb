@@ -143,21 +143,20 @@ Public Class AddFolder
     ''' </summary>
     Private Sub AddFolderToList(ByVal FolderPath As String)
         Try
-            ' This local array is named FileNos and hides the counter field, so the counter must
-            ' be written as Me.FileNos in this method.
-            Dim FileNos() As String = System.IO.Directory.GetFiles(FolderPath)
-            Dim FolderNos() As String = System.IO.Directory.GetDirectories(FolderPath)
+            ' The counter field is written as Me.FileNos in this method.
+            Dim Files() As String = System.IO.Directory.GetFiles(FolderPath)
+            Dim SubFolders() As String = System.IO.Directory.GetDirectories(FolderPath)
 
             Dim cFile As String
 
 
-            For Each cFile In FileNos
+            For Each cFile In Files
                 ReDim Preserve Me.FileReturns(Me.FileNos)
                 Me.FileReturns(Me.FileNos) = cFile
                 Me.FileNos = Me.FileNos + 1
             Next
             Dim cFolder As String
-            For Each cFolder In FolderNos
+            For Each cFolder In SubFolders
 
                 AddFolderToList(cFolder)
             Next

@@ -124,7 +124,7 @@ Public Class BaseDecrypt
 
             Dim culoare As Color
             Dim value As Integer = LVFS.Items.Count
-            Dim newpic As ListViewItem
+            Dim newItem As ListViewItem
             ' Rows alternate colours: the first row (count 0) is Gainsboro, the second WhiteSmoke.
             If value Mod 2 = 0 Then
                 culoare = Color.Gainsboro
@@ -134,9 +134,9 @@ Public Class BaseDecrypt
             End If
             Dim fi As FileInfo
             fi = New FileInfo(FilePath) 'sau fisierul trecut care este numele complet cu tot cu cale
-            newpic = New ListViewItem(New String() {fi.Name, fi.FullName, fi.Extension, fi.Attributes.ToString}, 3)
-            newpic.BackColor = culoare
-            LVFS.Items.Add(newpic)
+            newItem = New ListViewItem(New String() {fi.Name, fi.FullName, fi.Extension, fi.Attributes.ToString}, 3)
+            newItem.BackColor = culoare
+            LVFS.Items.Add(newItem)
         Catch ex As Exception
             DisplayMesaj(ex.Message)
         End Try

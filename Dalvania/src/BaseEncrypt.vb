@@ -29,7 +29,7 @@ Partial Public Class BaseEncrypt
 
     Private Sub TB1_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles TB1.ButtonClick
         Try
-            Dim Alg As CryptDecrypt
+            Dim cry As CryptDecrypt
             ' Button tags are the strings "0" to "8" and match each button's position in
             ' TB1.Buttons, so Item(6) is "Set archive name" and Item(8) is "Create archive". Keep
             ' tags and order in step.
@@ -85,9 +85,9 @@ Partial Public Class BaseEncrypt
                         Me.rx.Show()
                         Me.cx.compress(Me.addfold.FileReturns, Me.addfold.FileNamess, namet, AxZl)
                         Application.DoEvents()
-                        Alg = New CryptDecrypt
+                        cry = New CryptDecrypt
                         ' Runs after compress returns, whatever CancelD holds.
-                        Alg.Encrypt(namet, Me.addfold.ArchiveName, EncryptAlg, EncryptHash, Me.Password)
+                        cry.Encrypt(namet, Me.addfold.ArchiveName, EncryptAlg, EncryptHash, Me.Password)
                         System.IO.File.Delete(namet)
                         Me.rx.Close()
                         MsgBox("Done")

@@ -32,10 +32,10 @@ Partial Public Class CDBurnerNew
         End Try
     End Sub
     ''' <summary>
-    ''' With BurnDa set, files are added one by one and the burn starts at once. Errors while adding
+    ''' With DirectBurn set, files are added one by one and the burn starts at once. Errors while adding
     ''' are not shown, and the burn is still attempted.
     ''' </summary>
-    Public Sub New(ByVal FileNames As String(), ByVal BurnDa As Boolean)
+    Public Sub New(ByVal FileNames As String(), ByVal DirectBurn As Boolean)
         MyBase.New()
 
         'This call is required by the Windows Form Designer.
@@ -59,7 +59,7 @@ Partial Public Class CDBurnerNew
 
         End Try
         Try
-            If BurnDa Then
+            If DirectBurn Then
                 Me.CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.SHELL_VERB_COPY
 
                 Me.CgAnimation1.Play()
@@ -879,8 +879,8 @@ Partial Public Class CDBurnerNew
             Dim s1 As String
             Dim i As Integer
 
-            Dim sTitleAndPaterns As String
-            Dim CdBurnExtension As String
+            Dim ScriptPath As String
+            Dim BurnArgs As String
 
             s1 = "Title Dalvania Securiy Suite" + vbCrLf
             s1 = s1 & "Color 4F" + vbCrLf
@@ -897,10 +897,10 @@ Partial Public Class CDBurnerNew
             ' True writes the CE switch, meaning the job shows the recorder interface. False
             ' writes CD, meaning it burns directly.
             If b Then
-                CdBurnExtension = " CE"
+                BurnArgs = " CE"
                 s1 = s1 & "Echo Using CD Burn interface " & vbCrLf
             Else
-                CdBurnExtension = " CD"
+                BurnArgs = " CD"
                 s1 = s1 & "Echo Burn direct to CD" + vbCrLf
             End If
 
@@ -909,7 +909,7 @@ Partial Public Class CDBurnerNew
             For i = 0 To lstNewFiles.Items.Count - 1
                 ' Inside the quoted arguments only % needs doubling, because the batch interpreter
                 ' still expands %...% there. For example, C:\a%1.txt becomes "C:\a%%1.txt".
-                CdBurnExtension = CdBurnExtension & " " & Chr(34) & lstNewFiles.Items(i).Text.Replace("%", "%%") & Chr(34)
+                BurnArgs = BurnArgs & " " & Chr(34) & lstNewFiles.Items(i).Text.Replace("%", "%%") & Chr(34)
                 ' Echo lines are unquoted, so ^ and & must be escaped as well as %. For example,
                 ' C:\a&b.txt is echoed as C:\a^&b.txt.
                 s1 = s1 & "Echo " & lstNewFiles.Items(i).Text.Replace("^", "^^").Replace("&", "^&").Replace("%", "%%") & vbCrLf
@@ -917,7 +917,7 @@ Partial Public Class CDBurnerNew
 
             ' The command line is the quoted executable path, the CE or CD switch, then every
             ' listed file quoted, all on one line.
-            s = s1 & s & CdBurnExtension & vbCrLf
+            s = s1 & s & BurnArgs & vbCrLf
             s = s & "Echo Finish" & vbCrLf
             SaveFiledialog = New SaveFileDialog
             With SaveFiledialog
@@ -928,13 +928,13 @@ Partial Public Class CDBurnerNew
             End With
 
             SaveFiledialog.ShowDialog()
-            sTitleAndPaterns = SaveFiledialog.FileName
+            ScriptPath = SaveFiledialog.FileName
             ' Cancelling the save dialog leaves FileName empty and nothing is written.
-            If sTitleAndPaterns = String.Empty Then
+            If ScriptPath = String.Empty Then
                 Exit Sub
             End If
             Dim FileNr As Integer
-            If IO.File.Exists(sTitleAndPaterns) Then
+            If IO.File.Exists(ScriptPath) Then
                 Dim result As MsgBoxResult = MsgBox("The file already exist. If you to add current script to selected script (combine them) then press YES, if you want to replace selected script with current script press NO, if you want to change script name press CANCEl button!", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Information)
                 If result = MsgBoxResult.Cancel Then
                     ' Cancel shows the save dialog again through recursion, once more for each
@@ -944,29 +944,29 @@ Partial Public Class CDBurnerNew
                     ' Binary mode opens the file without truncating it, so the old script is
                     ' deleted first; otherwise a shorter new script would leave the tail of the
                     ' old one behind.
-                    IO.File.Delete(sTitleAndPaterns)
+                    IO.File.Delete(ScriptPath)
                     FileNr = FreeFile()
-                    FileOpen(FileNr, sTitleAndPaterns, OpenMode.Binary)
+                    FileOpen(FileNr, ScriptPath, OpenMode.Binary)
                     FilePut(FileNr, s)
                     FileClose(FileNr)
-                    DisplayMesaj("Sucssesfully created " & sTitleAndPaterns)
+                    DisplayMesaj("Sucssesfully created " & ScriptPath)
                 ElseIf result = MsgBoxResult.Yes Then
                     FileNr = FreeFile()
-                    FileOpen(FileNr, sTitleAndPaterns, OpenMode.Binary)
+                    FileOpen(FileNr, ScriptPath, OpenMode.Binary)
                     s = vbCrLf + s
                     ' FilePut positions are 1-based, so LOF + 1 is the first byte past the end and
                     ' the new script is appended after a line break.
                     FilePut(FileNr, s, LOF(FileNr) + 1)
                     FileClose(FileNr)
-                    DisplayMesaj("Sucssesfully add to: " & sTitleAndPaterns)
+                    DisplayMesaj("Sucssesfully add to: " & ScriptPath)
                 End If
 
             Else
                 FileNr = FreeFile()
-                FileOpen(FileNr, sTitleAndPaterns, OpenMode.Binary)
+                FileOpen(FileNr, ScriptPath, OpenMode.Binary)
                 FilePut(FileNr, s)
                 FileClose(FileNr)
-                DisplayMesaj("Sucssesfully created " & sTitleAndPaterns)
+                DisplayMesaj("Sucssesfully created " & ScriptPath)
             End If
         Catch exp As Exception
             DisplayMesaj(exp.Message)

@@ -730,7 +730,7 @@ Public Class CompressFiles
     End Sub
 
 
-    Public Sub RunScriptC(ByVal Script As String, ByVal CompOCX As AxZlibTool, ByVal p As String, ByVal a As Integer, ByVal e As Integer)
+    Public Sub RunScriptC(ByVal Script As String, ByVal CompOCX As AxZlibTool, ByVal Password As String, ByVal EncAlg As Integer, ByVal EncHash As Integer)
         Try
 
             Dim ScriptType As Char
@@ -805,7 +805,7 @@ Public Class CompressFiles
 
             End If
             Dim cd As New CryptDecrypt
-            cd.Encrypt(TmpName, ArchivePath, a, e, p)
+            cd.Encrypt(TmpName, ArchivePath, EncAlg, EncHash, Password)
             IO.File.Delete(TmpName)
             DisplayMesaj("Done!")
         Catch Ex As Exception
@@ -813,7 +813,7 @@ Public Class CompressFiles
         End Try
     End Sub
 
-    Public Sub RunScriptD(ByVal Script As String, ByVal CompOCX As AxZlibTool, ByVal p As String)
+    Public Sub RunScriptD(ByVal Script As String, ByVal CompOCX As AxZlibTool, ByVal Password As String)
         Try
 
             Dim ScriptType As Char
@@ -851,7 +851,7 @@ Public Class CompressFiles
             Dim cd As New CryptDecrypt
             Dim TmpName As String
             TmpName = IO.Path.GetTempFileName()
-            cd.Decrypt(ArchivePath, TmpName, p)
+            cd.Decrypt(ArchivePath, TmpName, Password)
             DeCompress(TmpName, FolderPath, CompOCX)
             IO.File.Delete(TmpName)
             DisplayMesaj("Done!")

@@ -500,7 +500,7 @@ Public Class DoCompress
             Dim FS As New FileStream(Archive, FileMode.Open)
             Dim nf As Long = FileIndex.Length - 1
             Dim FL(nf) As String
-            Dim SOSHD(nf) As Long
+            Dim EntryPos(nf) As Long
             Dim IHDLenght(nf) As Long
             Dim Findex As Integer
             Dim FSNAME As String
@@ -509,19 +509,19 @@ Public Class DoCompress
             For i = 0 To nf
                 Findex = FileIndex(i)
                 FL(i) = EntryPath(FPath, HdFiles(Findex))
-                SOSHD(i) = HdPos(Findex)
+                EntryPos(i) = HdPos(Findex)
                 IHDLenght(i) = HdLengths(Findex)
                 GetFolderFromString(FL(i), FPath)
             Next i
             ChangePbMax(nf)
             For i = 0 To nf
-                Dim [CByte](IHDLenght(i) - 1) As Byte
-                FS.Position = SOSHD(i)
-                FS.Read([CByte], 0, IHDLenght(i))
+                Dim Blob(IHDLenght(i) - 1) As Byte
+                FS.Position = EntryPos(i)
+                FS.Read(Blob, 0, IHDLenght(i))
                 ' AXZ works from file to file, so each blob goes through a temp file.
                 FSNAME = TempFolder & "TmpXD" & CStr(i) & ".ZL"
                 Dim FDec As New FileStream(FSNAME, FileMode.OpenOrCreate)
-                FDec.Write([CByte], 0, IHDLenght(i))
+                FDec.Write(Blob, 0, IHDLenght(i))
                 FDec.Flush()
                 FDec.Close()
                 AXZ.InputFile = FSNAME
@@ -561,7 +561,7 @@ Public Class DoCompress
             FsH.Flush()
             FsH.Close()
             Dim bByte As Byte
-            Dim bl1 As Boolean = False
+            Dim ExpectLength As Boolean = False
             Dim FCtr As Integer = 0
             Dim String1 As String = ""
             Dim FileListH(0) As String
@@ -569,13 +569,13 @@ Public Class DoCompress
                 bByte = byHeader(i)
                 String1 = String1 & Chr(bByte)
                 If bByte = 255 Then
-                    If bl1 = False Then
-                        bl1 = True
+                    If ExpectLength = False Then
+                        ExpectLength = True
                     Else
                         ReDim Preserve FileListH(FCtr)
                         FileListH(FCtr) = String1
                         String1 = ""
-                        bl1 = False
+                        ExpectLength = False
                         FCtr = FCtr + 1
                     End If
                 End If
@@ -634,7 +634,7 @@ Public Class DoCompress
             FsH.Flush()
             FsH.Close()
             Dim bByte As Byte
-            Dim bl1 As Boolean = False
+            Dim ExpectLength As Boolean = False
             Dim FCtr As Integer = 0
             Dim String1 As String = ""
             Dim FileListH(0) As String
@@ -642,13 +642,13 @@ Public Class DoCompress
                 bByte = byHeader(i)
                 String1 = String1 & Chr(bByte)
                 If bByte = 255 Then
-                    If bl1 = False Then
-                        bl1 = True
+                    If ExpectLength = False Then
+                        ExpectLength = True
                     Else
                         ReDim Preserve FileListH(FCtr)
                         FileListH(FCtr) = String1
                         String1 = ""
-                        bl1 = False
+                        ExpectLength = False
                         FCtr = FCtr + 1
                     End If
                 End If
@@ -762,7 +762,7 @@ Public Class DoCompress
             FS.Flush()
             FS.Close()
             Dim bByte As Byte
-            Dim bl1 As Boolean = False
+            Dim ExpectLength As Boolean = False
             Dim FCtr As Integer = 0
             Dim String1 As String = ""
             ReDim Preserve HdPos(0)
@@ -772,17 +772,17 @@ Public Class DoCompress
                 If bByte <> 255 Then
                     String1 = String1 & Chr(bByte)
                 Else
-                    If bl1 = False Then
+                    If ExpectLength = False Then
 
                         ReDim Preserve HdFiles(FCtr)
                         HdFiles(FCtr) = String1
                         String1 = ""
-                        bl1 = True
+                        ExpectLength = True
                     Else
                         ReDim Preserve HdLengths(FCtr)
                         HdLengths(FCtr) = CLng(String1)
                         String1 = ""
-                        bl1 = False
+                        ExpectLength = False
                         FCtr = FCtr + 1
                     End If
                 End If
@@ -833,27 +833,27 @@ Public Class DoCompress
             Dim byHeader(HeaderL - 1) As Byte
             FS.Read(byHeader, 0, HeaderL)
             Dim bByte As Byte
-            Dim bl1 As Boolean = False
+            Dim ExpectLength As Boolean = False
             Dim FCtr As Integer = 0
             Dim String1 As String = ""
             Dim FileList() As String
-            Dim FileINF() As Long
+            Dim FileLengths() As Long
             For i = 0 To HeaderL - 1
                 bByte = byHeader(i)
                 If bByte <> 255 Then
                     String1 = String1 & Chr(bByte)
                 Else
-                    If bl1 = False Then
+                    If ExpectLength = False Then
                         ReDim Preserve FileList(FCtr)
                         FileList(FCtr) = EntryPath(FPath, String1)
                         GetFolderFromString(FileList(FCtr), FPath)
                         String1 = ""
-                        bl1 = True
+                        ExpectLength = True
                     Else
-                        ReDim Preserve FileINF(FCtr)
-                        FileINF(FCtr) = CLng(String1)
+                        ReDim Preserve FileLengths(FCtr)
+                        FileLengths(FCtr) = CLng(String1)
                         String1 = ""
-                        bl1 = False
+                        ExpectLength = False
                         FCtr = FCtr + 1
                     End If
                 End If
@@ -864,13 +864,13 @@ Public Class DoCompress
             Dim FSNAME As String
 
             For i = 0 To FCtr
-                Dim [CByte]((FileINF(i) - 1)) As Byte
-                FS.Read([CByte], 0, FileINF(i))
+                Dim Blob((FileLengths(i) - 1)) As Byte
+                FS.Read(Blob, 0, FileLengths(i))
                 ' AXZ works from file to file through InputFile and OutputFile, so each blob is
                 ' written to a temp file first.
                 FSNAME = TempFolder & "TmpXD" & CStr(i) & ".ZL"
                 Dim FDec As New FileStream(FSNAME, FileMode.OpenOrCreate)
-                FDec.Write([CByte], 0, (FileINF(i)))
+                FDec.Write(Blob, 0, (FileLengths(i)))
                 FDec.Flush()
                 FDec.Close()
                 AXZ.InputFile = FSNAME
@@ -913,15 +913,15 @@ Public Class DoCompress
     Private Sub GetFolderFromString(ByVal FileString As String, ByVal FilePath As String)
         Try
             Dim i As Integer = FileString.Length - 1
-            Dim Lin As Boolean = False
+            Dim FoundSeparator As Boolean = False
             Dim FilPath As String
             Do
                 If FileString.Chars(i) = "\" Then
-                    Lin = True
+                    FoundSeparator = True
                 End If
                 i = i - 1
-            Loop Until Lin Or i = 0
-            If i > 0 And Lin = True Then
+            Loop Until FoundSeparator Or i = 0
+            If i > 0 And FoundSeparator = True Then
                 FilPath = FileString.Substring(0, i + 1)
             End If
             CreateFolderFromString(FilPath)
@@ -1026,18 +1026,18 @@ Public Class DoCompress
     End Function
     Private Sub AddFiles(ByVal LV As ListView)
         Try
-            Dim abc As New OpenFileDialog
+            Dim ofd As New OpenFileDialog
             Dim Fcount, i As Integer
-            With abc
+            With ofd
                 .Multiselect = True
                 .CheckFileExists = True
                 .CheckPathExists = True
                 .InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
                 .Title = "Select files to add"
             End With
-            abc.ShowDialog()
+            ofd.ShowDialog()
 
-            Fcount = abc.FileNames.Length
+            Fcount = ofd.FileNames.Length
             ' A cancelled dialog returns no names.
             If Fcount = 0 Then
                 Exit Sub
@@ -1050,10 +1050,10 @@ Public Class DoCompress
             NFiles = NFiles + Fcount
             ReDim Preserve FileNames(NFiles)
             ReDim Preserve FilePaths(NFiles)
-            abc.FileNames.CopyTo(FilePaths, NFiles - Fcount + 1)
+            ofd.FileNames.CopyTo(FilePaths, NFiles - Fcount + 1)
 
             For i = 0 To Fcount - 1
-                FileNames(i + NFiles - Fcount + 1) = GetFileName(abc.FileNames(i))
+                FileNames(i + NFiles - Fcount + 1) = GetFileName(ofd.FileNames(i))
             Next i
 
             PopulateFilesList(LV, NFiles - Fcount + 1, NFiles)
@@ -1079,19 +1079,19 @@ Public Class DoCompress
                 Exit Sub
             End If
             Dim objaddfolder As New AddFolders(FolderBrowser.SelectedPath, KeepSt)
-            Dim FolderNo As Integer = objaddfolder.FileNos
+            Dim AddedCount As Integer = objaddfolder.FileNos
 
-            If FolderNo = 0 Then
+            If AddedCount = 0 Then
                 Exit Sub
             End If
 
             ' Same indexing as in AddFiles.
-            NFiles = NFiles + FolderNo
+            NFiles = NFiles + AddedCount
             ReDim Preserve FileNames(NFiles)
             ReDim Preserve FilePaths(NFiles)
-            objaddfolder.FileNamess.CopyTo(FileNames, NFiles - FolderNo + 1)
-            objaddfolder.FileReturns.CopyTo(FilePaths, NFiles - FolderNo + 1)
-            PopulateFilesList(LV, NFiles - FolderNo + 1, NFiles)
+            objaddfolder.FileNamess.CopyTo(FileNames, NFiles - AddedCount + 1)
+            objaddfolder.FileReturns.CopyTo(FilePaths, NFiles - AddedCount + 1)
+            PopulateFilesList(LV, NFiles - AddedCount + 1, NFiles)
             ' Remembered for folder scripts of type F.
             FN = FolderBrowser.SelectedPath
             UpdateSBX()

@@ -1150,36 +1150,36 @@ Public Class EncryptCompress
 
     Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown1.ValueChanged
         Try
-            Dim sXC As Integer
+            Dim Level As Integer
             ' NumericUpDown1 runs from 0 to 9, and only 0, 1, 3, 6 and 9 get a label suffix.
             ' Example: 6 gives "Compression Level: 6 (standard)".
-            sXC = Convert.ToInt32(NumericUpDown1.Value)
+            Level = Convert.ToInt32(NumericUpDown1.Value)
             Dim sx As String
-            sx = "Compression Level: " & sXC
+            sx = "Compression Level: " & Level
 
-            If sXC = 0 Then
+            If Level = 0 Then
                 sx = sx & " (none)"
             End If
-            If sXC = 1 Then
+            If Level = 1 Then
                 sx = sx & " (fastest)"
             End If
-            If sXC = 3 Then
+            If Level = 3 Then
 
                 sx = sx & " (fast)"
             End If
-            If sXC = 6 Then
+            If Level = 6 Then
                 sx = sx & " (standard)"
 
             End If
-            If sXC = 9 Then
+            If Level = 9 Then
                 sx = sx & " (maximum)"
 
             End If
 
             Label4.Text = sx
-            Axlc.Value = sXC
+            Axlc.Value = Level
 
-            AxZlib.Level = sXC
+            AxZlib.Level = Level
 
             ' Reads Level back from AxZlib, so Label3 shows the value the control holds after the
             ' assignment.
@@ -1508,15 +1508,15 @@ Public Class EncryptCompress
             s.Filter = "Batch files|*.bat"
             s.CheckFileExists = False
             s.ShowDialog()
-            Dim folder As String
-            folder = s.FileName
+            Dim ScriptPath As String
+            ScriptPath = s.FileName
             ' The dialog is new, so a cancelled dialog leaves FileName empty and nothing is
             ' written.
-            If folder = String.Empty Then
+            If ScriptPath = String.Empty Then
                 Exit Sub
             End If
             'dacăfişierul există
-            If System.IO.File.Exists(folder) Then
+            If System.IO.File.Exists(ScriptPath) Then
 
                 Dim v As MsgBoxResult
                 v = MsgBox("The file already exist. If you to add current script to selected script (combine them) then press YES, if you want to replace selected script with current script press NO, if you want to change script name press CANCEl button!", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Information, Nothing)
@@ -1530,22 +1530,22 @@ Public Class EncryptCompress
 
                 ElseIf v = MsgBoxResult.No Then
                     'If user want to replace then delete file and create new one
-                    System.IO.File.Delete(folder)
+                    System.IO.File.Delete(ScriptPath)
                     Dim intFree As Integer
                     intFree = FreeFile()
                     ' The old file was deleted just above because Binary mode opens an existing
                     ' file without truncating it. A shorter script written over a longer one would
                     ' otherwise keep the old tail.
-                    FileOpen(intFree, folder, OpenMode.Binary, OpenAccess.ReadWrite)
+                    FileOpen(intFree, ScriptPath, OpenMode.Binary, OpenAccess.ReadWrite)
                     FilePut(intFree, str)
                     FileClose(intFree)
-                    RaiseEvent ErrorMesaj("Sucssesfully created " & folder)
+                    RaiseEvent ErrorMesaj("Sucssesfully created " & ScriptPath)
 
                 ElseIf v = MsgBoxResult.Yes Then
 
                     Dim intFree As Integer
                     intFree = FreeFile()
-                    FileOpen(intFree, folder, OpenMode.Binary, OpenAccess.ReadWrite)
+                    FileOpen(intFree, ScriptPath, OpenMode.Binary, OpenAccess.ReadWrite)
 
                     str = Chr(13) & Chr(10) & str
                     ' In Binary mode the third argument is a 1-based byte position, so LOF + 1 is
@@ -1555,18 +1555,18 @@ Public Class EncryptCompress
                     ' line break.
                     FilePut(intFree, str, LOF(intFree) + 1)
                     FileClose(intFree)
-                    RaiseEvent ErrorMesaj("Sucssesfully add to: " & folder)
+                    RaiseEvent ErrorMesaj("Sucssesfully add to: " & ScriptPath)
                 End If
             Else
                 'if file does not exist create new script
                 Dim intFree As Integer
                 intFree = FreeFile()
 
-                FileOpen(intFree, folder, OpenMode.Binary, OpenAccess.ReadWrite)
+                FileOpen(intFree, ScriptPath, OpenMode.Binary, OpenAccess.ReadWrite)
                 FilePut(intFree, str)
 
                 FileClose(intFree)
-                RaiseEvent ErrorMesaj("Sucssesfully created " & folder)
+                RaiseEvent ErrorMesaj("Sucssesfully created " & ScriptPath)
             End If
 
         Catch ex As Exception
