@@ -645,7 +645,7 @@ Partial Public Class CDBurnerNew
                 lblMediaIsRW.Text = "Media Is ReadWrite: " & cd.MediaInfo.isReadWrite
                 lblMediaIsWritable.Text = "Media Is Writable: " & cd.MediaInfo.isWritable
             End If
-            lblMaxWriteSpeed.Text = "Max Write Speed: " + CType(cd.MaxWriteSpeed, UInt32).ToString
+            lblMaxWriteSpeed.Text = "Max Write Speed: " + cd.MaxWriteSpeed.ToString
 
             lblProductID.Text = "Product ID: " + cd.ProductID
 
@@ -666,7 +666,7 @@ Partial Public Class CDBurnerNew
 
             lblVolumeName.Text = "Volume Name: " + cd.VolumeName
 
-            lblWriteSpeed.Text = "Write Speed: " + CType(cd.WriteSpeed, UInt32).ToString
+            lblWriteSpeed.Text = "Write Speed: " + cd.WriteSpeed.ToString
 
         Catch exp As Exception
             Module1.DisplayMesaj(exp.Message)

@@ -70,7 +70,7 @@ Public Class CompressFiles
             For Blx = 0 To FileNo
 
                 fsc = New FileStream(Files(Blx), FileMode.Open)
-                tempLen = CType(fsc.Length, Long)
+                tempLen = fsc.Length
 
                 ReDim bytes(tempLen - 1)
                 fsc.Read(bytes, 0, tempLen)
@@ -152,7 +152,7 @@ Public Class CompressFiles
             Arc = Nothing
 
             Dim fs As New FileStream(CompFileName, FileMode.OpenOrCreate)
-            Dim tmpl As Long = CType(fs.Length, Long)
+            Dim tmpl As Long = fs.Length
 
             Dim Buff(tmpl - ln - 7) As Byte
             fs.Position = ln + 6
@@ -168,7 +168,7 @@ Public Class CompressFiles
             For Blx = 0 To FileNo
 
                 fsc = New FileStream(Files(Blx), FileMode.Open)
-                tempLen = CType(fsc.Length, Long)
+                tempLen = fsc.Length
                 ReDim Bytes(tempLen - 1)
                 fsc.Read(Bytes, 0, tempLen)
                 FileStr.Write(Bytes, 0, tempLen)
@@ -222,8 +222,8 @@ Public Class CompressFiles
                 Try
                     If CancelD = False Then
                         Dim Bytes(arcH.FileSizes(blx) - 1) As Byte
-                        fst.Position = CType(arcH.FilePos(blx), Long)
-                        fst.Read(Bytes, 0, CType(arcH.FileSizes(blx), Long))
+                        fst.Position = arcH.FilePos(blx)
+                        fst.Read(Bytes, 0, arcH.FileSizes(blx))
 
                         spath(blx) = inipath & "\" & arcH.FileNames(blx)
 
@@ -233,7 +233,7 @@ Public Class CompressFiles
                             Dim TmpFile As String = TempFolder & "TmpXD" & blx & ".ZL"
 
                             Dim fst2 As New FileStream(TmpFile, FileMode.OpenOrCreate)
-                            fst2.Write(Bytes, 0, CType(arcH.FileSizes(blx), Long))
+                            fst2.Write(Bytes, 0, arcH.FileSizes(blx))
                             fst2.Flush()
                             fst2.Close()
 
@@ -304,12 +304,12 @@ Public Class CompressFiles
 
                             Dim Bytes(arcH.FileSizes(blx) - 1) As Byte
 
-                            fst.Position = CType(arcH.FilePos(blx), Long)
-                            fst.Read(Bytes, 0, CType(arcH.FileSizes(blx), Long))
+                            fst.Position = arcH.FilePos(blx)
+                            fst.Read(Bytes, 0, arcH.FileSizes(blx))
 
                             Dim TmpFile As String = TempFolder & "TmpXD" & blx & ".ZL"
                             Dim fst2 As New FileStream(TmpFile, FileMode.OpenOrCreate)
-                            fst2.Write(Bytes, 0, CType(arcH.FileSizes(blx), Long))
+                            fst2.Write(Bytes, 0, arcH.FileSizes(blx))
                             fst2.Flush()
                             fst2.Close()
 
@@ -579,7 +579,7 @@ Public Class CompressFiles
 
             Dim fst As New FileStream(ScriptPath, FileMode.Open)
 
-            Dim Buffer(CType(fst.Length - 1, Long)) As Byte
+            Dim Buffer(fst.Length - 1) As Byte
 
             fst.Read(Buffer, 0, fst.Length)
             fst.Flush()
@@ -620,8 +620,8 @@ Public Class CompressFiles
                 FolderReader.AddFolder(FolderPath, True)
                 Dim FilePaths() As String
                 Dim FileNames() As String
-                FilePaths = CType(FolderReader.FileReturns, String())
-                FileNames = CType(FolderReader.FileNamess, String())
+                FilePaths = FolderReader.FileReturns
+                FileNames = FolderReader.FileNamess
 
                 compress(FilePaths, FileNames, ArchivePath, CompOCX)
                 DisplayMesaj(ArchivePath & vbCrLf & " Successfully  created!")
@@ -740,7 +740,7 @@ Public Class CompressFiles
 
             Dim fst As New FileStream(ScriptPath, FileMode.Open)
 
-            Dim Buffer(CType(fst.Length - 1, Long)) As Byte
+            Dim Buffer(fst.Length - 1) As Byte
 
             fst.Read(Buffer, 0, fst.Length)
             fst.Flush()
@@ -778,8 +778,8 @@ Public Class CompressFiles
                 FolderReader.AddFolder(FolderPath, True)
                 Dim FilePaths() As String
                 Dim FileNames() As String
-                FilePaths = CType(FolderReader.FileReturns, String())
-                FileNames = CType(FolderReader.FileNamess, String())
+                FilePaths = FolderReader.FileReturns
+                FileNames = FolderReader.FileNamess
 
                 compress(FilePaths, FileNames, TmpName, CompOCX)
 
@@ -823,7 +823,7 @@ Public Class CompressFiles
 
             Dim fst As New FileStream(ScriptPath, FileMode.Open)
             Dim ArchivePath As String
-            Dim Buffer(CType(fst.Length - 1, Long)) As Byte
+            Dim Buffer(fst.Length - 1) As Byte
 
             fst.Read(Buffer, 0, fst.Length)
             fst.Flush()
@@ -897,7 +897,7 @@ Public Class CompressFiles
             NoFiles = 0
             s = ""
             ReDim Preserve FilePos(0)
-            FilePos(0) = CType(6 + headerSize, Long)
+            FilePos(0) = 6 + headerSize
 
             For blx = 0 To headerSize - 1
                 bbx = Header2(blx)

@@ -102,7 +102,7 @@ Public Class CryptHeader
             BytesRand = CType(Matrix.RandomArrayDX(Key, 200), Byte())
             j = 0
             Do
-                Decrypting = CByte(BytesRand(j))
+                Decrypting = BytesRand(j)
                 h(j) = Header(VectorKey(j))
                 h(j) = h(j) Xor Decrypting
                 j = j + 1
@@ -126,8 +126,8 @@ Public Class CryptHeader
 
             j = 0
             Do
-                Encrypting = CByte(BytesRand(j))
-                Encrypting = CByte(BytesRand(j))
+                Encrypting = BytesRand(j)
+                Encrypting = BytesRand(j)
                 g(VectorKey(j)) = Header(j) Xor Encrypting
                 j = j + 1
             Loop Until j > 199
