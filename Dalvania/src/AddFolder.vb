@@ -324,9 +324,8 @@ Public Class AddFolder
             fbd.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
             fbd.Title = "Select files to add"
             fbd.ShowDialog()
-            Dim cnt As Integer = fbd.FileNames.Length
             ' FileNames is empty when the dialog is cancelled.
-            If cnt = 0 Then Exit Sub
+            If fbd.FileNames.Length = 0 Then Exit Sub
 
             AddFiles(fbd.FileNames)
             PopulateListView(LV)
@@ -353,9 +352,8 @@ Public Class AddFolder
             fbd.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
             fbd.Title = "Select files to add"
             fbd.ShowDialog()
-            Dim cnt As Integer = fbd.FileNames.Length
 
-            If cnt = 0 Then Exit Sub
+            If fbd.FileNames.Length = 0 Then Exit Sub
 
 
             AddFiles(fbd.FileNames)
@@ -376,9 +374,8 @@ Public Class AddFolder
             fbd.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
             fbd.Title = "Select files to add"
             fbd.ShowDialog()
-            Dim cnt As Integer = fbd.FileNames.Length
 
-            If cnt = 0 Then Exit Sub
+            If fbd.FileNames.Length = 0 Then Exit Sub
 
 
             AddFiles(fbd.FileNames)

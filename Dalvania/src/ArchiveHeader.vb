@@ -92,7 +92,6 @@ Public Class ArchiveHeader
 
     Public Sub RemoveFilesFromArchive(ByVal FileIndex() As Long)
         Try
-            Dim s As String = ArchiveName
             ReadArchive()
             Dim k As Integer
             Dim TempIndex As Integer = 0

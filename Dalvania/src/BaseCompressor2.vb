@@ -34,13 +34,11 @@ Public Class BaseCompressor2
 
     Private Sub TB1_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles TB1.ButtonClick
         Try
-            Dim st As Object
-            st = e.Button.Tag
 
             ' The tags are the strings "0", "1" and "2" set in the designer. Case compares them to
             ' numbers by late-bound conversion, so a non-numeric tag would throw and be caught
             ' below.
-            Select Case st
+            Select Case e.Button.Tag
                 Case 0
                     If e.Button.Pushed = True Then
                         Keepf = True

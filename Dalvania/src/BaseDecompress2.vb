@@ -20,7 +20,6 @@ Partial Public Class BaseDecompress2
     Private Sub initall()
         addfold = New AddFolder
         addfold = New AddFolder
-        Dim ua As Integer
     End Sub
 
     Private Sub ToolBar1_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar1.ButtonClick

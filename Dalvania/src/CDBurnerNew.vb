@@ -474,7 +474,6 @@ Partial Public Class CDBurnerNew
     Private Sub FillDirTree(ByVal DirNo As Integer)
         Dim DirName As String
         'Lets Get all drives
-        Dim DrNo As Integer
         Try
             DirTree.Nodes.Clear()
             ' The burner's recorders are the CD drives (GetDriveType is Windows only).
@@ -615,9 +614,7 @@ Partial Public Class CDBurnerNew
     Private Function GetFilenameOnly(ByVal FullPathFilename As String) As String
 
         Try
-            Dim S As String = IO.Path.GetFileName(FullPathFilename)
-
-            Return S
+            Return IO.Path.GetFileName(FullPathFilename)
 
         Catch exp As Exception
             Module1.DisplayMesaj(exp.Message)

@@ -626,7 +626,6 @@ Public Class CompressFiles
                 compress(FilePaths, FileNames, ArchivePath, CompOCX)
                 DisplayMesaj(ArchivePath & vbCrLf & " Successfully  created!")
             ElseIf CType(ScriptType, String) = "C" Then
-                Dim j As Integer = 0
                 If IO.File.Exists(ArchivePath) Then IO.File.Delete(ArchivePath)
                 Dim StrArr() As String = Scriptp.Split(Chr(255))
 
@@ -784,7 +783,6 @@ Public Class CompressFiles
                 compress(FilePaths, FileNames, TmpName, CompOCX)
 
             ElseIf CType(ScriptType, String) = "A" Then
-                Dim j As Integer = 0
 
                 If IO.File.Exists(ArchivePath) Then IO.File.Delete(ArchivePath)
                 Dim StrArr() As String = Scriptp.Split(Chr(255))

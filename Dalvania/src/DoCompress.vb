@@ -241,7 +241,6 @@ Public Class DoCompress
             Dim i As Integer
             Dim ScriptType As Char = Script.Substring(0, 1)
             Dim PScript As String = Application.StartupPath & "\Scripts\" & Script
-            PScript = PScript
 
             Dim fs As New FileStream(PScript, FileMode.Open)
             Dim Strbyte(fs.Length - 1) As Byte

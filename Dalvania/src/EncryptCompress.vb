@@ -991,8 +991,7 @@ Public Class EncryptCompress
 
             addfold.ArchiveName = filename
             ' The archive is unpacked next to itself: C:\x\a.exc goes to C:\x.
-            Dim folderPath As String = Path.GetDirectoryName(addfold.ArchiveName)
-            addfold.FolderName = folderPath
+            addfold.FolderName = Path.GetDirectoryName(addfold.ArchiveName)
 
             '/////////////////////////////////////////////////////////////////////////
             '   Check if ArchiveName and ChoosenFolder variable are equal with an 
