@@ -13,7 +13,7 @@ Public Class BaseDecompress
 		FC.KeepSt = True
 		' Only the parameterless constructor sets Level; the constructor taking paths leaves the
 		' control's own setting.
-		AxZlib.Level = 9
+		AxZlib.Level = ZLIBTOOLLib.enumCompressionLevel.Maximum
 	End Sub
 #End Region
 

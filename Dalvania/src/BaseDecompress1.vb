@@ -60,7 +60,7 @@ Public Class BaseDecompress1
 
                     ' And evaluates both lengths even when the first is zero.
                     If addfold.FolderName.Length > 0 And addfold.ArchiveName.Length > 0 Then
-                        CgAnimation1.AVIFileType = 165
+                        CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource165
 
                         rx = New CancelFrm
                         rx.Show()

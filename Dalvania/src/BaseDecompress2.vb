@@ -52,7 +52,7 @@ Partial Public Class BaseDecompress2
                 Case 3
                 Case 4
                     If addfold.FolderName.Length > 0 And addfold.ArchiveName.Length > 0 Then
-                        CgAnimation1.AVIFileType = 165
+                        CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource165
                         rx = New CancelFrm
                         rx.Show()
                         cx = New CompressFiles

@@ -692,7 +692,7 @@ Partial Public Class CDBurnerNew
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
-            Me.CgAnimation1.AVIFileType = 150
+            Me.CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource150
 
             Me.CgAnimation1.Play()
             Dim fbd As New FolderBrowserDialog

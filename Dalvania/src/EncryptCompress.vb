@@ -34,7 +34,7 @@ Public Class EncryptCompress
         initbar()
         'Add any initialization after the InitializeComponent() call
 
-        AxZlib.Level = 9
+        AxZlib.Level = ZLIBTOOLLib.enumCompressionLevel.Maximum
 
     End Sub
 
@@ -209,12 +209,12 @@ Public Class EncryptCompress
                     Select Case e.Item.Index
                         Case 0
                             'select Archive
-                            CgAnimation1.AVIFileType = CType(151, CGAVIFileType)
+                            CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource151
                             CgAnimation1.Play()
                             addfold.SelectArchiveE()
                         Case 1
                             'select destination folder
-                            CgAnimation1.AVIFileType = CType(150, CGAVIFileType)
+                            CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource150
                             CgAnimation1.Play()
                             addfold.SelectFolder()
                         Case 2
@@ -225,7 +225,7 @@ Public Class EncryptCompress
                             Fopt.ShowDialog()
                         Case 3
                             ' Unpack to 
-                            CgAnimation1.AVIFileType = CType(0, CGAVIFileType)
+                            CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource0
                             CgAnimation1.Play()
 
                             ' In VB, comparing a String with = Nothing is also true for an empty
@@ -252,7 +252,7 @@ Public Class EncryptCompress
                                 LVFOP.Columns.Add("Extension", 50, HorizontalAlignment.Right)
                                 LVFOP.Columns.Add("Attribute", 90, HorizontalAlignment.Left)
 
-                                CgAnimation1.AVIFileType = CType(165, CGAVIFileType)
+                                CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource165
                                 CgAnimation1.Play()
                                 ' rx is shown modeless while DeCompress runs on this thread.
                                 ' Cancelling from rx reaches the job only through rx_CancelUser
@@ -272,7 +272,7 @@ Public Class EncryptCompress
                         Case 4
                             ' Save  as script
                             If Not addfold.FolderName = Nothing And Not addfold.ArchiveName = Nothing Then
-                                CgAnimation1.AVIFileType = CType(165, CGAVIFileType)
+                                CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource165
                                 cx = New CompressFiles
                                 cx.WriteScriptB(addfold.ArchiveName, addfold.FolderName)
                                 cx = Nothing
@@ -303,24 +303,24 @@ Public Class EncryptCompress
                     Select Case e.Item.Index
                         Case 0
                             'add folder
-                            CgAnimation1.AVIFileType = CType(150, CGAVIFileType)
+                            CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource150
                             LVFS.BeginUpdate()
                             addfold.BrowseFolder(LVFS, CheckBox1.Checked)
                             LVFS.EndUpdate()
                         Case 1
                             'add files
-                            CgAnimation1.AVIFileType = CType(151, CGAVIFileType)
+                            CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource151
                             addfold.BrowseFiles(LVFS)
                         Case 2
                             'reset
                             addfold.ResetAll(LVFS)
                         Case 3
                             ' archive name 
-                            CgAnimation1.AVIFileType = CType(151, CGAVIFileType)
+                            CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource151
                             addfold.SaveArchiveE()
                         Case 4
                             'set pasword 
-                            CgAnimation1.AVIFileType = CType(165, CGAVIFileType)
+                            CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource165
                             CgAnimation1.Play()
                             Fopt = New FrmOptions()
                             Fopt.ShowDialog()
@@ -330,7 +330,7 @@ Public Class EncryptCompress
                             If addfold.FileNos > 0 And Not addfold.ArchiveName = Nothing Then
 
                                 If Not Password = String.Empty Then
-                                    CgAnimation1.AVIFileType = CType(165, CGAVIFileType)
+                                    CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource165
                                     cx = New CompressFiles
                                     ' Compression goes to a temp file first, and Encrypt then
                                     ' writes the archive from it. The temp file is deleted once
@@ -381,7 +381,7 @@ Public Class EncryptCompress
                             ' burn encrypted archive
                             If addfold.FileNos > 0 And Not addfold.ArchiveName = Nothing Then
                                 If Not Password = String.Empty Then
-                                    CgAnimation1.AVIFileType = CType(165, CGAVIFileType)
+                                    CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource165
                                     cx = New CompressFiles
                                     Dim fm As String = Path.GetTempFileName
                                     rx = New CancelFrm
@@ -423,7 +423,7 @@ Public Class EncryptCompress
                             ' send encrypted archive
                             If addfold.FileNos > 0 And Not addfold.ArchiveName = Nothing Then
                                 If Not Password = String.Empty Then
-                                    CgAnimation1.AVIFileType = CType(165, CGAVIFileType)
+                                    CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource165
                                     cx = New CompressFiles
                                     Dim fm As String = Path.GetTempFileName
                                     rx = New CancelFrm
@@ -458,7 +458,7 @@ Public Class EncryptCompress
                             ' upload encrypted archive
                             If addfold.FileNos > 0 And Not addfold.ArchiveName = Nothing Then
                                 If Not Password = String.Empty Then
-                                    CgAnimation1.AVIFileType = CType(165, CGAVIFileType)
+                                    CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource165
                                     cx = New CompressFiles
                                     Dim fm As String = Path.GetTempFileName
                                     rx = New CancelFrm
@@ -492,7 +492,7 @@ Public Class EncryptCompress
                         Case 10
                             If addfold.FileNos > 0 And Not addfold.ArchiveName = Nothing Then
                                 If Not Password = String.Empty Then
-                                    CgAnimation1.AVIFileType = CType(165, CGAVIFileType)
+                                    CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource165
                                     cx = New CompressFiles
                                     Dim fm As String = Path.GetTempFileName
                                     rx = New CancelFrm
@@ -546,18 +546,18 @@ Public Class EncryptCompress
                         Case 0
                             'add folder
                             addfold.ResetAll(LVFS)
-                            CgAnimation1.AVIFileType = CType(150, CGAVIFileType)
+                            CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource150
                             CgAnimation1.Play()
                             LVFS.BeginUpdate()
                             addfold.BrowseFolder(LVFS, CheckBox1.Checked)
                             LVFS.EndUpdate()
                         Case 1
                             ' archive name 
-                            CgAnimation1.AVIFileType = CType(151, CGAVIFileType)
+                            CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource151
                             addfold.SaveArchiveE()
                         Case 2
                             'set pasword 
-                            CgAnimation1.AVIFileType = CType(165, CGAVIFileType)
+                            CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource165
                             CgAnimation1.Play()
                             Fopt = New FrmOptions()
                             Fopt.ShowDialog()
@@ -565,7 +565,7 @@ Public Class EncryptCompress
                             'encript files
                             If addfold.FileNos > 0 And Not addfold.ArchiveName = Nothing Then
                                 If Not Password = String.Empty Then
-                                    CgAnimation1.AVIFileType = CType(165, CGAVIFileType)
+                                    CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource165
                                     cx = New CompressFiles
                                     Dim ft As String = Path.GetTempFileName
                                     rx = New CancelFrm
@@ -606,7 +606,7 @@ Public Class EncryptCompress
                             'encript burn on Cd
                             If addfold.FileNos > 0 And Not addfold.ArchiveName = Nothing Then
                                 If Not Password = String.Empty Then
-                                    CgAnimation1.AVIFileType = CType(165, CGAVIFileType)
+                                    CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource165
                                     cx = New CompressFiles
                                     Dim fm As String = Path.GetTempFileName
                                     rx = New CancelFrm
@@ -642,7 +642,7 @@ Public Class EncryptCompress
                             'encript send mail
                             If addfold.FileNos > 0 And Not addfold.ArchiveName = Nothing Then
                                 If Not Password = String.Empty Then
-                                    CgAnimation1.AVIFileType = CType(165, CGAVIFileType)
+                                    CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource165
                                     cx = New CompressFiles
                                     Dim fm As String = Path.GetTempFileName
                                     rx = New CancelFrm
@@ -679,7 +679,7 @@ Public Class EncryptCompress
                             If addfold.FileNos > 0 And Not addfold.ArchiveName = Nothing Then
                                 If Not Password = String.Empty Then
 
-                                    CgAnimation1.AVIFileType = CType(165, CGAVIFileType)
+                                    CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource165
                                     cx = New CompressFiles
                                     Dim fm As String = Path.GetTempFileName
                                     rx = New CancelFrm
@@ -734,7 +734,7 @@ Public Class EncryptCompress
                         RaiseEvent ErrorMesaj("Please enter or select the encryption key!")
                         Exit Sub
                     End If
-                    CgAnimation1.AVIFileType = CType(165, CGAVIFileType)
+                    CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource165
                     CgAnimation1.Play()
                     Dim ms As String
                     ' Caption is the bare script file name as listed from the Scripts folder, not
@@ -756,7 +756,7 @@ Public Class EncryptCompress
                         RaiseEvent ErrorMesaj("Please enter or select the encryption key!")
                         Exit Sub
                     Else
-                        CgAnimation1.AVIFileType = CType(165, CGAVIFileType)
+                        CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource165
                         CgAnimation1.Play()
                         Dim ms As String
                         ms = e.Item.Caption
@@ -783,7 +783,7 @@ Public Class EncryptCompress
                         Exit Sub
                     Else
 
-                        CgAnimation1.AVIFileType = CType(165, CGAVIFileType)
+                        CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource165
                         CgAnimation1.Play()
 
                         Dim ms As String
@@ -800,7 +800,7 @@ Public Class EncryptCompress
 
             End Select
             ' Restores the animation type the designer sets. Any Exit Sub above skips this.
-            CgAnimation1.AVIFileType = CType(166, CGAVIFileType)
+            CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource166
         Catch ex As Exception
             RaiseEvent ErrorMesaj(ex.Message)
         End Try
@@ -1592,7 +1592,7 @@ Public Class EncryptCompress
                 '               Compression Section
                 '///////////////////////////////////////////////////////////////////
 
-                CgAnimation1.AVIFileType = CType(165, CGAVIFileType)
+                CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource165
 
                 cx = New CompressFiles
                 Dim fm As String = Path.GetTempFileName
@@ -1693,7 +1693,7 @@ Public Class EncryptCompress
                 LVFOP.Columns.Add("Extension", 50, HorizontalAlignment.Right)
                 LVFOP.Columns.Add("Attribute", 90, HorizontalAlignment.Left)
 
-                CgAnimation1.AVIFileType = CType(165, CGAVIFileType)
+                CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource165
                 CgAnimation1.Play()
                 rx = New CancelFrm
                 rx.Show()
