@@ -244,10 +244,10 @@ Public Class Folder
     ''' text. OpenTheFile expects the same order.
     ''' </summary>
     Public Sub Savefile(ByVal FileName)
-        Dim strFileReader As StreamWriter
+        Dim strFileWriter As StreamWriter
         Try
-            strFileReader = File.CreateText(strDocName)
-            With strFileReader
+            strFileWriter = File.CreateText(strDocName)
+            With strFileWriter
                 .WriteLine(txtSource.Text)
                 .WriteLine(txtTarget.Text)
                 ' CShort throws on an options value above 32767. The Catch then reports it, and

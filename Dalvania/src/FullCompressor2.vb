@@ -483,11 +483,11 @@ Public Class FullCompressor2
                     End If
                 End If
 
-                Dim ftor As New FTPandMail.MailFrm(addfold.ArchiveName)
-                ftor.WindowState = FormWindowState.Maximized
-                ftor.FormBorderStyle = FormBorderStyle.Fixed3D
-                ftor.ControlBox = True
-                ftor.Show()
+                Dim mailFrm As New FTPandMail.MailFrm(addfold.ArchiveName)
+                mailFrm.WindowState = FormWindowState.Maximized
+                mailFrm.FormBorderStyle = FormBorderStyle.Fixed3D
+                mailFrm.ControlBox = True
+                mailFrm.Show()
             ElseIf e.Item.Index = 8 Then
                 If addfold.FileNos > 0 And addfold.ArchiveName <> Nothing Then
                     CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.search_folder
@@ -879,14 +879,14 @@ Public Class FullCompressor2
                 If addfold.FileNos > 0 And addfold.ArchiveName <> Nothing Then
                     CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.search_folder
                     CgAnimation1.Play()
-                    Dim ham As New ZipFiles
-                    ham.Show()
-                    ham.CreateArchive(addfold.FileReturns, addfold.FileNamess, addfold.ArchiveName)
+                    Dim zp As New ZipFiles
+                    zp.Show()
+                    zp.CreateArchive(addfold.FileReturns, addfold.FileNamess, addfold.ArchiveName)
                     ' This lets the ZipFiles form process pending messages before showarchive is
                     ' called on it.
                     Application.DoEvents()
 
-                    ham.showarchive(addfold.ArchiveName)
+                    zp.showarchive(addfold.ArchiveName)
                 ElseIf addfold.ArchiveName = Nothing Then
                     MsgBox("Please set the archive name!")
                 ElseIf addfold.FileNos = 0 Then
@@ -909,10 +909,10 @@ Public Class FullCompressor2
                 If addfold.FolderName <> Nothing And addfold.ArchiveName <> Nothing Then
                     CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.search_folder
                     CgAnimation1.Play()
-                    Dim ham As New ZipFiles
-                    ham.Show()
+                    Dim zp As New ZipFiles
+                    zp.Show()
 
-                    ham.ExtractArchive(addfold.ArchiveName, addfold.FolderName)
+                    zp.ExtractArchive(addfold.ArchiveName, addfold.FolderName)
                 ElseIf addfold.ArchiveName = Nothing Then
                     MsgBox("Please select zip archive ")
                 ElseIf addfold.FileNos = 0 Then
@@ -937,8 +937,8 @@ Public Class FullCompressor2
                     ' Extraction goes to a folder named after the archive inside the user temp
                     ' folder. For example, "C:\a\b.zip" extracts to "<temp>\b\".
                     ' FZIP2_FinishExtract continues from there.
-                    Dim fff As String = System.IO.Path.GetTempPath + System.IO.Path.GetFileNameWithoutExtension(addfold.ZArch) + "\"
-                    FZIP2.ExtractArchive(addfold.ZArch, fff)
+                    Dim DestinationTemp As String = System.IO.Path.GetTempPath + System.IO.Path.GetFileNameWithoutExtension(addfold.ZArch) + "\"
+                    FZIP2.ExtractArchive(addfold.ZArch, DestinationTemp)
 
                 ElseIf addfold.ZArch = Nothing Then
                     MsgBox("Please select Zip archive ")
@@ -953,8 +953,8 @@ Public Class FullCompressor2
                     CgAnimation1.Play()
                     FZIP2 = New ZipFiles
                     FZIP2.Show()
-                    Dim ttt As String = System.IO.Path.GetTempPath + System.IO.Path.GetFileNameWithoutExtension(addfold.ZArch) + "\"
-                    FZIP2.ExtractArchive(addfold.ZArch, ttt)
+                    Dim DestinationTemp As String = System.IO.Path.GetTempPath + System.IO.Path.GetFileNameWithoutExtension(addfold.ZArch) + "\"
+                    FZIP2.ExtractArchive(addfold.ZArch, DestinationTemp)
                 ElseIf addfold.ZArch = Nothing Then
                     MsgBox("Please select Zip archive ")
                 ElseIf addfold.XArch = Nothing Then
@@ -1308,8 +1308,8 @@ Public Class FullCompressor2
     Private Sub cx_AddFilesToList(ByVal FilePath As String) Handles cx.AddFilesToList
         Try
             Dim bgcol As Color
-            Dim colo As Integer = LVFOP.Items.Count()
-            If colo Mod 2 = 0 Then
+            Dim index As Integer = LVFOP.Items.Count()
+            If index Mod 2 = 0 Then
                 bgcol = Color.WhiteSmoke
             Else
                 bgcol = Color.Gainsboro

@@ -225,7 +225,7 @@ Partial Class PKI
     End Sub
     Public Sub RemoveSystemKey(ByVal SysKey As String)
         Dim path As String
-        Dim fn As String
+        Dim msg As String
         Dim dir As DirectoryInfo
         Dim res As Short
 
@@ -234,14 +234,14 @@ Partial Class PKI
             path = CStr(GetSysKeyPath(SysKey))
             dir = New DirectoryInfo(path)
             If dir.Exists Then
-                fn = "Are you sure you want to delete: " + SysKey + " and all of subkeys?" + Chr(&HD) + Chr(&HA)
-                fn = fn + path + " Will be deleted!"
-                res = MsgBox(fn, MsgBoxStyle.YesNo Or MsgBoxStyle.Information)
+                msg = "Are you sure you want to delete: " + SysKey + " and all of subkeys?" + Chr(&HD) + Chr(&HA)
+                msg = msg + path + " Will be deleted!"
+                res = MsgBox(msg, MsgBoxStyle.YesNo Or MsgBoxStyle.Information)
                 If res = MsgBoxResult.Yes Then
                     dir.Delete(True)
                 End If
             Else
-                fn = "An error occurs! Couldn't delete: " + SysKey
+                msg = "An error occurs! Couldn't delete: " + SysKey
             End If
 
 
@@ -257,11 +257,11 @@ Partial Class PKI
         Dim openfile As New OpenFileDialog
         Dim fn As String
         Dim buf As FileStream
-        Dim test, i As Long
+        Dim lastIndex, i As Long
         Dim bytes() As Byte
         Dim bit As Byte
         Dim SeparatorNo As Integer
-        Dim SeparatorNoo As Integer
+        Dim pos As Integer
         Dim fn1 As String
         Dim PK As PublicKeys
 
@@ -281,18 +281,18 @@ Partial Class PKI
             buf = New FileStream(fn, FileMode.OpenOrCreate)
 
             ReDim bytes(buf.Length - 1)
-            test = buf.Length - 1
+            lastIndex = buf.Length - 1
             buf.Read(bytes, 0, buf.Length)
 
             buf.Flush()
             buf.Close()
             SeparatorNo = 0
-            SeparatorNoo = 0
+            pos = 0
             PK = New PublicKeys
 
 
             Do While SeparatorNo < 7
-                bit = bytes(SeparatorNoo)
+                bit = bytes(pos)
 
                 If bit <> &HFF Then
                     fn1 = fn1 + Chr(bit)
@@ -316,10 +316,10 @@ Partial Class PKI
                     End Select
                     fn1 = ""
                 End If
-                SeparatorNoo = SeparatorNoo + 1
+                pos = pos + 1
             Loop
             SeparatorNo = 0
-            For i = SeparatorNoo To test
+            For i = pos To lastIndex
                 PK.PublicKey = PK.PublicKey + Chr(bytes(i))
             Next i
             SavePublicKey(PK.SystemCertificateName, PK)
@@ -334,7 +334,7 @@ Partial Class PKI
         Dim fn As String
         Dim buf As FileStream
         Dim i, x1 As Long
-        Dim Seperatorno, seperatorno1 As Integer
+        Dim Seperatorno, pos As Integer
 
         Dim bytes() As Byte
         Dim bit As Byte
@@ -360,9 +360,9 @@ Partial Class PKI
             buf.Close()
             SysKey = New SystemKeys
             Seperatorno = 0
-            seperatorno1 = 0
+            pos = 0
             Do While Seperatorno < 2
-                bit = bytes(seperatorno1)
+                bit = bytes(pos)
 
                 If bit <> &HFF Then
                     fn1 = fn1 + Chr(bit)
@@ -375,13 +375,13 @@ Partial Class PKI
                     End If
                     fn1 = ""
                 End If
-                seperatorno1 = seperatorno1 + 1
+                pos = pos + 1
             Loop
             Seperatorno = 0
             SysKey.MdxA = ""
             SysKey.MdxB = ""
 
-            For i = seperatorno1 To x1 - 1
+            For i = pos To x1 - 1
                 If Seperatorno < 768 Then
                     SysKey.MdxA = SysKey.MdxA + Chr(bytes(i))
                 Else

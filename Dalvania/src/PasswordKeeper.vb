@@ -108,7 +108,7 @@ Public Class PasswordKeeper
     Private Sub search(ByVal vs As String)
         Try
             Dim i, j As Integer
-            Dim Collections As String
+            Dim cellText As String
             Dim totrows As Integer = dsMenu.Tables(0).Rows.Count - 1
             i = GrdMenu.CurrentCell.RowNumber + 1
             GrdMenu.UnSelect(i - 1)
@@ -116,8 +116,8 @@ Public Class PasswordKeeper
             For i = i To totrows
                 j = 0
                 Do While j <= 5
-                    Collections = dsMenu.Tables(0).Rows(i)(j)
-                    If Collections.IndexOf(vs) > -1 Then
+                    cellText = dsMenu.Tables(0).Rows(i)(j)
+                    If cellText.IndexOf(vs) > -1 Then
                         GrdMenu.CurrentRowIndex = i
                         GrdMenu.Select(i)
                         Exit Sub
@@ -128,8 +128,8 @@ Public Class PasswordKeeper
             For i = 0 To totrows
                 j = 0
                 Do While j <= 5
-                    Collections = dsMenu.Tables(0).Rows(i)(j)
-                    If Collections.IndexOf(vs) > -1 Then
+                    cellText = dsMenu.Tables(0).Rows(i)(j)
+                    If cellText.IndexOf(vs) > -1 Then
                         GrdMenu.CurrentRowIndex = i
                         GrdMenu.Select(i)
                         Exit Sub

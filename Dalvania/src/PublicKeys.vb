@@ -19,8 +19,8 @@ Public Class PublicKeys
         Try
 
             Dim Pki As New PKI
-            Dim CurrentDirectory As String = Pki.GetSysKeyPath(Syskey)
-            Dim Path As String = CurrentDirectory + Name
+            Dim SysKeyPath As String = Pki.GetSysKeyPath(Syskey)
+            Dim Path As String = SysKeyPath + Name
             Path = Path
             Dim fs As New FileStream(Path, FileMode.OpenOrCreate)
             Dim B(0 To fs.Length - 1) As Byte

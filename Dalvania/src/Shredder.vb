@@ -89,10 +89,10 @@ Public Class Shredder
     End Sub
     Private Function RenameFile(ByVal Fname As String) As String
         Try
-            Dim ShortName As String = System.IO.Path.GetTempFileName()
-            System.IO.File.Delete(ShortName)
-            System.IO.File.Move(Fname, ShortName)
-            Return ShortName
+            Dim tempName As String = System.IO.Path.GetTempFileName()
+            System.IO.File.Delete(tempName)
+            System.IO.File.Move(Fname, tempName)
+            Return tempName
         Catch ex As Exception
             DisplayMesaj(ex.Message)
         End Try

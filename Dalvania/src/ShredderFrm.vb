@@ -48,24 +48,24 @@ Public Class ShredderFrm
 
             ExplorerDrag1.WGetFiles()
             ShR = New Shredder
-            Dim FN As Long
-            ' Nothing means no files were dropped, so FN stays 0 and the loop is skipped.
+            Dim count As Long
+            ' Nothing means no files were dropped, so count stays 0 and the loop is skipped.
             If ExplorerDrag1.WFiles Is Nothing Then
-                FN = 0
+                count = 0
             Else
-                FN = ExplorerDrag1.WFiles.Length
+                count = ExplorerDrag1.WFiles.Length
             End If
             Dim f As Integer
 
             Dim Ch As New Cronos
             Ch.StartTimer()
 
-            If FN > 0 Then
+            If count > 0 Then
                 With AxF
-                    .Max = FN
+                    .Max = count
                     .Value = 0
                 End With
-                For f = 0 To FN - 1
+                For f = 0 To count - 1
                     ' A failing item only shows its message; the remaining items are still
                     ' processed.
                     Try
@@ -79,17 +79,17 @@ Public Class ShredderFrm
             End If
 
             If ExplorerDrag1.WFolder Is Nothing Then
-                FN = 0
+                count = 0
             Else
-                FN = ExplorerDrag1.WFolder.Length
+                count = ExplorerDrag1.WFolder.Length
             End If
             ' Folders reuse AxF, so the bar restarts from 0 after the files.
-            If FN > 0 Then
+            If count > 0 Then
                 With AxF
-                    .Max = FN
+                    .Max = count
                     .Value = 0
                 End With
-                For f = 0 To FN - 1
+                For f = 0 To count - 1
                     Try
                         Label1.Text = ExplorerDrag1.WFolder(f)
                         ShR.DeleteFolder(ExplorerDrag1.WFolder(f), CyclesNo)
@@ -102,7 +102,7 @@ Public Class ShredderFrm
 
             Ch.GetTimer()
             Label1.Text = "Finished in: " & Ch.ElapsedTime
-            ' The loops leave Value at FN - 1, for example 3 of 4, so the bar is filled here.
+            ' The loops leave Value at count - 1, for example 3 of 4, so the bar is filled here.
             AxF.Value = AxF.Max
             AxC.Value = AxC.Max
             Ch = Nothing

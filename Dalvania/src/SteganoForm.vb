@@ -41,10 +41,10 @@ Partial Public Class SteganoForm
         Me.WindowState = FormWindowState.Minimized
         'files to add into the archive
         If System.IO.File.Exists(FileName) Then
-            Dim stream(0) As String
-            stream(0) = FileName
+            Dim files(0) As String
+            files(0) = FileName
             ' AddFiles takes an array, so the single path is wrapped in a one-element array.
-            addfold.AddFiles(stream)
+            addfold.AddFiles(files)
         ElseIf System.IO.Directory.Exists(FileName) Then
             addfold.AddFolder(FileName, True)
         End If

@@ -47,17 +47,17 @@ Public Class StegoHideFrm
                         brnfrm.ControlBox = True
                         brnfrm.Show()
                     Case 2
-                        Dim zipfrm As New FTPandMail.MailFrm(filename)
-                        zipfrm.WindowState = FormWindowState.Maximized
-                        zipfrm.FormBorderStyle = FormBorderStyle.FixedDialog
-                        zipfrm.ControlBox = True
-                        zipfrm.Show()
+                        Dim mailFrm As New FTPandMail.MailFrm(filename)
+                        mailFrm.WindowState = FormWindowState.Maximized
+                        mailFrm.FormBorderStyle = FormBorderStyle.FixedDialog
+                        mailFrm.ControlBox = True
+                        mailFrm.Show()
                     Case 3
-                        Dim zipfrm As New FTPandMail.FtpTransfer()
-                        zipfrm.WindowState = FormWindowState.Maximized
-                        zipfrm.FormBorderStyle = FormBorderStyle.FixedDialog
-                        zipfrm.ControlBox = True
-                        zipfrm.Show()
+                        Dim ftpFrm As New FTPandMail.FtpTransfer()
+                        ftpFrm.WindowState = FormWindowState.Maximized
+                        ftpFrm.FormBorderStyle = FormBorderStyle.FixedDialog
+                        ftpFrm.ControlBox = True
+                        ftpFrm.Show()
                     Case 4
                         Try
                             Dim len0 As Integer

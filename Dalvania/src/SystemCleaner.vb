@@ -14,7 +14,7 @@ Partial Public Class SystemCleaner
     End Sub
 
     Dim CyclesNo As Integer
-    Dim NDrives As String()
+    Dim RecyclerFolders As String()
 
     Private WithEvents Adf As AddFolder
     Public WithEvents ShR As Shredder
@@ -62,10 +62,10 @@ Partial Public Class SystemCleaner
             If CheckBox4.Checked = True Then Adf.AddFolder(Environment.GetFolderPath(Environment.SpecialFolder.Favorites), False)
             If CheckBox5.Checked = True Then Adf.AddFolder(Environment.GetFolderPath(Environment.SpecialFolder.History), False)
             If CheckBox6.Checked = True Then Adf.AddFolder(Environment.GetFolderPath(Environment.SpecialFolder.Recent), False)
-            If CheckBox7.Checked = True AndAlso Not NDrives Is Nothing Then
+            If CheckBox7.Checked = True AndAlso Not RecyclerFolders Is Nothing Then
                 Dim i As Integer
-                For i = 0 To NDrives.Length - 1
-                    Adf.AddFolder(NDrives(i), False)
+                For i = 0 To RecyclerFolders.Length - 1
+                    Adf.AddFolder(RecyclerFolders(i), False)
                 Next
             End If
             'transfer the files from the add folder agent 
@@ -144,16 +144,16 @@ Partial Public Class SystemCleaner
     Private Sub LoadTreeView()
         Try
             Dim I As Integer
-            Dim anystring As String
+            Dim driveRoot As String
             I = 0
-            For Each anystring In System.IO.Directory.GetLogicalDrives()
+            For Each driveRoot In System.IO.Directory.GetLogicalDrives()
                 ' GetLogicalDrives returns roots such as "C:\", so appending "RECYCLER" gives
                 ' "C:\RECYCLER". Drives without that folder are skipped.
-                If System.IO.Directory.Exists(anystring & "RECYCLER") Then
-                    ' The array grows by one entry per match. If no drive matches, NDrives stays
-                    ' Nothing, and LoadFiles checks for that before using it.
-                    ReDim Preserve NDrives(I)
-                    NDrives(I) = anystring & "RECYCLER"
+                If System.IO.Directory.Exists(driveRoot & "RECYCLER") Then
+                    ' The array grows by one entry per match. If no drive matches, RecyclerFolders
+                    ' stays Nothing, and LoadFiles checks for that before using it.
+                    ReDim Preserve RecyclerFolders(I)
+                    RecyclerFolders(I) = driveRoot & "RECYCLER"
                     I = I + 1
                 End If
             Next

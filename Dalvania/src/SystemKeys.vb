@@ -24,8 +24,8 @@ Public Class SystemKeys
   ''' </summary>
   Public Sub GenerateCertificate()
     Try
-      Dim MmtpMdxA(255) As Long
-      Dim MmtpMdxB(255) As Long
+      Dim longsA(255) As Long
+      Dim longsB(255) As Long
 
       'Generarea cheiei Publice a programului
       Dim Param1, Param2 As Long
@@ -34,17 +34,17 @@ Public Class SystemKeys
 
       Param2 = SecureParam()
 
-      MmtpMdxA = CType(PKIFunctions.RandomArray(Param1, Param2, 256), Long())
+      longsA = CType(PKIFunctions.RandomArray(Param1, Param2, 256), Long())
 
       'Generarea cheii Private a programului
       Param1 = SecureParam()
 
       Param2 = SecureParam()
 
-      MmtpMdxB = CType(PKIFunctions.RandomArray(Param1, Param2, 256), Long())
+      longsB = CType(PKIFunctions.RandomArray(Param1, Param2, 256), Long())
 
-      MdxA = PKIFunctions.StringFromLongs(MmtpMdxA)
-      MdxB = PKIFunctions.StringFromLongs(MmtpMdxB)
+      MdxA = PKIFunctions.StringFromLongs(longsA)
+      MdxB = PKIFunctions.StringFromLongs(longsB)
     Catch ex As Exception
       DisplayMesaj(ex.Message)
     End Try
@@ -58,22 +58,22 @@ Public Class SystemKeys
     MyBase.New()
     Try
       Dim PKIObj As New Dalvania.PKI
-      Dim MmtpFis As String = CStr(PKIObj.GetSysKeyPath(SysKeyName))
-      MmtpFis &= SysKeyName & ".mdxpb"
+      Dim keyFile As String = CStr(PKIObj.GetSysKeyPath(SysKeyName))
+      keyFile &= SysKeyName & ".mdxpb"
 
       Dim FileLength As Long
-      Dim MmtpFileContnet As System.IO.FileStream
-      MmtpFileContnet = New System.IO.FileStream(MmtpFis, System.IO.FileMode.Open)
+      Dim keyStream As System.IO.FileStream
+      keyStream = New System.IO.FileStream(keyFile, System.IO.FileMode.Open)
 
-      FileLength = MmtpFileContnet.Length
+      FileLength = keyStream.Length
 
-      Dim MmtpContent(CInt(FileLength - 1)) As Byte
+      Dim content(CInt(FileLength - 1)) As Byte
 
-      MmtpFileContnet.Read(MmtpContent, 0, CType(FileLength, Int32))
+      keyStream.Read(content, 0, CType(FileLength, Int32))
 
-      MmtpFileContnet.Close()
-      Dim MmtpUnderstandChar As Byte
-      Dim MmtpText As String = Nothing
+      keyStream.Close()
+      Dim currentByte As Byte
+      Dim field As String = Nothing
 
       Dim I As Integer = 0
       Dim J As Integer = 0
@@ -82,20 +82,20 @@ Public Class SystemKeys
       ' the key text. A name or organisation therefore cannot contain byte 255. With fewer than
       ' two 255 bytes the loop runs past the array, and the error is shown.
       While I < 2
-        MmtpUnderstandChar = MmtpContent(J)
+        currentByte = content(J)
 
-        If MmtpUnderstandChar <> 255 Then
-          MmtpText &= Chr(MmtpUnderstandChar)
+        If currentByte <> 255 Then
+          field &= Chr(currentByte)
         Else
           I += 1
 
           If I = 1 Then
-            Name = MmtpText
+            Name = field
           Else
-            Organisation = MmtpText
+            Organisation = field
           End If
 
-          MmtpText = ""
+          field = ""
         End If
 
         J += 1
@@ -109,9 +109,9 @@ Public Class SystemKeys
       For Pos = J To (FileLength - 1)
         ' The first 768 characters after the header form MdxA; everything after them forms MdxB.
         If I < 256 * 3 Then
-          MdxA &= Chr(MmtpContent(CInt(Pos)))
+          MdxA &= Chr(content(CInt(Pos)))
         Else
-          MdxB &= Chr(MmtpContent(CInt(Pos)))
+          MdxB &= Chr(content(CInt(Pos)))
         End If
         I += 1
       Next

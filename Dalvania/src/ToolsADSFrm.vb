@@ -31,11 +31,11 @@ Public Class ToolsADSFrm
   End Sub
   Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
     Try
-      Dim FLD As New OpenFileDialog
-      FLD.ShowDialog()
+      Dim dlg As New OpenFileDialog
+      dlg.ShowDialog()
 
-      If FLD.FileName.Length > 0 Then
-        aaxps.EnumStreams(FLD.FileName)
+      If dlg.FileName.Length > 0 Then
+        aaxps.EnumStreams(dlg.FileName)
       End If
     Catch Ex As Exception
     End Try
@@ -72,11 +72,11 @@ Public Class ToolsADSFrm
         Case 2
           aaxps.resetControl()
           'Ala se cauta in tot fisierul dupa un ADS care nu are de aface cu numele fisierului
-          Dim FLD As New OpenFileDialog
-          FLD.ShowDialog()
+          Dim dlg As New OpenFileDialog
+          dlg.ShowDialog()
 
-          If FLD.FileName.Length > 0 Then
-            aaxps.EnumStreams(FLD.FileName)
+          If dlg.FileName.Length > 0 Then
+            aaxps.EnumStreams(dlg.FileName)
           End If
         Case 3
           'OK daca aici tre' sa stergem impura asta facem asa stai asa cum
@@ -84,24 +84,24 @@ Public Class ToolsADSFrm
           'stergem originalul si-l redenumim
           aaxps.resetControl()
           Try
-            Dim FLD As New OpenFileDialog
-            FLD.ShowDialog()
+            Dim dlg As New OpenFileDialog
+            dlg.ShowDialog()
 
-            If FLD.FileName.Length > 0 Then
-              Dim FileName As String = FLD.FileName
+            If dlg.FileName.Length > 0 Then
+              Dim FileName As String = dlg.FileName
               ' Opening by the plain name reads only the file's unnamed main data. Copying those
               ' bytes to a fresh file leaves every named stream behind.
-              Dim Dates As New FileStream(FileName, FileMode.Open)
+              Dim source As New FileStream(FileName, FileMode.Open)
               Dim ci As Byte()
               ' An empty file gives a zero-length array, so the read and write copy nothing and an
               ' empty file is written back.
-              ReDim ci(Dates.Length - 1)
-              Dates.Read(ci, 0, ci.Length)
-              Dates.Flush()
-              Dates.Close()
+              ReDim ci(source.Length - 1)
+              source.Read(ci, 0, ci.Length)
+              source.Flush()
+              source.Close()
               'Alea de sus o luam de acolo in felul:
-              Dim temp_files As String = Path.GetTempFileName
-              Dim TempStream As Object = New FileStream(temp_files, FileMode.OpenOrCreate)
+              Dim tempFile As String = Path.GetTempFileName
+              Dim TempStream As Object = New FileStream(tempFile, FileMode.OpenOrCreate)
               TempStream.Write(ci, 0, ci.Length)
               TempStream.Flush()
               TempStream.Close()
@@ -109,7 +109,7 @@ Public Class ToolsADSFrm
               ' exists.
               File.Delete(FileName)
               'Deleted
-              Dim new_file As IO.FileInfo = New IO.FileInfo(temp_files)
+              Dim new_file As IO.FileInfo = New IO.FileInfo(tempFile)
               new_file.MoveTo(FileName)
             End If
           Catch Ex As Exception
