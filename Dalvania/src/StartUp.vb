@@ -146,16 +146,16 @@ Partial Public Class StartUp
             Dim mn As MenuItem
             If TypeOf sender Is MenuItem Then mn = CType(sender, MenuItem) Else Return
             If Not mn.IsParent Then
-                Dim inn As Integer = mn.Index
-                Dim ina As Integer
-                ' With no parent, ina keeps its default 0 and only bar 0 is activated.
+                Dim itemIndex As Integer = mn.Index
+                Dim barIndex As Integer
+                ' With no parent, barIndex keeps its default 0 and only bar 0 is activated.
                 If mn.Parent Is Nothing Then
-                    BarChanged(ina)
+                    BarChanged(barIndex)
                 Else
-                    Dim bara As MenuItem = CType(mn.Parent, MenuItem)
-                    ina = bara.Index
-                    BarChanged(ina)
-                    ItemBarClicked(ina, inn)
+                    Dim parentMenu As MenuItem = CType(mn.Parent, MenuItem)
+                    barIndex = parentMenu.Index
+                    BarChanged(barIndex)
+                    ItemBarClicked(barIndex, itemIndex)
                 End If
 
             End If
@@ -183,24 +183,24 @@ Partial Public Class StartUp
     End Sub
 
     ''' <summary>
-    ''' e is a bar index. Setting ActiveBar is outside the Try, so an index outside 0 to 9 throws to
+    ''' Setting ActiveBar is outside the Try, so an index outside 0 to 9 throws to
     ''' the caller. Bar 9 ends the application; any other bar closes the framed tool, leaving the
     ''' frame empty until an item is picked.
     ''' </summary>
-    Private Sub BarChanged(ByVal e As Integer)
-        WOutlookBar1.ActiveBar = WOutlookBar1.Bars(e)
+    Private Sub BarChanged(ByVal barIndex As Integer)
+        WOutlookBar1.ActiveBar = WOutlookBar1.Bars(barIndex)
         Try
-            If e = 9 Then Application.Exit() Else WFrame1.Frame_Form.Close()
+            If barIndex = 9 Then Application.Exit() Else WFrame1.Frame_Form.Close()
         Catch ex As Exception
 
         End Try
     End Sub
 
     ''' <summary>
-    ''' v is the bar index and r the item index, both in the order added in initall. A pair with no
+    ''' barIndex and itemIndex are both in the order added in initall. A pair with no
     ''' matching Case only closes the current tool.
     ''' </summary>
-    Private Sub ItemBarClicked(ByVal v As Integer, ByVal r As Integer)
+    Private Sub ItemBarClicked(ByVal barIndex As Integer, ByVal itemIndex As Integer)
         Try
             ' This sits in its own Try so that a failure closing the previous form does not stop
             ' the new one from opening.
@@ -209,9 +209,9 @@ Partial Public Class StartUp
 
         End Try
         Try
-            Select Case v
+            Select Case barIndex
                 Case 0
-                    Select Case r
+                    Select Case itemIndex
                         Case 0
                             Dim c As New Archive
                             WFrame1.Frame_Form = c
@@ -238,7 +238,7 @@ Partial Public Class StartUp
                             WFrame1.Frame_Form = hw
                     End Select
                 Case 1
-                    Select Case r
+                    Select Case itemIndex
                         Case 0
                             Dim a0 As New EncryptFrm
                             WFrame1.Frame_Form = a0
@@ -262,7 +262,7 @@ Partial Public Class StartUp
                             WFrame1.Frame_Form = in6
                     End Select
                 Case 2
-                    Select Case r
+                    Select Case itemIndex
                         Case 0
                             Dim sw As New SteganoForm
                             WFrame1.Frame_Form = sw
@@ -279,7 +279,7 @@ Partial Public Class StartUp
                             WFrame1.Frame_Form = shw1
                     End Select
                 Case 3
-                    Select Case r
+                    Select Case itemIndex
                         Case 0
                             Dim shf1 As New ShredderFrm
                             WFrame1.Frame_Form = shf1
@@ -297,7 +297,7 @@ Partial Public Class StartUp
                             WFrame1.Frame_Form = shf5
                     End Select
                 Case 4
-                    Select Case r
+                    Select Case itemIndex
                         Case 0
                             Dim bt0 As New SynchroFolder
                             WFrame1.Frame_Form = bt0
@@ -321,7 +321,7 @@ Partial Public Class StartUp
                             WFrame1.Frame_Form = bt6
                     End Select
                 Case 5
-                    Select Case r
+                    Select Case itemIndex
                         ' This bar opens each wizard as a modal dialog, and each call blocks until
                         ' that wizard closes. Only Help is framed here.
                         Case 0
@@ -350,7 +350,7 @@ Partial Public Class StartUp
                             WFrame1.Frame_Form = w7
                     End Select
                 Case 6
-                    Select Case r
+                    Select Case itemIndex
                         Case 0
                             Dim t0 As New ToolsProcessViewFrm
                             WFrame1.Frame_Form = t0
@@ -380,7 +380,7 @@ Partial Public Class StartUp
                             WFrame1.Frame_Form = t8
                     End Select
                 Case 7
-                    Select Case r
+                    Select Case itemIndex
                         Case 0
                             Dim h As New Helpfrm(0)
                             WFrame1.Frame_Form = h
@@ -395,7 +395,7 @@ Partial Public Class StartUp
                             WFrame1.Frame_Form = aa0
                     End Select
                 Case 8
-                    Select Case r
+                    Select Case itemIndex
                         ' Switching layout shows and focuses the new layout, then hides this
                         ' window rather than closing it.
                         Case 0
@@ -420,7 +420,7 @@ Partial Public Class StartUp
                             pk.Focus()
                     End Select
                 Case 9
-                    Select Case r
+                    Select Case itemIndex
                         Case 0
                             Application.Exit()
                     End Select

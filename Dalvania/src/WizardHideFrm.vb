@@ -8,7 +8,7 @@ Imports System.Windows.Forms
 ''' password, 2 the hiding step.
 ''' </summary>
 Public Class WizardHideFrm
-    Private WithEvents x As SteganoTools.MainStegano
+    Private WithEvents MainStegano1 As SteganoTools.MainStegano
     Private stare As Boolean = False
     Public WithEvents addfold As AddFolder
     Public WithEvents cx As CompressFiles
@@ -42,9 +42,9 @@ Public Class WizardHideFrm
             End With
             ' The hiding control is created in code and fills PnlHide. Its CloseAndOther event
             ' decides how the wizard ends.
-            x = New SteganoTools.MainStegano
-            x.Dock = DockStyle.Fill
-            Me.PnlHide.Controls.Add(x)
+            MainStegano1 = New SteganoTools.MainStegano
+            MainStegano1.Dock = DockStyle.Fill
+            Me.PnlHide.Controls.Add(MainStegano1)
         Catch ex As Exception
 
         End Try
@@ -130,7 +130,7 @@ Public Class WizardHideFrm
     ''' ind 1 opens the burn form, 2 the mail form, 3 the FTP form (filename unused), 4 the password
     ''' keeper, and 5 only closes. Every case ends by closing this wizard.
     ''' </summary>
-    Private Sub x_CloseAndOther(ByVal ind As Integer, ByVal filename As String) Handles x.CloseAndOther
+    Private Sub MainStegano1_CloseAndOther(ByVal ind As Integer, ByVal filename As String) Handles MainStegano1.CloseAndOther
 
         Try
             If ind = 5 Then
@@ -163,15 +163,15 @@ Public Class WizardHideFrm
                     Try
 
                         Dim len As Integer = filename.Length
-                        ' filename carries the user name and the password joined by Chr(255). If
+                        ' filename carries the output file and the password joined by Chr(255). If
                         ' that separator is absent, i is -1, Substring throws, and the inner Catch
                         ' swallows it. The wizard then closes without opening PasswordKeeper.
                         Dim i As Integer = filename.IndexOf(Chr(255))
                         'the end of the strings
-                        Dim username As String = filename.Substring(0, i)
+                        Dim outputFile As String = filename.Substring(0, i)
                         Dim passw As String = filename.Substring(i + 1, len - i - 1)
 
-                        Dim wizardfrm As PasswordKeeper = New PasswordKeeper(username, passw)
+                        Dim wizardfrm As PasswordKeeper = New PasswordKeeper(outputFile, passw)
                         wizardfrm.WindowState = FormWindowState.Maximized
                         wizardfrm.FormBorderStyle = FormBorderStyle.Fixed3D
                         wizardfrm.Show()
@@ -185,7 +185,7 @@ Public Class WizardHideFrm
 
     End Sub
 
-    Private Sub x_WActivateFrm() Handles x.WActivateFrm
+    Private Sub MainStegano1_WActivateFrm() Handles MainStegano1.WActivateFrm
         Try
             Me.Focus()
         Catch ex As Exception
@@ -250,10 +250,10 @@ Public Class WizardHideFrm
 
                     ' The hiding step embeds TempArchive and gets the same password used for
                     ' encryption.
-                    x.FileIn = Me.TempArchive
-                    x.Password = Password
+                    MainStegano1.FileIn = Me.TempArchive
+                    MainStegano1.Password = Password
                     s = s & Now.ToLongTimeString & ": Finished  to compress and encrypt" & vbCrLf
-                    Call x.UpdateMesaj(s)
+                    Call MainStegano1.UpdateMesaj(s)
 
                     With PnlFiles
                         .Visible = False

@@ -29,7 +29,7 @@ Public Class WizardUnHideFrm
 
     Public WithEvents addfold As AddFolder
     Public WithEvents cx As CompressFiles
-    Private WithEvents x As SteganoTools.MainSteganoUnhide
+    Private WithEvents MainSteganoUnhide1 As SteganoTools.MainSteganoUnhide
     Private TempArchive As String
 
     Private Sub initall()
@@ -51,9 +51,9 @@ Public Class WizardUnHideFrm
             Button2.Enabled = False
             Button1.Visible = False
 
-            x = New SteganoTools.MainSteganoUnhide
-            x.Dock = DockStyle.Fill
-            PnlHide.Controls.Add(x)
+            MainSteganoUnhide1 = New SteganoTools.MainSteganoUnhide
+            MainSteganoUnhide1.Dock = DockStyle.Fill
+            PnlHide.Controls.Add(MainSteganoUnhide1)
 
         Catch ex As Exception
             Dim e As Exception = ex
@@ -87,7 +87,7 @@ Public Class WizardUnHideFrm
                     Pagina = 2
                     ' Pagina is already 2 here, so if this call throws, the message is shown and
                     ' Back takes the wizard to the password page.
-                    x.UnhideFileRun(Password)
+                    MainSteganoUnhide1.UnhideFileRun(Password)
 
                     CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.BeforeYouVote
                     CgAnimation1.Play()
@@ -172,7 +172,7 @@ Public Class WizardUnHideFrm
     ''' <summary>
     ''' On the carrier page, Next is enabled only after the unhide control asks for a password.
     ''' </summary>
-    Private Sub x_NeedPassword() Handles x.NeedPassword
+    Private Sub MainSteganoUnhide1_NeedPassword() Handles MainSteganoUnhide1.NeedPassword
         Button2.Enabled = True
     End Sub
     Private Sub SymControl1_ValidatePassword(ByVal Pass As String) Handles SymControl1.ValidatePassword
@@ -189,7 +189,7 @@ Public Class WizardUnHideFrm
     ''' Raised by the unhide control. It always switches to the files page. Decrypting and unpacking
     ''' happen only when both the folder and the file name are non-empty.
     ''' </summary>
-    Private Sub x_UnhideFile(ByVal FileName As String, ByVal FolderName As String) Handles x.UnhideFile
+    Private Sub MainSteganoUnhide1_UnhideFile(ByVal FileName As String, ByVal FolderName As String) Handles MainSteganoUnhide1.UnhideFile
         Try
             Pagina = 2
             Button1.Visible = False

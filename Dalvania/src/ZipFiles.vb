@@ -40,10 +40,7 @@ Public Class ZipFiles
             DisplayMesaj(ex.Message)
         End Try
     End Sub
-    ''' <summary>
-    ''' Despite the parameter name, FinishCreate receives the archive file name.
-    ''' </summary>
-    Public Event FinishCreate(ByVal DestinationFolder As String)
+    Public Event FinishCreate(ByVal ZipFileName As String)
     Public Event FinishExtract(ByVal DestinationFolder As String)
     ''' <summary>
     ''' No Try here, so MergeArchivesU exceptions reach the caller.
