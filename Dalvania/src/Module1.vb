@@ -256,14 +256,14 @@ Module Module1
         MyKey = MyKey.CreateSubKey("Unpack Dalvania secure archive")
         MyKey.SetValue(String.Empty, "Unpack Dalvania secure archive")
         MyKey = MyKey.CreateSubKey("Command")
-        MyKey.SetValue(String.Empty, "" & v1)
+        MyKey.SetValue(String.Empty, v1)
         '-
         MyKey = Registry.ClassesRoot.OpenSubKey("Dalvania_archive", True)
         MyKey = MyKey.CreateSubKey("Shell")
         MyKey = MyKey.CreateSubKey("Unpack Dalvania archive")
         MyKey.SetValue(String.Empty, "Unpack Dalvania archive")
         MyKey = MyKey.CreateSubKey("Command")
-        MyKey.SetValue(String.Empty, "" & v1)
+        MyKey.SetValue(String.Empty, v1)
         Dim v2 As String = """" & Application.ExecutablePath & """"
         v2 &= """" & " C %1" & """"
         '-
@@ -272,14 +272,14 @@ Module Module1
         MyKey = MyKey.CreateSubKey("Unpack Dalvania secure archive1")
         MyKey.SetValue(String.Empty, "Decrypt and unpack to current folder")
         MyKey = MyKey.CreateSubKey("Command")
-        MyKey.SetValue(String.Empty, "" & v2)
+        MyKey.SetValue(String.Empty, v2)
         '-
         MyKey = Registry.ClassesRoot.OpenSubKey("Dalvania_archive", True)
         MyKey = MyKey.CreateSubKey("Shell")
         MyKey = MyKey.CreateSubKey("Unpack Dalvania archive1")
         MyKey.SetValue(String.Empty, "Unpack to current folder")
         MyKey = MyKey.CreateSubKey("Command")
-        MyKey.SetValue(String.Empty, "" & v2)
+        MyKey.SetValue(String.Empty, v2)
         Dim v3 As String = """" & Application.ExecutablePath & """"
         v3 &= """" & " A %1" & """"
         '-
@@ -288,13 +288,13 @@ Module Module1
         MyKey = MyKey.CreateSubKey("Add to Dalvania archive")
         MyKey.SetValue(String.Empty, "Add file to Dalvania archive")
         MyKey = MyKey.CreateSubKey("Command")
-        MyKey.SetValue(String.Empty, "" & v3)
+        MyKey.SetValue(String.Empty, v3)
         MyKey = Registry.ClassesRoot.OpenSubKey("Folder", True)
         MyKey = MyKey.CreateSubKey("Shell")
         MyKey = MyKey.CreateSubKey("Add to Dalvania archive")
         MyKey.SetValue(String.Empty, "Add folder to Dalvania archive")
         MyKey = MyKey.CreateSubKey("Command")
-        MyKey.SetValue(String.Empty, "" & v3)
+        MyKey.SetValue(String.Empty, v3)
         Dim v4 As String = """" & Application.ExecutablePath & """"
         v4 &= """" & " X %1" & """"
         '-
@@ -318,13 +318,13 @@ Module Module1
         MyKey = MyKey.CreateSubKey("Add to Dalvania secure archive")
         MyKey.SetValue(String.Empty, "Add file to Dalvania secure archive")
         MyKey = MyKey.CreateSubKey("Command")
-        MyKey.SetValue(String.Empty, "" & v41)
+        MyKey.SetValue(String.Empty, v41)
         MyKey = Registry.ClassesRoot.OpenSubKey("Folder", True)
         MyKey = MyKey.CreateSubKey("Shell")
         MyKey = MyKey.CreateSubKey("Add to Dalvania secure archive")
         MyKey.SetValue(String.Empty, "Add folder to Dalvania secure archive")
         MyKey = MyKey.CreateSubKey("Command")
-        MyKey.SetValue(String.Empty, "" & v41)
+        MyKey.SetValue(String.Empty, v41)
         Dim v42 As String = """" & Application.ExecutablePath & """"
         v42 &= """" & " V %1" & """"
         '-
@@ -333,13 +333,13 @@ Module Module1
         MyKey = MyKey.CreateSubKey("Add to Dalvania secure archive2")
         MyKey.SetValue(String.Empty, "Encrypt and hide file using Dalvania")
         MyKey = MyKey.CreateSubKey("Command")
-        MyKey.SetValue(String.Empty, "" & v42)
+        MyKey.SetValue(String.Empty, v42)
         MyKey = Registry.ClassesRoot.OpenSubKey("Folder", True)
         MyKey = MyKey.CreateSubKey("Shell")
         MyKey = MyKey.CreateSubKey("Add to Dalvania secure archive2")
         MyKey.SetValue(String.Empty, "Encrypt and hide folder using Dalvania")
         MyKey = MyKey.CreateSubKey("Command")
-        MyKey.SetValue(String.Empty, "" & v42)
+        MyKey.SetValue(String.Empty, v42)
         Dim v5 As String = """" & Application.ExecutablePath & """"
         v5 &= """" & " W %1" & """"
         '-
@@ -348,13 +348,13 @@ Module Module1
         MyKey = MyKey.CreateSubKey("Delete with Dalvania")
         MyKey.SetValue(String.Empty, "Secure delete file using Dalvania (DoD standard)")
         MyKey = MyKey.CreateSubKey("Command")
-        MyKey.SetValue(String.Empty, "" & v5)
+        MyKey.SetValue(String.Empty, v5)
         MyKey = Registry.ClassesRoot.OpenSubKey("Folder", True)
         MyKey = MyKey.CreateSubKey("Shell")
         MyKey = MyKey.CreateSubKey("Delete with Dalvania")
         MyKey.SetValue(String.Empty, "Secure delete folder using Dalvania (DoD standard)")
         MyKey = MyKey.CreateSubKey("Command")
-        MyKey.SetValue(String.Empty, "" & v5)
+        MyKey.SetValue(String.Empty, v5)
         Dim v6 As String = """" & Application.ExecutablePath & """"
         v6 &= """" & " Z %1" & """"
         '-
@@ -363,13 +363,13 @@ Module Module1
         MyKey = MyKey.CreateSubKey("Zip it with Dalvania")
         MyKey.SetValue(String.Empty, "Add file to Zip archive using Dalvania")
         MyKey = MyKey.CreateSubKey("Command")
-        MyKey.SetValue(String.Empty, "" & v6)
+        MyKey.SetValue(String.Empty, v6)
         MyKey = Registry.ClassesRoot.OpenSubKey("Folder", True)
         MyKey = MyKey.CreateSubKey("Shell")
         MyKey = MyKey.CreateSubKey("Zip it with Dalvania")
         MyKey.SetValue(String.Empty, "Add folder to Zip archive using Dalvania")
         MyKey = MyKey.CreateSubKey("Command")
-        MyKey.SetValue(String.Empty, "" & v6)
+        MyKey.SetValue(String.Empty, v6)
         Dim v7 As String = """" & Application.ExecutablePath & """"
         v7 &= """" & " U %1" & """"
         '-
@@ -378,7 +378,7 @@ Module Module1
         MyKey = MyKey.CreateSubKey("Unpack Zip archive using Dalvania")
         MyKey.SetValue(String.Empty, "Unpack Zip archive using Dalvania")
         MyKey = MyKey.CreateSubKey("Command")
-        MyKey.SetValue(String.Empty, "" & v7)
+        MyKey.SetValue(String.Empty, v7)
         Dim v9 As String = """" & Application.ExecutablePath & """"
         v9 &= """" & " U %1" & """"
         '-
@@ -387,7 +387,7 @@ Module Module1
         MyKey = MyKey.CreateSubKey("Unpack Zip archive using Dalvania")
         MyKey.SetValue(String.Empty, "Unpack Zip archive using Dalvania")
         MyKey = MyKey.CreateSubKey("Command")
-        MyKey.SetValue(String.Empty, "" & v9)
+        MyKey.SetValue(String.Empty, v9)
     End Sub
     Private Sub AssociateKeyExtension()
         On Error Resume Next

@@ -22,16 +22,16 @@ End Enum
 ''' </summary>
 Public Enum SyncOptions
     SyncDefault = 0     'Copy files between two directory trees if the source file is newer.
-    SyncCopySubDirectories = CType(1, Integer)  'Include all subdirectories during the comparison.
+    SyncCopySubDirectories = 1  'Include all subdirectories during the comparison.
     SyncCopyEmptySubDirectories = 2
-    SyncOverWriteReadOnly = CType(4, Integer)  'Overwrite read-only files.
-    SyncPreserveNewerFiles = CType(8, Integer)
-    SyncCopyOnlyExistingFiles = CType(16, Integer)
-    SyncSynchronize = CType(32, Integer)  'Synchronize files between two directory trees. Files in both trees will be copied if the source file is newer 
-    SyncDontPromptBeforeCreatingFiles = CType(64, Integer)
-    SyncDontPromptBeforeDeletingFiles = CType(128, Integer)
-    SyncPromptBeforeClosingWindow = CType(256, Integer)
+    SyncOverWriteReadOnly = 4  'Overwrite read-only files.
+    SyncPreserveNewerFiles = 8
+    SyncCopyOnlyExistingFiles = 16
+    SyncSynchronize = 32  'Synchronize files between two directory trees. Files in both trees will be copied if the source file is newer 
+    SyncDontPromptBeforeCreatingFiles = 64
+    SyncDontPromptBeforeDeletingFiles = 128
+    SyncPromptBeforeClosingWindow = 256
     'Don't stop if any errors occur during the operation.
-    SyncDontStopOnErrors = CType(512, Integer)
-    SyncLog = CType(1024, Integer)
+    SyncDontStopOnErrors = 512
+    SyncLog = 1024
 End Enum

@@ -364,7 +364,7 @@ Public Class ShredderCtrl
                     End If
                     ' The value is the zero-based index of the item just handled, so it reaches
                     ' only c - 1 inside the loop. The line after the loop fills the bar.
-                    AxF.Value = CInt(i)
+                    AxF.Value = i
                 Next
                 AxF.Value = AxF.Max
                 AxC.Value = AxC.Max

@@ -81,16 +81,16 @@ Public Class TreeCompressor
         Tree.Nodes(2).Nodes.Add(mNode)
         mNode = New TreeNode("Reset selection list", 4, 4)
         Tree.Nodes(2).Nodes.Add(mNode)
-        Dim s1 As String = "Level: " & CInt(Md)
+        Dim s1 As String = "Level: " & Md
         ' Ten children are added in order, so child Index equals the compression level, 0 through
         ' 9. Tree_AfterSelect uses the index directly as the level.
         For Md = 0 To 9
-            s1 = "Set compression to:" + vbCrLf & "level " & CInt(Md)
-            If CInt(Md) = 0 Then s1 += " (none)"
-            If CInt(Md) = 1 Then s1 += " (fastest)"
-            If CInt(Md) = 3 Then s1 += " (fast)"
-            If CInt(Md) = 6 Then s1 += " (standard)"
-            If CInt(Md) = 9 Then s1 += " (maximum)"
+            s1 = "Set compression to:" + vbCrLf & "level " & Md
+            If Md = 0 Then s1 += " (none)"
+            If Md = 1 Then s1 += " (fastest)"
+            If Md = 3 Then s1 += " (fast)"
+            If Md = 6 Then s1 += " (standard)"
+            If Md = 9 Then s1 += " (maximum)"
             mNode = New TreeNode(s1, 9, 9)
             Tree.Nodes(3).Nodes.Add(mNode)
         Next
