@@ -62,8 +62,7 @@ Public Class FullCompressor
             ''unpack archive
             addfold.ArchiveName = filename
             ' Unpacks into the folder that holds the archive.
-            Dim sdir As String = System.IO.Path.GetDirectoryName(addfold.ArchiveName)
-            addfold.FolderName = sdir
+            addfold.FolderName = System.IO.Path.GetDirectoryName(addfold.ArchiveName)
             cx = New CompressFiles()
             ' While rx is open, its CancelUser event sets cx.CancelD, so cx is assigned before rx
             ' is shown.
@@ -287,8 +286,7 @@ Public Class FullCompressor
                                 CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.CopyingFilesMovingToAFolder
                                 CgAnimation1.Play()
                                 ''Unpack
-                                Dim sdir As String = System.IO.Path.GetDirectoryName(addfold.ArchiveName)
-                                addfold.FolderName = sdir
+                                addfold.FolderName = System.IO.Path.GetDirectoryName(addfold.ArchiveName)
                                 cx = New CompressFiles()
                                 rx = New CancelFrm()
                                 rx.Show()
@@ -1057,10 +1055,9 @@ Public Class FullCompressor
                                 ' is written there, not here.
                                 FZIP2 = New ZipFiles
                                 FZIP2.Show()
-                                Dim ptemp As String = System.IO.Path.GetTempPath
                                 ' The temp folder is named after the Zip file, e.g. "C:\Temp\" &
                                 ' "pack" & "\" gives "C:\Temp\pack\".
-                                Dim DestinationTemp As String = ptemp & System.IO.Path.GetFileNameWithoutExtension(addfold.ZArch) & "\"
+                                Dim DestinationTemp As String = System.IO.Path.GetTempPath & System.IO.Path.GetFileNameWithoutExtension(addfold.ZArch) & "\"
                                 FZIP2.ExtractArchive(addfold.ZArch, DestinationTemp)
                             Else
                                 If addfold.ZArch = Nothing Then
@@ -1079,8 +1076,7 @@ Public Class FullCompressor
                                 CgAnimation1.Play()
                                 FZIP2 = New ZipFiles
                                 FZIP2.Show()
-                                Dim ptemp As String = System.IO.Path.GetTempPath
-                                Dim DestinationTemp As String = ptemp & System.IO.Path.GetFileNameWithoutExtension(addfold.ZArch) & "\"
+                                Dim DestinationTemp As String = System.IO.Path.GetTempPath & System.IO.Path.GetFileNameWithoutExtension(addfold.ZArch) & "\"
                                 FZIP2.ExtractArchive(addfold.ZArch, DestinationTemp)
                             Else
                                 If addfold.ZArch = Nothing Then
@@ -1110,8 +1106,7 @@ Public Class FullCompressor
                                 ' Same four-character rule the other way, e.g. "C:\out\pack.zxc"
                                 ' becomes "C:\out\pack.zip".
                                 addfold.ZArch = addfold.XArch.Substring(0, addfold.XArch.Length - 4) & ".zip"
-                                Dim ptemp As String = System.IO.Path.GetTempPath()
-                                Dim DestinationTemp As String = ptemp & System.IO.Path.GetFileNameWithoutExtension(addfold.XArch) & "\"
+                                Dim DestinationTemp As String = System.IO.Path.GetTempPath() & System.IO.Path.GetFileNameWithoutExtension(addfold.XArch) & "\"
                                 CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.CopyingFilesMovingToAFolder
                                 CgAnimation1.Play()
                                 ''DESTRACTCARCHIVA
@@ -1149,8 +1144,7 @@ Public Class FullCompressor
                         Case 3
                             'Extract from existing dalvania archive and convert in zip archive
                             If addfold.ZArch <> Nothing And addfold.XArch <> Nothing Then
-                                Dim ptemp As String = System.IO.Path.GetTempPath()
-                                Dim DestinationTemp As String = ptemp & System.IO.Path.GetFileNameWithoutExtension(addfold.XArch) & "\"
+                                Dim DestinationTemp As String = System.IO.Path.GetTempPath() & System.IO.Path.GetFileNameWithoutExtension(addfold.XArch) & "\"
                                 CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.CopyingFilesMovingToAFolder
                                 CgAnimation1.Play()
                                 ''DESTRACTCARCHIVA

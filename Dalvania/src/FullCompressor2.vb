@@ -73,9 +73,7 @@ Public Class FullCompressor2
     ''' </summary>
     Sub UnpackDirect(ByVal filename As String, ByVal t As Boolean)
         addfold.ArchiveName = filename
-        Dim foldername As String
-        foldername = System.IO.Path.GetDirectoryName(addfold.ArchiveName)
-        addfold.FolderName = foldername
+        addfold.FolderName = System.IO.Path.GetDirectoryName(addfold.ArchiveName)
         cx = New CompressFiles
         rx = New CancelFrm
         ' The cancel form is shown before the blocking call and closed after it. rx_CancelUser can
@@ -276,9 +274,7 @@ Public Class FullCompressor2
 
                     CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.search_folder
                     CgAnimation1.Play()
-                    Dim foldername As String
-                    foldername = System.IO.Path.GetDirectoryName(addfold.ArchiveName)
-                    addfold.FolderName = foldername
+                    addfold.FolderName = System.IO.Path.GetDirectoryName(addfold.ArchiveName)
                     cx = New CompressFiles
                     rx = New CancelFrm
                     rx.Show()
@@ -1659,9 +1655,7 @@ Public Class FullCompressor2
                 Dim fnum As Integer = FreeFile()
                 FileOpen(fnum, writ, OpenMode.Binary, OpenAccess.ReadWrite, OpenShare.Default)
                 FilePut(fnum, cmdline)
-                Dim FichieriNr(0) As Integer
-                FichieriNr(0) = fnum
-                FileClose(FichieriNr)
+                FileClose(fnum)
                 MsgBox("Sucssesfully created " & writ)
             End If
         Catch er As Exception

@@ -1,7 +1,6 @@
 Public Class GeneralFunctions
     Public Shared Sub OpenFile(ByVal FileName As String)
         Try
-            Dim ab As New Process
             ' Starts the file through the shell, so a document opens in the program associated
             ' with its type.
             Process.Start(FileName)
@@ -41,9 +40,7 @@ Public Class GeneralFunctions
     End Function
     Public Shared Function GetTempPath() As String
         Try
-            Dim strTempPath As String
-            strTempPath = IO.Path.GetTempPath
-            Return strTempPath
+            Return IO.Path.GetTempPath
         Catch ex As Exception
             DisplayMesaj(ex.Message)
         End Try

@@ -38,11 +38,9 @@ Partial Public Class PKIControl
     Private Sub CmbSysKey_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CmbSysKey.SelectedIndexChanged
 
         Try
-            Dim SK As PKI
             Dim InfoSysK As SystemKeys
             Dim TSK As String
 
-            SK = New PKI
             ' Picking a system key reloads both public key lists, so earlier public key choices
             ' are discarded.
             PopulatePublicKeys(CStr(CmbSysKey.SelectedItem))
@@ -88,8 +86,6 @@ Partial Public Class PKIControl
 
     Private Sub CmbMyKey_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CmbMyKey.SelectedIndexChanged
         Try
-            Dim PK As PKI
-            PK = New PKI
             Dim InfoPublicK As PublicKeys
             Dim TMK As String
             InfoPublicK = New PublicKeys(CStr(CmbMyKey.SelectedItem), CStr(CmbSysKey.SelectedItem))
@@ -112,8 +108,6 @@ Partial Public Class PKIControl
 
     Private Sub CmbYourKey_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CmbYourKey.SelectedIndexChanged
         Try
-            Dim PK As PKI
-            PK = New PKI
             Dim InfoPublicK As PublicKeys
             Dim TMK As String
             InfoPublicK = New PublicKeys(CStr(CmbYourKey.SelectedItem), CStr(CmbSysKey.SelectedItem))

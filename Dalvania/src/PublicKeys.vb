@@ -21,7 +21,6 @@ Public Class PublicKeys
             Dim Pki As New PKI
             Dim SysKeyPath As String = Pki.GetSysKeyPath(Syskey)
             Dim Path As String = SysKeyPath + Name
-            Path = Path
             Dim fs As New FileStream(Path, FileMode.OpenOrCreate)
             Dim B(0 To fs.Length - 1) As Byte
             Dim limit As Integer = fs.Length - 1
@@ -77,15 +76,13 @@ Public Class PublicKeys
     Public Sub GeneratePKI(ByVal SysKey As SystemKeys, ByVal Key1 As String, ByVal Key2 As String)
         Try
 
-            Dim D As String = SysKey.MdxA
             Dim A(0 To 255) As Long
             Dim Pk As New PKI
 
-            A = Pk.GenPublicKeyAB(Key1, D)
+            A = Pk.GenPublicKeyAB(Key1, SysKey.MdxA)
 
             Dim B(0 To 255) As Long
-            Dim E As String = SysKey.MdxB
-            B = Pk.GenPublicKeyAB(Key2, E)
+            B = Pk.GenPublicKeyAB(Key2, SysKey.MdxB)
 
 
             Dim S(0 To 255) As Long

@@ -166,9 +166,7 @@ Partial Public Class StartUp
 
     Private Sub WOutlookBar1_ItemClicked(ByVal sender As System.Object, ByVal e As LumiSoft.UI.Controls.WOutlookBar.ItemClicked_EventArgs) Handles WOutlookBar1.ItemClicked
         Try
-            Dim a As Integer = e.Item.Bar.Index
-            Dim b As Integer = e.Item.Index()
-            ItemBarClicked(a, b)
+            ItemBarClicked(e.Item.Bar.Index, e.Item.Index())
         Catch ex As Exception
 
         End Try
@@ -213,59 +211,43 @@ Partial Public Class StartUp
                 Case 0
                     Select Case itemIndex
                         Case 0
-                            Dim c As New Archive
-                            WFrame1.Frame_Form = c
+                            WFrame1.Frame_Form = New Archive
                         Case 1
-                            Dim cpr As New BaseCompressor2
-                            WFrame1.Frame_Form = cpr
+                            WFrame1.Frame_Form = New BaseCompressor2
                         Case 2
-                            Dim df As New BaseDecompress2
-                            WFrame1.Frame_Form = df
+                            WFrame1.Frame_Form = New BaseDecompress2
                         Case 3
-                            Dim ff As New BaseCFrm
-                            WFrame1.Frame_Form = ff
+                            WFrame1.Frame_Form = New BaseCFrm
                         Case 4
-                            Dim bf As New BaseDFrm
-                            WFrame1.Frame_Form = bf
+                            WFrame1.Frame_Form = New BaseDFrm
                         Case 5
-                            Dim c9 As New CompressWizard
-                            WFrame1.Frame_Form = c9
+                            WFrame1.Frame_Form = New CompressWizard
                         Case 6
-                            Dim dw As New DecompressWizard
-                            WFrame1.Frame_Form = dw
+                            WFrame1.Frame_Form = New DecompressWizard
                         Case 7
-                            Dim hw As New Helpfrm(1)
-                            WFrame1.Frame_Form = hw
+                            WFrame1.Frame_Form = New Helpfrm(1)
                     End Select
                 Case 1
                     Select Case itemIndex
                         Case 0
-                            Dim a0 As New EncryptFrm
-                            WFrame1.Frame_Form = a0
+                            WFrame1.Frame_Form = New EncryptFrm
                         Case 1
-                            Dim a1 As New BaseEncryptor
-                            WFrame1.Frame_Form = a1
+                            WFrame1.Frame_Form = New BaseEncryptor
                         Case 2
-                            Dim a2 As New BaseDecryptor
-                            WFrame1.Frame_Form = a2
+                            WFrame1.Frame_Form = New BaseDecryptor
                         Case 3
-                            Dim aw As New WizardEncrypt
-                            WFrame1.Frame_Form = aw
+                            WFrame1.Frame_Form = New WizardEncrypt
                         Case 4
-                            Dim ad As New WizardDecrypt
-                            WFrame1.Frame_Form = ad
+                            WFrame1.Frame_Form = New WizardDecrypt
                         Case 5
-                            Dim in1 As New EncryptionOptions
-                            WFrame1.Frame_Form = in1
+                            WFrame1.Frame_Form = New EncryptionOptions
                         Case 6
-                            Dim in6 As New Helpfrm
-                            WFrame1.Frame_Form = in6
+                            WFrame1.Frame_Form = New Helpfrm
                     End Select
                 Case 2
                     Select Case itemIndex
                         Case 0
-                            Dim sw As New SteganoForm
-                            WFrame1.Frame_Form = sw
+                            WFrame1.Frame_Form = New SteganoForm
                         ' The hide and unhide wizards open as separate windows, not in the frame,
                         ' so the frame stays empty after the close above.
                         Case 1
@@ -275,50 +257,37 @@ Partial Public Class StartUp
                             Dim unhw As New WizardUnHideFrm
                             unhw.Show()
                         Case 3
-                            Dim shw1 As New Helpfrm
-                            WFrame1.Frame_Form = shw1
+                            WFrame1.Frame_Form = New Helpfrm
                     End Select
                 Case 3
                     Select Case itemIndex
                         Case 0
-                            Dim shf1 As New ShredderFrm
-                            WFrame1.Frame_Form = shf1
+                            WFrame1.Frame_Form = New ShredderFrm
                         Case 1
-                            Dim shf2 As New SystemCleaner
-                            WFrame1.Frame_Form = shf2
+                            WFrame1.Frame_Form = New SystemCleaner
                         Case 2
-                            Dim shf3 As New WizardShreddder
-                            WFrame1.Frame_Form = shf3
+                            WFrame1.Frame_Form = New WizardShreddder
                         Case 3
-                            Dim shf4 As New ShredderFrm1
-                            WFrame1.Frame_Form = shf4
+                            WFrame1.Frame_Form = New ShredderFrm1
                         Case 4
-                            Dim shf5 As New Helpfrm
-                            WFrame1.Frame_Form = shf5
+                            WFrame1.Frame_Form = New Helpfrm
                     End Select
                 Case 4
                     Select Case itemIndex
                         Case 0
-                            Dim bt0 As New SynchroFolder
-                            WFrame1.Frame_Form = bt0
+                            WFrame1.Frame_Form = New SynchroFolder
                         Case 1
-                            Dim bt1 As New BurnCDFrm
-                            WFrame1.Frame_Form = bt1
+                            WFrame1.Frame_Form = New BurnCDFrm
                         Case 2
-                            Dim bt2 As New FTPandMail.FtpTransfer
-                            WFrame1.Frame_Form = bt2
+                            WFrame1.Frame_Form = New FTPandMail.FtpTransfer
                         Case 3
-                            Dim bt3 As New FTPandMail.MailFrm
-                            WFrame1.Frame_Form = bt3
+                            WFrame1.Frame_Form = New FTPandMail.MailFrm
                         Case 4
-                            Dim bt4 As New FTPandMail.HTTPFrm
-                            WFrame1.Frame_Form = bt4
+                            WFrame1.Frame_Form = New FTPandMail.HTTPFrm
                         Case 5
-                            Dim bt5 As New MyNotepad.SimplePad
-                            WFrame1.Frame_Form = bt5
+                            WFrame1.Frame_Form = New MyNotepad.SimplePad
                         Case 6
-                            Dim bt6 As New Helpfrm
-                            WFrame1.Frame_Form = bt6
+                            WFrame1.Frame_Form = New Helpfrm
                     End Select
                 Case 5
                     Select Case itemIndex
@@ -346,53 +315,40 @@ Partial Public Class StartUp
                             Dim w6 As New WizardShreddder
                             w6.ShowDialog()
                         Case 7
-                            Dim w7 As New Helpfrm
-                            WFrame1.Frame_Form = w7
+                            WFrame1.Frame_Form = New Helpfrm
                     End Select
                 Case 6
                     Select Case itemIndex
                         Case 0
-                            Dim t0 As New ToolsProcessViewFrm
-                            WFrame1.Frame_Form = t0
+                            WFrame1.Frame_Form = New ToolsProcessViewFrm
                         Case 1
-                            Dim t1 As New ToolsServicesFrm
-                            WFrame1.Frame_Form = t1
+                            WFrame1.Frame_Form = New ToolsServicesFrm
                         Case 2
-                            Dim t2 As New ToolsEnvironmentFrm
-                            WFrame1.Frame_Form = t2
+                            WFrame1.Frame_Form = New ToolsEnvironmentFrm
                         Case 3
-                            Dim t3 As New ToolsRegistryFrm
-                            WFrame1.Frame_Form = t3
+                            WFrame1.Frame_Form = New ToolsRegistryFrm
                         Case 4
-                            Dim t4 As New ToolsEventsLogFrm
-                            WFrame1.Frame_Form = t4
+                            WFrame1.Frame_Form = New ToolsEventsLogFrm
                         Case 5
-                            Dim t6 As New ToolsADSFrm
-                            WFrame1.Frame_Form = t6
+                            WFrame1.Frame_Form = New ToolsADSFrm
                         Case 6
-                            Dim t5 As New ToolsWindowsFrm
-                            WFrame1.Frame_Form = t5
+                            WFrame1.Frame_Form = New ToolsWindowsFrm
                         Case 7
-                            Dim t7 As New ToolsFindFilesFrm
-                            WFrame1.Frame_Form = t7
+                            WFrame1.Frame_Form = New ToolsFindFilesFrm
                         Case 8
-                            Dim t8 As New Helpfrm
-                            WFrame1.Frame_Form = t8
+                            WFrame1.Frame_Form = New Helpfrm
                     End Select
                 Case 7
                     Select Case itemIndex
                         Case 0
-                            Dim h As New Helpfrm(0)
-                            WFrame1.Frame_Form = h
+                            WFrame1.Frame_Form = New Helpfrm(0)
                         Case 1
-                            Dim a As New About
-                            WFrame1.Frame_Form = a
+                            WFrame1.Frame_Form = New About
                         Case 2
                             Dim l As New License
                             WFrame1.Frame_Form = l
                         Case 3
-                            Dim aa0 As New DalvaniaFrm
-                            WFrame1.Frame_Form = aa0
+                            WFrame1.Frame_Form = New DalvaniaFrm
                     End Select
                 Case 8
                     Select Case itemIndex

@@ -300,22 +300,19 @@ Public Class TreeCompressor
                     CgAnimation1.Play()
                     FC.ResetAll(LVFS, LVFOP)
                     ' The node text is the script's file name as listed from the Scripts folder.
-                    Dim str As String = e.Node.Text
-                    FC.RunScript(str, LVFS)
+                    FC.RunScript(e.Node.Text, LVFS)
 
                 Case 5
                     CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.eAVITypeSearch
                     CgAnimation1.Play()
                     FC.ResetAll(LVFS, LVFOP)
-                    Dim str As String = e.Node.Text
-                    FC.RunScript(str, LVFS)
+                    FC.RunScript(e.Node.Text, LVFS)
 
                 Case 6
                     CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.eAVITypeSearch
                     CgAnimation1.Play()
                     FC.ResetAll(LVFS, LVFOP)
-                    Dim str As String = e.Node.Text
-                    FC.RunScript(str, LVFS)
+                    FC.RunScript(e.Node.Text, LVFS)
 
                 Case 7
                     Select Case e.Node.Index

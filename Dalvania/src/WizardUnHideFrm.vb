@@ -56,7 +56,6 @@ Public Class WizardUnHideFrm
             PnlHide.Controls.Add(MainSteganoUnhide1)
 
         Catch ex As Exception
-            Dim e As Exception = ex
         End Try
     End Sub
     ''' <summary>
@@ -148,7 +147,6 @@ Public Class WizardUnHideFrm
                 Button2.Enabled = False
             End If
         Catch ex As Exception
-            Dim e As Exception = ex
         End Try
     End Sub
     Private Sub addfold_UpdatePercent(ByVal Percent As Integer) Handles addfold.UpdatePercent
@@ -156,7 +154,6 @@ Public Class WizardUnHideFrm
             ' Values above 100 are ignored, so the bar never gets an out-of-range value.
             If Percent <= 100 Then axp.Value = Percent
         Catch ex As Exception
-            Dim e As Exception = ex
         End Try
     End Sub
     Private Sub cx_CompressFileProgres(ByVal Mesaj As String) Handles cx.CompressFileProgres
@@ -166,7 +163,6 @@ Public Class WizardUnHideFrm
         Try
             axp.Value = Perc
         Catch ex As Exception
-            Dim e As Exception = ex
         End Try
     End Sub
     ''' <summary>
@@ -182,7 +178,6 @@ Public Class WizardUnHideFrm
             ' Next is enabled even when the password is empty.
             Button2.Enabled = True
         Catch ex As Exception
-            Dim et As Exception = ex
         End Try
     End Sub
     ''' <summary>
