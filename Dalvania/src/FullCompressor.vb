@@ -1527,11 +1527,11 @@ Public Class FullCompressor
             ' description.
             Dim lvl As Integer = Convert.ToInt32(NumericUpDown1.Value)
             Dim mesaj As String = "Compression Level: " & lvl
-            If lvl = 0 Then mesaj = mesaj & " (none)"
-            If lvl = 1 Then mesaj = mesaj & " (fastest)"
-            If lvl = 3 Then mesaj = mesaj & " (fast)"
-            If lvl = 6 Then mesaj = mesaj & " (standard)"
-            If lvl = 9 Then mesaj = mesaj & " (maximum)"
+            If lvl = ZLIBTOOLLib.enumCompressionLevel.None Then mesaj = mesaj & " (none)"
+            If lvl = ZLIBTOOLLib.enumCompressionLevel.Fastest Then mesaj = mesaj & " (fastest)"
+            If lvl = ZLIBTOOLLib.enumCompressionLevel.Fast Then mesaj = mesaj & " (fast)"
+            If lvl = ZLIBTOOLLib.enumCompressionLevel.Standard Then mesaj = mesaj & " (standard)"
+            If lvl = ZLIBTOOLLib.enumCompressionLevel.Maximum Then mesaj = mesaj & " (maximum)"
             Label4.Text = mesaj
             Axlc.Value = lvl
             ' The integer is cast straight to the enum, so members are taken by their numeric

@@ -1333,19 +1333,19 @@ Public Class FullCompressor2
             mynr = Convert.ToInt32(NumericUpDown1.Value)
             Dim cmptext As String
             cmptext = "Compression Level: " & mynr
-            If (mynr = 0) Then
+            If (mynr = ZLIBTOOLLib.enumCompressionLevel.None) Then
                 cmptext = cmptext + " (none)"
             End If
-            If (mynr = 1) Then
+            If (mynr = ZLIBTOOLLib.enumCompressionLevel.Fastest) Then
                 cmptext = cmptext + " (fastest)"
             End If
-            If (mynr = 3) Then
+            If (mynr = ZLIBTOOLLib.enumCompressionLevel.Fast) Then
                 cmptext = cmptext + " (fast)"
             End If
-            If (mynr = 6) Then
+            If (mynr = ZLIBTOOLLib.enumCompressionLevel.Standard) Then
                 cmptext = cmptext + " (standard)"
             End If
-            If (mynr = 9) Then
+            If (mynr = ZLIBTOOLLib.enumCompressionLevel.Maximum) Then
                 cmptext = cmptext + " (maximum)"
             End If
 

@@ -19,7 +19,7 @@ Public Class TreeCompressor
         ' KeepSt starts True to match CheckBox1, which the designer sets as checked.
         FC.KeepSt = True
         ' Level 9 matches the "Compression level: 9" text that Label3 shows at startup.
-        AxZlib.Level = 9
+        AxZlib.Level = ZLIBTOOLLib.enumCompressionLevel.Maximum
 
     End Sub
 #End Region
@@ -86,11 +86,11 @@ Public Class TreeCompressor
         ' 9. Tree_AfterSelect uses the index directly as the level.
         For Md = 0 To 9
             s1 = "Set compression to:" + vbCrLf & "level " & Md
-            If Md = 0 Then s1 += " (none)"
-            If Md = 1 Then s1 += " (fastest)"
-            If Md = 3 Then s1 += " (fast)"
-            If Md = 6 Then s1 += " (standard)"
-            If Md = 9 Then s1 += " (maximum)"
+            If Md = ZLIBTOOLLib.enumCompressionLevel.None Then s1 += " (none)"
+            If Md = ZLIBTOOLLib.enumCompressionLevel.Fastest Then s1 += " (fastest)"
+            If Md = ZLIBTOOLLib.enumCompressionLevel.Fast Then s1 += " (fast)"
+            If Md = ZLIBTOOLLib.enumCompressionLevel.Standard Then s1 += " (standard)"
+            If Md = ZLIBTOOLLib.enumCompressionLevel.Maximum Then s1 += " (maximum)"
             mNode = New TreeNode(s1, 9, 9)
             Tree.Nodes(3).Nodes.Add(mNode)
         Next

@@ -166,13 +166,13 @@ Public Class WizardEncrypt
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
 
         Try
-            CgAnimation1.AVIFileType = 150
+            CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource150
 
             LVFS.BeginUpdate()
             ' CheckBox1 is the "Keep folder structure" option.
             addfold.BrowseFolder(LVFS, CheckBox1.Checked)
             LVFS.EndUpdate()
-            CgAnimation1.AVIFileType = 166
+            CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource166
 
         Catch ex As Exception
 
@@ -181,10 +181,10 @@ Public Class WizardEncrypt
     End Sub
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Try
-            CgAnimation1.AVIFileType = 151
+            CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource151
 
             addfold.BrowseFiles(LVFS)
-            CgAnimation1.AVIFileType = 166
+            CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource166
         Catch ex As Exception
 
         End Try
@@ -194,9 +194,9 @@ Public Class WizardEncrypt
 
 
         Try
-            CgAnimation1.AVIFileType = 163
+            CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource163
             addfold.ResetAll(LVFS)
-            CgAnimation1.AVIFileType = 166
+            CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource166
         Catch ex As Exception
 
         End Try
@@ -204,11 +204,11 @@ Public Class WizardEncrypt
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Try
 
-            CgAnimation1.AVIFileType = 0
+            CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource0
             If addfold.VerifyFileS = True Then
                 DisplayMesaj("All files are OK!")
             End If
-            CgAnimation1.AVIFileType = 166
+            CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource166
 
         Catch ex As Exception
 

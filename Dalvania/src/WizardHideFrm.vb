@@ -94,7 +94,7 @@ Public Class WizardHideFrm
             ' action runs.
             Select Case e.Button.Tag
                 Case 0
-                    CgAnimation1.AVIFileType = CType(151, CG.Animation.CGAVIFileType)
+                    CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.Resource151
                     Call addfold.BrowseFiles(Me.LVFS)
                 Case 1
                     CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.URAVIFILETYPE_AllOther
