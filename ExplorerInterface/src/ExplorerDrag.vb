@@ -37,7 +37,7 @@ Partial Public Class ExplorerDrag
     ''' </summary>
     Public Event ErrorMesaj(ByVal ms As String)
 
-    Dim testTime As DateTime
+    Dim NoDate As DateTime
     Dim LastSelectedCSI As CShItem
 
     ''' <summary>
@@ -118,7 +118,7 @@ Partial Public Class ExplorerDrag
                         .SubItems.Add(pit.TypeName)
                         If pit.IsDisk = True Then
                             .SubItems.Add("")
-                        ElseIf pit.LastWriteTime = testTime Then
+                        ElseIf pit.LastWriteTime = NoDate Then
                             .SubItems.Add("")
                         Else
                             .SubItems.Add(pit.LastWriteTime)
@@ -287,13 +287,13 @@ Partial Public Class ExplorerDrag
                 If .SelectedItems.Count > 0 Then
                     Dim ddo As Windows.Forms.DataObject
                     ' ArrayList for pidls
-                    Dim alSelectedPidls As New ArrayList
+                    Dim alSelectedItems As New ArrayList
                     Dim i As Integer
                     ' One path slot per selected item. Each path is taken from the CShItem held in
                     ' the item's Tag.
                     Dim strA(.SelectedItems.Count - 1) As String
                     For Each it As ListViewItem In .SelectedItems
-                        alSelectedPidls.Add(it.Tag)
+                        alSelectedItems.Add(it.Tag)
                         strA(i) = CType(it.Tag, CShItem).Path
                         i += 1
                     Next
@@ -302,7 +302,7 @@ Partial Public Class ExplorerDrag
                     ' ArrayList of CShItem objects is stored under its own type name.
                     ddo = New DataObject
                     ' Get HGLOBAL with shell IDLists
-                    Dim hglb As IO.MemoryStream = CProcDataObject.MakeShellIDArray(alSelectedPidls)
+                    Dim hglb As IO.MemoryStream = CProcDataObject.MakeShellIDArray(alSelectedItems)
                     With ddo
                         ' add pidls as ShellIDArray
                         If Not (hglb Is Nothing) Then
@@ -310,7 +310,7 @@ Partial Public Class ExplorerDrag
                         End If
                         .SetData("FileDrop", True, strA)
                         ' add filenames as FileDrop
-                        .SetData(alSelectedPidls) ' add cShellItems
+                        .SetData(alSelectedItems) ' add cShellItems
                     End With
                     Dim de As DragDropEffects
                     ' A right-button drag also offers Link.
@@ -390,7 +390,7 @@ Partial Public Class ExplorerDrag
                     .SubItems.Add(csi.TypeName)
                     If csi.IsDisk = True Then
                         .SubItems.Add("")
-                    ElseIf csi.LastWriteTime = testTime Then
+                    ElseIf csi.LastWriteTime = NoDate Then
                         .SubItems.Add("")
                     Else
                         .SubItems.Add(csi.LastWriteTime)
@@ -670,7 +670,7 @@ Partial Public Class ExplorerDrag
                     .SubItems.Add(csi.TypeName)
                     If csi.IsDisk = True Then
                         .SubItems.Add("")
-                    ElseIf csi.LastWriteTime = testTime Then
+                    ElseIf csi.LastWriteTime = NoDate Then
                         .SubItems.Add("")
                     Else
                         .SubItems.Add(csi.LastWriteTime)
@@ -740,9 +740,9 @@ Partial Public Class ExplorerDrag
                     strFolder = CSI.Path
                     Process.Start("explorer.exe", """" & strFolder & """")
                 Else
-                    Dim DI As New System.IO.FileInfo(CSI.Path)
+                    Dim FI As New System.IO.FileInfo(CSI.Path)
 
-                    strFolder = """" & DI.FullName & """"
+                    strFolder = """" & FI.FullName & """"
 
                     Process.Start("wordpad.exe", strFolder)
 
@@ -762,11 +762,11 @@ Partial Public Class ExplorerDrag
                     strFolder = CSI.Path
                     Process.Start("explorer.exe", """" & strFolder & """")
                 Else
-                    Dim DI As New System.IO.FileInfo(CSI.Path)
+                    Dim FI As New System.IO.FileInfo(CSI.Path)
 
                     ' For a file, Explorer opens the folder that contains it. A folder is opened
                     ' itself.
-                    strFolder = """" & DI.DirectoryName & """"
+                    strFolder = """" & FI.DirectoryName & """"
 
                     Process.Start("explorer.exe", strFolder)
                 End If
@@ -891,7 +891,7 @@ Partial Public Class ExplorerDrag
                     .SubItems.Add(csi.TypeName)
                     If csi.IsDisk = True Then
                         .SubItems.Add("")
-                    ElseIf csi.LastWriteTime = testTime Then
+                    ElseIf csi.LastWriteTime = NoDate Then
                         .SubItems.Add("")
                     Else
                         .SubItems.Add(csi.LastWriteTime)

@@ -146,9 +146,9 @@ Public Class ShellList
                         If wCshItem.IsDisk Then
                             .SubItems.Add("")
                         Else
-                            ' A LastWriteTime equal to testTime leaves the Modified column blank
+                            ' A LastWriteTime equal to NoDate leaves the Modified column blank
                             ' instead of showing a date.
-                            If wCshItem.LastWriteTime = testTime Then
+                            If wCshItem.LastWriteTime = NoDate Then
                                 .SubItems.Add("")
                             Else
                                 .SubItems.Add(wCshItem.LastWriteTime)
@@ -402,7 +402,7 @@ Public Class ShellList
                         If wCshItem.IsDisk Then
                             .SubItems.Add("")
                         Else
-                            If wCshItem.LastWriteTime = testTime Then
+                            If wCshItem.LastWriteTime = NoDate Then
                                 .SubItems.Add("")
                             Else
                                 .SubItems.Add(wCshItem.LastWriteTime)
@@ -439,6 +439,6 @@ Public Class ShellList
         End Try
     End Sub
     Private Shared Event1 As New System.Threading.ManualResetEvent(True)
-    Private testTime As Date
+    Private NoDate As Date
     Private LastSelectedCSI As CShItem
 End Class

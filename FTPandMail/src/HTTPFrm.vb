@@ -14,7 +14,7 @@ Public Class HTTPFrm
     ''' file on closing. It starts with one Nothing element, which LoadHistory overwrites with the
     ''' first line of the file.
     ''' </summary>
-    Dim FilesHistory(0) As String
+    Dim AddressHistory(0) As String
 
     ' Create a builder that will create the web archives.
 #Region "Helper methods and global variables used for this sample"
@@ -118,7 +118,7 @@ Public Class HTTPFrm
     End Sub
 
     ' Here we setup any options that must be set before we begin.
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub HTTPFrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Setup our form defaults
 
         ' Setup default filename
@@ -472,7 +472,7 @@ Public Class HTTPFrm
 
     ''' <summary>
     ''' Page sizes and margins are in hundredths of an inch, the same unit the print Graphics uses
-    ''' by default, so LinesPerPage and CharsPerLine hold the printable height and width, not
+    ''' by default, so PrintHeight and PrintWidth hold the printable height and width, not
     ''' counts. Letter paper (850 x 1100) with margins of 100 gives 650 wide by 900 high.
     ''' </summary>
     Private Sub pdoc_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pdoc.PrintPage
@@ -480,13 +480,13 @@ Public Class HTTPFrm
             Dim _font As New Font("Microsoft Sans Serif", 10)
 
             Dim CharsFitted As Integer, LineCount As Integer, LinesFilled As Integer
-            Dim LinesPerPage As Integer, CharsPerLine As Integer
+            Dim PrintHeight As Integer, PrintWidth As Integer
             Dim MarginLeft As Integer, MarginTop As Integer
             Dim PrintRect As RectangleF
 
             With pdoc.DefaultPageSettings
-                LinesPerPage = .PaperSize.Height - .Margins.Top - .Margins.Bottom
-                CharsPerLine = .PaperSize.Width - .Margins.Left - .Margins.Right
+                PrintHeight = .PaperSize.Height - .Margins.Top - .Margins.Bottom
+                PrintWidth = .PaperSize.Width - .Margins.Left - .Margins.Right
                 MarginLeft = .Margins.Left
                 MarginTop = .Margins.Top
             End With
@@ -495,17 +495,17 @@ Public Class HTTPFrm
             ' the margins are not swapped.
             If pdoc.DefaultPageSettings.Landscape Then
                 Dim temp As Integer
-                temp = LinesPerPage
-                LinesPerPage = CharsPerLine
-                CharsPerLine = temp
+                temp = PrintHeight
+                PrintHeight = PrintWidth
+                PrintWidth = temp
             End If
-            LineCount = LinesPerPage / _font.Height
+            LineCount = PrintHeight / _font.Height
 
-            PrintRect = New RectangleF(MarginLeft, MarginTop, CharsPerLine, LinesPerPage)
+            PrintRect = New RectangleF(MarginLeft, MarginTop, PrintWidth, PrintHeight)
             Dim SF As New StringFormat(StringFormatFlags.LineLimit)
             ' CharsFitted is how many characters of the remaining text fit in the box; Mid is
             ' 1-based, hence MyStrCount + 1.
-            e.Graphics.MeasureString(Mid(RichTextBox1.Text, MyStrCount + 1), _font, New SizeF(CharsPerLine, LinesPerPage), SF, CharsFitted, LinesFilled)
+            e.Graphics.MeasureString(Mid(RichTextBox1.Text, MyStrCount + 1), _font, New SizeF(PrintWidth, PrintHeight), SF, CharsFitted, LinesFilled)
             e.Graphics.DrawString(Mid(RichTextBox1.Text, MyStrCount + 1), _font, Brushes.Black, PrintRect, SF)
 
             ' With 5000 characters and 1800 fitting per page, pages start at offsets 0, 1800 and
@@ -578,7 +578,7 @@ Public Class HTTPFrm
     End Function
 
     ''' <summary>
-    ''' Fills FilesHistory and ComboBox1 in file order. Reading stops at the first empty line, so
+    ''' Fills AddressHistory and ComboBox1 in file order. Reading stops at the first empty line, so
     ''' entries after a blank line are not loaded; the first line is stored before the loop tests
     ''' it.
     ''' </summary>
@@ -596,8 +596,8 @@ Public Class HTTPFrm
 
                 LinieSir = SirCitit.ReadLine()
                 Contor = 0
-                ReDim Preserve FilesHistory(Contor)
-                FilesHistory(Contor) = LinieSir
+                ReDim Preserve AddressHistory(Contor)
+                AddressHistory(Contor) = LinieSir
                 ComboBox1.Items.Add(LinieSir)
                 While Not (LinieSir = String.Empty)
                     LinieSir = SirCitit.ReadLine()
@@ -605,8 +605,8 @@ Public Class HTTPFrm
 
 
                         Contor = Contor + 1
-                        ReDim Preserve FilesHistory(Contor)
-                        FilesHistory(Contor) = LinieSir
+                        ReDim Preserve AddressHistory(Contor)
+                        AddressHistory(Contor) = LinieSir
                         ComboBox1.Items.Add(LinieSir)
                     End If
                 End While
@@ -615,8 +615,8 @@ Public Class HTTPFrm
             Else
                 Dim SirScriere As New System.IO.StreamWriter(PathFile, False)
                 SirScriere.WriteLine(UrlTextBox.Text)
-                ReDim Preserve FilesHistory(0)
-                FilesHistory(0) = UrlTextBox.Text
+                ReDim Preserve AddressHistory(0)
+                AddressHistory(0) = UrlTextBox.Text
                 SirScriere.Flush()
                 SirScriere.Close()
             End If
@@ -632,22 +632,22 @@ Public Class HTTPFrm
     Private Sub AddAddress(ByVal Adresa As String)
         Try
 
-            Dim MaxElements As Long
-            MaxElements = FilesHistory.Length - 1
+            Dim LastIndex As Long
+            LastIndex = AddressHistory.Length - 1
 
             Dim Cont, ii As Integer
             Dim AdresaExistenta As Boolean
             AdresaExistenta = False
-            For ii = 0 To MaxElements
-                If FilesHistory(ii) = Adresa Then
+            For ii = 0 To LastIndex
+                If AddressHistory(ii) = Adresa Then
                     AdresaExistenta = True
                     Exit For
                 End If
             Next
 
             If Not (AdresaExistenta) Then
-                ReDim Preserve FilesHistory(MaxElements + 1)
-                FilesHistory(MaxElements + 1) = Adresa
+                ReDim Preserve AddressHistory(LastIndex + 1)
+                AddressHistory(LastIndex + 1) = Adresa
                 ComboBox1.Items.Add(Adresa)
             End If
         Catch ex As Exception
@@ -668,8 +668,8 @@ Public Class HTTPFrm
             Dim Contor As Long
             ' Every entry is written one per line; an empty or Nothing entry becomes a blank line,
             ' where the next LoadHistory stops reading.
-            For Contor = 0 To FilesHistory.Length - 1
-                SirScriere.WriteLine(FilesHistory(Contor))
+            For Contor = 0 To AddressHistory.Length - 1
+                SirScriere.WriteLine(AddressHistory(Contor))
             Next
 
             SirScriere.Flush()

@@ -52,8 +52,8 @@ Partial Public Class MailFrm
     ''' The array starts with one Nothing element, which compares equal to "". The save step skips
     ''' empty entries, so that slot is never written.
     ''' </summary>
-    Private FilesHistory(0) As String
-    Private FilesHistoryTo(0) As String
+    Private FromHistory(0) As String
+    Private ToHistory(0) As String
 
     Private WithEvents SMTPSrv As DotNetOpenMail.SmtpServer
     Private WithEvents SmtpLog As MailLogin
@@ -252,20 +252,20 @@ Partial Public Class MailFrm
 
                 Dim sr As System.IO.StreamReader = New System.IO.StreamReader(FileName)
                 ' The first line is stored before the loop, even when the file is empty.
-                Dim TextFile As String = sr.ReadLine()
+                Dim Line As String = sr.ReadLine()
 
                 Dim count As Long = 0
-                ReDim Preserve FilesHistory(count)
-                FilesHistory(count) = TextFile
-                ComboBox1.Items.Add(TextFile)
+                ReDim Preserve FromHistory(count)
+                FromHistory(count) = Line
+                ComboBox1.Items.Add(Line)
 
-                Do While TextFile <> String.Empty
-                    TextFile = sr.ReadLine()
-                    If TextFile <> String.Empty Then
+                Do While Line <> String.Empty
+                    Line = sr.ReadLine()
+                    If Line <> String.Empty Then
                         count += 1
-                        ReDim Preserve FilesHistory(count)
-                        FilesHistory(count) = TextFile
-                        ComboBox1.Items.Add(TextFile)
+                        ReDim Preserve FromHistory(count)
+                        FromHistory(count) = Line
+                        ComboBox1.Items.Add(Line)
                     End If
                 Loop
                 sr.Close()
@@ -289,25 +289,25 @@ Partial Public Class MailFrm
 
 
                 Dim sr As System.IO.StreamReader = New System.IO.StreamReader(FileName)
-                Dim TextFile As String = sr.ReadLine()
+                Dim Line As String = sr.ReadLine()
 
                 Dim count As Long = 0
-                ReDim Preserve FilesHistoryTo(count)
-                FilesHistoryTo(count) = TextFile
-                ComboBox2.Items.Add(TextFile)
+                ReDim Preserve ToHistory(count)
+                ToHistory(count) = Line
+                ComboBox2.Items.Add(Line)
                 ' One To history feeds the To, Cc and Bcc lists.
-                ComboBox3.Items.Add(TextFile)
-                ComboBox4.Items.Add(TextFile)
+                ComboBox3.Items.Add(Line)
+                ComboBox4.Items.Add(Line)
 
-                Do While TextFile <> String.Empty
-                    TextFile = sr.ReadLine()
-                    If TextFile <> String.Empty Then
+                Do While Line <> String.Empty
+                    Line = sr.ReadLine()
+                    If Line <> String.Empty Then
                         count += 1
-                        ReDim Preserve FilesHistoryTo(count)
-                        FilesHistoryTo(count) = TextFile
-                        ComboBox2.Items.Add(TextFile)
-                        ComboBox3.Items.Add(TextFile)
-                        ComboBox4.Items.Add(TextFile)
+                        ReDim Preserve ToHistory(count)
+                        ToHistory(count) = Line
+                        ComboBox2.Items.Add(Line)
+                        ComboBox3.Items.Add(Line)
+                        ComboBox4.Items.Add(Line)
                     End If
                 Loop
                 sr.Close()
@@ -321,22 +321,22 @@ Partial Public Class MailFrm
 
     Private Sub AddAddress(ByVal Adresa As String)
         Dim i As Integer
-        Dim Siter As Boolean
+        Dim Found As Boolean
         Dim count As Long
         Try
             ' Linear search for an exact match. Only a new address grows the array by one slot and
             ' is added to the list.
-            count = FilesHistory.Length - 1
-            Siter = False
+            count = FromHistory.Length - 1
+            Found = False
             For i = 0 To count
-                If FilesHistory(i) = Adresa Then
-                    Siter = True
+                If FromHistory(i) = Adresa Then
+                    Found = True
                     Exit For
                 End If
             Next
-            If Siter = False Then
-                ReDim Preserve FilesHistory(count + 1)
-                FilesHistory(count + 1) = Adresa
+            If Found = False Then
+                ReDim Preserve FromHistory(count + 1)
+                FromHistory(count + 1) = Adresa
                 ComboBox1.Items.Add(Adresa)
             End If
         Catch ex As Exception
@@ -345,20 +345,20 @@ Partial Public Class MailFrm
     End Sub
     Private Sub AddAddressTo(ByVal Adresa As String)
         Dim i As Integer
-        Dim Siter As Boolean
+        Dim Found As Boolean
         Dim count As Long
         Try
-            count = FilesHistoryTo.Length - 1
-            Siter = False
+            count = ToHistory.Length - 1
+            Found = False
             For i = 0 To count
-                If FilesHistoryTo(i) = Adresa Then
-                    Siter = True
+                If ToHistory(i) = Adresa Then
+                    Found = True
                     Exit For
                 End If
             Next
-            If Siter = False Then
-                ReDim Preserve FilesHistoryTo(count + 1)
-                FilesHistoryTo(count + 1) = Adresa
+            If Found = False Then
+                ReDim Preserve ToHistory(count + 1)
+                ToHistory(count + 1) = Adresa
                 ComboBox2.Items.Add(Adresa)
                 ComboBox3.Items.Add(Adresa)
                 ComboBox4.Items.Add(Adresa)
@@ -377,9 +377,9 @@ Partial Public Class MailFrm
             ' failure after the delete can leave the file missing or partly written.
             File.Delete(FileName)
             sw = New System.IO.StreamWriter(FileName, True)
-            For loop1 = 0 To FilesHistory.Length - 1
-                If FilesHistory(loop1) <> String.Empty Then
-                    sw.WriteLine(FilesHistory(loop1))
+            For loop1 = 0 To FromHistory.Length - 1
+                If FromHistory(loop1) <> String.Empty Then
+                    sw.WriteLine(FromHistory(loop1))
                 End If
             Next
             sw.Flush()
@@ -397,9 +397,9 @@ Partial Public Class MailFrm
             FileName = Application.StartupPath & "\MailHistoryTo.txt"
             File.Delete(FileName)
             sw = New System.IO.StreamWriter(FileName, True)
-            For loop1 = 0 To FilesHistoryTo.Length - 1
-                If FilesHistoryTo(loop1) <> String.Empty Then
-                    sw.WriteLine(FilesHistoryTo(loop1))
+            For loop1 = 0 To ToHistory.Length - 1
+                If ToHistory(loop1) <> String.Empty Then
+                    sw.WriteLine(ToHistory(loop1))
                 End If
             Next
             sw.Flush()

@@ -1,17 +1,17 @@
 Public Class MailLogin
     Inherits System.Windows.Forms.Form
 
-    Public Sub New(ByVal vx As String)
+    Public Sub New(ByVal Address As String)
         MyBase.New()
 
         'This call is required by the Windows Form Designer.
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
-        txtuser.Text = vx
+        txtuser.Text = Address
         Dim l As Integer
-        l = vx.LastIndexOf("@")
-        TextBox1.Text = vx.Substring(l + 1)
+        l = Address.LastIndexOf("@")
+        TextBox1.Text = Address.Substring(l + 1)
 
     End Sub
 

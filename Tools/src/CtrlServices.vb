@@ -150,7 +150,7 @@ Partial Public Class CtrlServices
 
 	Private Sub UpdateServiceStatus()
 		Dim lvItem As ListViewItem
-		Dim ServiceName As String
+		Dim DisplayName As String
 		Dim svc As ServiceController
 		Try
 			fUpdatingUI = True
@@ -160,10 +160,10 @@ Partial Public Class CtrlServices
 			' grabbing the service name and then refreshing
 			' the status for that service.
 			For Each lvItem In lvServices.Items
-				ServiceName = CStr(lvItem.Text)
+				DisplayName = CStr(lvItem.Text)
 				' The row text is the display name, the same key used when the collection was
 				' filled.
-				svc = CType(mcolSvcs.Item(ServiceName), ServiceController)
+				svc = CType(mcolSvcs.Item(DisplayName), ServiceController)
 				' Without Refresh the controller would keep reporting its cached status.
 				svc.Refresh()
 				lvItem.SubItems(1).Text = svc.Status.ToString()
@@ -182,7 +182,7 @@ Partial Public Class CtrlServices
 		Dim svc As ServiceProcess.ServiceController
 		Dim arrSubSvcs() As ServiceProcess.ServiceController
 		Dim lvItem As ListViewItem
-		Dim ServiceName As String
+		Dim DisplayName As String
 		Dim LocColor As Color
 		Dim i As Integer
 
@@ -190,8 +190,8 @@ Partial Public Class CtrlServices
 			' With no row selected, msvc, the buttons and the dependents list keep their last
 			' state.
 			If lvServices.SelectedItems.Count = 1 Then
-				ServiceName = lvServices.SelectedItems(0).SubItems(0).Text
-				msvc = CType(mcolSvcs.Item(ServiceName), ServiceController)
+				DisplayName = lvServices.SelectedItems(0).SubItems(0).Text
+				msvc = CType(mcolSvcs.Item(DisplayName), ServiceController)
 				' Find and setup dependant services.
 				' Reset the list before adding the new values
 				arrSubSvcs = msvc.ServicesDependedOn

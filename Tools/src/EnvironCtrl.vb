@@ -485,7 +485,7 @@ Public Class EnvironCtrl
     Private Sub AddNameValuePair(ByVal Item As String, ByVal SubItem As String)
         Dim myItem As ListViewItem
         Dim l As Integer
-        Dim CuAlbastru As Color
+        Dim RowColor As Color
         Try
             myItem = ListView1.Items.Add(Item, 1)
             myItem.SubItems.Add(SubItem)
@@ -495,11 +495,11 @@ Public Class EnvironCtrl
             ' WhiteSmoke, Gainsboro, WhiteSmoke.
             l = ListView1.Items.Count - 1
             If l Mod 2 = 0 Then
-                CuAlbastru = Color.WhiteSmoke
+                RowColor = Color.WhiteSmoke
             Else
-                CuAlbastru = Color.Gainsboro
+                RowColor = Color.Gainsboro
             End If
-            ListView1.Items(l).BackColor = CuAlbastru
+            ListView1.Items(l).BackColor = RowColor
         Catch ex As Exception
             RaiseEvent Eroare(ex.Message)
         End Try
