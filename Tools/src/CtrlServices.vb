@@ -160,7 +160,7 @@ Partial Public Class CtrlServices
 			' grabbing the service name and then refreshing
 			' the status for that service.
 			For Each lvItem In lvServices.Items
-				DisplayName = CStr(lvItem.Text)
+				DisplayName = lvItem.Text
 				' The row text is the display name, the same key used when the collection was
 				' filled.
 				svc = CType(mcolSvcs.Item(DisplayName), ServiceController)

@@ -186,12 +186,12 @@ End Sub
                        tsTotal = pt.TotalProcessorTime
                        ' Share of total time spent in user mode. For example, 30 user ticks of
                        ' 120 total gives 0.25, which "#0%" shows as "25%".
-                       pct = CDbl(tsUser.Ticks / tsTotal.Ticks)
+                       pct = tsUser.Ticks / tsTotal.Ticks
                        strUser = pct.ToString("#0%")
                        ' With no user time the division can be 0/0. Double division gives NaN for
                        ' that, so the text is forced to "0%".
                        If tsUser.Ticks = 0 Then strUser = "0%"
-                       pct = CDbl(tsPriv.Ticks / tsTotal.Ticks)
+                       pct = tsPriv.Ticks / tsTotal.Ticks
                        strPriv = pct.ToString("#0%")
                        If tsPriv.Ticks = 0 Then strPriv = "0%"
                        ' Formats as days.hours:minutes:seconds, two digits each. For example, 1
@@ -309,14 +309,14 @@ End Sub
 
                ' Running sums for the _Total row. A TimeSpan starts at zero, so the first Add
                ' gives the first process's time.
-               tsT = CType(tsT.Add(tsTotal), TimeSpan)
-               tsP = CType(tsP.Add(tsPriv), TimeSpan)
-               tsS = CType(tsS.Add(tsUser), TimeSpan)
+               tsT = tsT.Add(tsTotal)
+               tsP = tsP.Add(tsPriv)
+               tsS = tsS.Add(tsUser)
 
-               pct = CDbl(tsUser.Ticks / tsTotal.Ticks)
+               pct = tsUser.Ticks / tsTotal.Ticks
                strUser = pct.ToString("#0%")
                If tsUser.Ticks = 0 Then strUser = "0%"
-               pct = CDbl(tsPriv.Ticks / tsTotal.Ticks)
+               pct = tsPriv.Ticks / tsTotal.Ticks
                strPriv = pct.ToString("#0%")
                If tsPriv.Ticks = 0 Then strPriv = "0%"
 
@@ -351,10 +351,10 @@ End Sub
            Next
 
            ' add _Total
-           pct = CDbl(tsS.Ticks / tsT.Ticks)
+           pct = tsS.Ticks / tsT.Ticks
            strPA = pct.ToString("#0%")
            strUser = strPA
-           pct = CDbl(tsP.Ticks / tsT.Ticks)
+           pct = tsP.Ticks / tsT.Ticks
            strPA = pct.ToString("#0%")
            strPriv = strPA
            Dim tb(6) As String
@@ -480,7 +480,7 @@ End Sub
                Dim m As System.Diagnostics.ProcessModule
                ' The row index selects the module, relying on mcolModules being filled in row
                ' order.
-               Dim id As Integer = CInt(lv.SelectedItems(0).Index)
+               Dim id As Integer = lv.SelectedItems(0).Index
                m = mcolModules(id)
                EnumModule(m)
            End If
@@ -543,7 +543,7 @@ End Sub
                Dim pid As String
                Dim p As System.Diagnostics.Process
                ' Subitem 1 is the PID column.
-               pid = CStr(lv.SelectedItems(0).SubItems(1).Text)
+               pid = lv.SelectedItems(0).SubItems(1).Text
                If pid = PID_NA Then
                    lvProcessDetail.Items.Clear()
                    lvThreads.Items.Clear()
@@ -574,7 +574,7 @@ End Sub
            If lvProcesses.SelectedItems.Count = 1 Then
                Dim pid As String
                Dim p As System.Diagnostics.Process
-               pid = CStr(lvProcesses.SelectedItems(0).SubItems(1).Text)
+               pid = lvProcesses.SelectedItems(0).SubItems(1).Text
                ' The panes are cleared before Kill so they do not go on showing the ended
                ' process. The list is rebuilt afterwards.
                lvProcessDetail.Items.Clear()
