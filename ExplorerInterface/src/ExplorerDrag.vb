@@ -714,8 +714,7 @@ Partial Public Class ExplorerDrag
             If lv1.SelectedItems.Count = 1 Then
                 Dim CSI As CShItem = CType(lv1.SelectedItems(0).Tag, CShItem)
                 If CSI.IsFolder Then
-                    Dim s As String = CSI.Path
-                    Process.Start("explorer.exe", """" & s & """")
+                    Process.Start("explorer.exe", """" & CSI.Path & """")
                 Else
 
                     Process.Start(CSI.Path)

@@ -369,14 +369,12 @@ Public Class FtpFunctions
     Public Function FtpCommand(ByVal strCommand As String) As String
         If mConnected Then
             Try
-                Dim strMsg As String
                 mBytes = Nothing
 
                 RaiseEvent ServerCalled(strCommand & vbCrLf)
                 mBytes = Encoding.ASCII.GetBytes(strCommand & vbCrLf)
                 mNetStream.Write(mBytes, 0, mBytes.Length)
-                strMsg = Me.GetResponse()
-                Return strMsg
+                Return Me.GetResponse()
 
             Catch e As Exception
                 RaiseEvent ErrorOccured(EC.FTPCommandFailed, e.ToString)

@@ -542,9 +542,7 @@ Public Class HTTPFrm
             lngTemp2 = InStr(strContent, ">")
 
             Do While (lngTemp1 <> 0) And (lngTemp2 <> 0) And (lngTemp2 > lngTemp1)
-                Dim Sir As String
-                Sir = Mid(strContent, lngTemp1, lngTemp2 - lngTemp1 + 1)
-                strContent = Replace(strContent, Sir, "")
+                strContent = Replace(strContent, Mid(strContent, lngTemp1, lngTemp2 - lngTemp1 + 1), "")
 
                 ' Search for the next occurrence of "<"
                 lngTemp1 = InStr(strContent, "<")

@@ -121,8 +121,7 @@ Partial Public Class MailFrm
                 EmMessage.ContentType = "multipart/mixed"
                 EmMessage.XMailer = "Dalvania 1.1"
 
-                Dim txtAttachment As New DotNetOpenMail.TextAttachment(txtBody.Text)
-                EmMessage.TextPart = txtAttachment
+                EmMessage.TextPart = New DotNetOpenMail.TextAttachment(txtBody.Text)
                 Dim i As Long
                 ' Each file is read whole into memory. A path that no longer exists throws from
                 ' the FileStream constructor before the login dialog opens.
@@ -162,8 +161,7 @@ Partial Public Class MailFrm
             Me.SMTPSrv = New DotNetOpenMail.SmtpServer(server)
 
             Application.DoEvents()
-            Dim smtpAuthToken As New DotNetOpenMail.SmtpAuth.SmtpAuthToken(User, Pass)
-            Me.SMTPSrv.SmtpAuthToken = smtpAuthToken
+            Me.SMTPSrv.SmtpAuthToken = New DotNetOpenMail.SmtpAuth.SmtpAuthToken(User, Pass)
             EmMessage.Send(Me.SMTPSrv)
             AddAddress(txtFrom.Text)
             AddAddressTo(txtTo.Text)

@@ -506,14 +506,12 @@ Public Class EnvironCtrl
     End Sub
 
     Private Sub ListView1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.SelectedIndexChanged
-        Dim p As String
         Try
             ' The tooltip changes only when exactly one row is selected. With no selection the
             ' previous tooltip stays.
             If ListView1.SelectedItems.Count = 1 Then
                 ' Every row is added with one subitem, so index 1 is the value column.
-                p = ListView1.SelectedItems(0).SubItems(1).Text
-                ToolTip1.SetToolTip(ListView1, p)
+                ToolTip1.SetToolTip(ListView1, ListView1.SelectedItems(0).SubItems(1).Text)
             End If
         Catch ex As Exception
             RaiseEvent Eroare(ex.Message)

@@ -257,7 +257,6 @@ End Sub
            Dim strPriv As String
            Dim strUser As String
            Dim strTotal As String
-           Dim strPA As String
            Dim strName As String
 
            Dim p As Process
@@ -352,11 +351,9 @@ End Sub
 
            ' add _Total
            pct = tsS.Ticks / tsT.Ticks
-           strPA = pct.ToString("#0%")
-           strUser = strPA
+           strUser = pct.ToString("#0%")
            pct = tsP.Ticks / tsT.Ticks
-           strPA = pct.ToString("#0%")
-           strPriv = strPA
+           strPriv = pct.ToString("#0%")
            Dim tb(6) As String
            tb(0) = tsT.Days.ToString("00")
            tb(1) = "."
@@ -365,8 +362,7 @@ End Sub
            tb(4) = tsT.Minutes.ToString("00")
            tb(5) = ":"
            tb(6) = tsT.Seconds.ToString("00")
-           strPA = String.Concat(tb)
-           strTotal = strPA
+           strTotal = String.Concat(tb)
            ' N/A in the PID column lets the selection handler treat this row as having no
            ' process.
            lvi = lvProcesses.Items.Add(PROCESS_NAME_TOTAL, 0)
@@ -480,8 +476,7 @@ End Sub
                Dim m As System.Diagnostics.ProcessModule
                ' The row index selects the module, relying on mcolModules being filled in row
                ' order.
-               Dim id As Integer = lv.SelectedItems(0).Index
-               m = mcolModules(id)
+               m = mcolModules(lv.SelectedItems(0).Index)
                EnumModule(m)
            End If
        Catch ex As Exception
