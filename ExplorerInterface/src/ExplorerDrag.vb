@@ -96,10 +96,10 @@ Partial Public Class ExplorerDrag
                             ' These are the standard FileAttributes bits: &H4 System, &H2 Hidden,
                             ' &H1 ReadOnly, &H20 Archive. They are written in the order S, H, R,
                             ' A; a hidden archived file shows "HA".
-                            If (attr And &H4) = &H4 Then sb.Append("S")
-                            If (attr And &H2) = &H2 Then sb.Append("H")
-                            If (attr And &H1) = &H1 Then sb.Append("R")
-                            If (attr And &H20) = &H20 Then sb.Append("A")
+                            If (attr And IO.FileAttributes.System) = IO.FileAttributes.System Then sb.Append("S")
+                            If (attr And IO.FileAttributes.Hidden) = IO.FileAttributes.Hidden Then sb.Append("H")
+                            If (attr And IO.FileAttributes.ReadOnly) = IO.FileAttributes.ReadOnly Then sb.Append("R")
+                            If (attr And IO.FileAttributes.Archive) = IO.FileAttributes.Archive Then sb.Append("A")
                             .SubItems.Add(sb.ToString)
                         Else
                             .SubItems.Add("")
@@ -372,10 +372,10 @@ Partial Public Class ExplorerDrag
                     If csi.IsDisk = False And csi.IsFileSystem = True Then
                         Dim attr As IO.FileAttributes = FileSystem.GetAttr(csi.Path)
                         Dim sb As New System.Text.StringBuilder
-                        If (attr And &H4) = &H4 Then sb.Append("S")
-                        If (attr And &H2) = &H2 Then sb.Append("H")
-                        If (attr And &H1) = &H1 Then sb.Append("R")
-                        If (attr And &H20) = &H20 Then sb.Append("A")
+                        If (attr And IO.FileAttributes.System) = IO.FileAttributes.System Then sb.Append("S")
+                        If (attr And IO.FileAttributes.Hidden) = IO.FileAttributes.Hidden Then sb.Append("H")
+                        If (attr And IO.FileAttributes.ReadOnly) = IO.FileAttributes.ReadOnly Then sb.Append("R")
+                        If (attr And IO.FileAttributes.Archive) = IO.FileAttributes.Archive Then sb.Append("A")
                         .SubItems.Add(sb.ToString)
                     Else
                         .SubItems.Add("")
@@ -494,39 +494,39 @@ Partial Public Class ExplorerDrag
     ''' WChangeViewSelected take.
     ''' </summary>
     Private Sub MenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem7.Click
-        lv1.View = 0
+        lv1.View = View.LargeIcon
 
     End Sub
 
     Private Sub MenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem8.Click
-        lv1.View = 1
+        lv1.View = View.Details
 
     End Sub
 
     Private Sub MenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem9.Click
-        lv1.View = 2
+        lv1.View = View.SmallIcon
 
     End Sub
 
     Private Sub MenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem10.Click
-        lv1.View = 3
+        lv1.View = View.List
 
     End Sub
 
     Private Sub MenuItem13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem13.Click
-        ListView1.View = 0
+        ListView1.View = View.LargeIcon
     End Sub
 
     Private Sub MenuItem14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem14.Click
-        ListView1.View = 1
+        ListView1.View = View.Details
     End Sub
 
     Private Sub MenuItem15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem15.Click
-        ListView1.View = 2
+        ListView1.View = View.SmallIcon
     End Sub
 
     Private Sub MenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem16.Click
-        ListView1.View = 3
+        ListView1.View = View.List
     End Sub
 
     Private Sub MenuItem18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem18.Click
@@ -652,10 +652,10 @@ Partial Public Class ExplorerDrag
                     If csi.IsDisk = False And csi.IsFileSystem = True Then
                         Dim attr As IO.FileAttributes = FileSystem.GetAttr(csi.Path)
                         Dim sb As New System.Text.StringBuilder
-                        If (attr And &H4) = &H4 Then sb.Append("S")
-                        If (attr And &H2) = &H2 Then sb.Append("H")
-                        If (attr And &H1) = &H1 Then sb.Append("R")
-                        If (attr And &H20) = &H20 Then sb.Append("A")
+                        If (attr And IO.FileAttributes.System) = IO.FileAttributes.System Then sb.Append("S")
+                        If (attr And IO.FileAttributes.Hidden) = IO.FileAttributes.Hidden Then sb.Append("H")
+                        If (attr And IO.FileAttributes.ReadOnly) = IO.FileAttributes.ReadOnly Then sb.Append("R")
+                        If (attr And IO.FileAttributes.Archive) = IO.FileAttributes.Archive Then sb.Append("A")
                         .SubItems.Add(sb.ToString)
                     Else
                         .SubItems.Add("")
@@ -872,10 +872,10 @@ Partial Public Class ExplorerDrag
                     If csi.IsDisk = False And csi.IsFileSystem = True Then
                         Dim attr As IO.FileAttributes = FileSystem.GetAttr(csi.Path)
                         Dim sb As New System.Text.StringBuilder
-                        If (attr And &H4) = &H4 Then sb.Append("S")
-                        If (attr And &H2) = &H2 Then sb.Append("H")
-                        If (attr And &H1) = &H1 Then sb.Append("R")
-                        If (attr And &H20) = &H20 Then sb.Append("A")
+                        If (attr And IO.FileAttributes.System) = IO.FileAttributes.System Then sb.Append("S")
+                        If (attr And IO.FileAttributes.Hidden) = IO.FileAttributes.Hidden Then sb.Append("H")
+                        If (attr And IO.FileAttributes.ReadOnly) = IO.FileAttributes.ReadOnly Then sb.Append("R")
+                        If (attr And IO.FileAttributes.Archive) = IO.FileAttributes.Archive Then sb.Append("A")
                         .SubItems.Add(sb.ToString)
                     Else
                         .SubItems.Add("")
