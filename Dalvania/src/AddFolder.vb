@@ -143,7 +143,6 @@ Public Class AddFolder
     ''' </summary>
     Private Sub AddFolderToList(ByVal FolderPath As String)
         Try
-            ' The counter field is written as Me.FileNos in this method.
             Dim Files() As String = System.IO.Directory.GetFiles(FolderPath)
             Dim SubFolders() As String = System.IO.Directory.GetDirectories(FolderPath)
 
