@@ -213,6 +213,7 @@ Partial Public Class CtrlServices
 				'Choose whether the Start, Stop, Pause, Continue buttons should be enabled.
 				' Start might be enabled...
 				With msvc
+					.Refresh()
 					' Start is allowed only when the service is fully stopped, and Resume only
 					' when it is paused.
 					cmdStart.Enabled = (.Status = ServiceControllerStatus.Stopped)
