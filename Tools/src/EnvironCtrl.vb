@@ -7,6 +7,8 @@ Public Class EnvironCtrl
     ''' so the host sees failures only if it handles this event.
     ''' </summary>
     Public Event Eroare(ByVal ms As String)
+    ' Observer of the logical drives query whose rows belong in the list at the moment.
+    Private m_objCurrentObs As ManagementOperationObserver
     Public Sub New()
         ' LoadTree must run after InitializeComponent, because TreeView1 and ImageList1 are
         ' created there.
@@ -38,6 +40,7 @@ Public Class EnvironCtrl
     Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
         ' Clearing first also restarts the alternating row colours in AddNameValuePair at index 0.
         ListView1.Items.Clear()
+        m_objCurrentObs = Nothing
         ' The index is the node's position as added in LoadTree. Reordering or inserting nodes
         ' there means changing these cases too.
         Select Case e.Node.Index
@@ -169,6 +172,7 @@ Public Class EnvironCtrl
         Try
             m_objCls = New ManagementClass("Win32_LogicalDisk")
             m_objOpObs = New ManagementOperationObserver()
+            m_objCurrentObs = m_objOpObs
 
             'aici definim numele delegatului ce va fi apelat
             ' dupa ce toate obiectele vor fi incarcate, folosim un event procedure
@@ -194,6 +198,11 @@ Public Class EnvironCtrl
         Dim FreeSpace As String
         Dim x As Single
         Dim txtLabel As String
+        If Me.InvokeRequired Then
+            Me.BeginInvoke(New ObjectReadyEventHandler(AddressOf OnEnumObjectReady), sender, e)
+            Return
+        End If
+        If sender IsNot m_objCurrentObs Then Return
         Try
             ' Size and free space are read only when VolumeName is not Nothing. An empty
             ' VolumeName still shows them, just without the Label part.
