@@ -176,6 +176,10 @@ Public Class RegistryEditor
                 If StartIndex > 0 Then
                     ParentSubKey = SubKey.Substring(0, StartIndex)
                 End If
+                ' Both keys are closed before any key is opened again: Mono's registry shares one
+                ' handle among the keys of a path, so closing an old key would close a new one too.
+                If ParentKey IsNot Nothing Then ParentKey.Close()
+                If MyKey IsNot Nothing Then MyKey.Close()
                 ' ParentKey is set only when the selected key has a parent below the hive; for a
                 ' first-level key it stays Nothing.
                 ParentKey = Nothing
@@ -297,7 +301,7 @@ Public Class RegistryEditor
                     ' Items(i) matches the item just added only because the list was cleared at
                     ' the start.
                     ListView1.Items(i).SubItems.Add(key.ToString)
-                    strValue = key.GetValue(ValueNames(i))
+                    strValue = Convert.ToString(key.GetValue(ValueNames(i)))
                     ListView1.Items(i).SubItems.Add(strValue)
                 Next
             End If
@@ -370,8 +374,13 @@ Public Class RegistryEditor
         Try
             Dim KeyName As String
             KeyName = TextBox3.Text
-            ' The subkey is created under MyKey, the last key loaded.
-            MyKey.CreateSubKey(KeyName)
+            If GetRoot(RegTree.SelectedNode) Then
+                ' A hive's node loads no key, so the subkey is created under the hive itself.
+                RegistryKey.OpenBaseKey(CType([Enum].Parse(GetType(RegistryHive), RegTree.SelectedNode.Text.Replace("_", "")), RegistryHive), RegistryView.Default).CreateSubKey(KeyName)
+            Else
+                ' The subkey is created under MyKey, the last key loaded.
+                MyKey.CreateSubKey(KeyName)
+            End If
             Dim nod As TreeNode
             nod = New TreeNode(KeyName, 2, 3)
             RegTree.SelectedNode.Nodes.Add(nod)
