@@ -18,10 +18,11 @@ Public Class Cronos
 
     Public Sub StartTimer()
         Try
-            h = Now.Hour
-            m = Now.Minute
-            s = Now.Second
-            ms = Now.Millisecond
+            Dim t As Date = Now
+            h = t.Hour
+            m = t.Minute
+            s = t.Second
+            ms = t.Millisecond
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -30,26 +31,27 @@ Public Class Cronos
     Public Sub GetTimer()
         Dim ehrs, emin, esec, emil As Integer
         Try
+            Dim t As Date = Now
             ' Each unit is subtracted from the smallest up, and a negative result adds that unit's
             ' range and borrows one from the next unit. For example, with a start of 10.900 s and
             ' a current time of 11.100 s, 100-900 = -800 becomes 200 ms, and seconds become
             ' 11-10-1 = 0.
-            emil = Now.Millisecond - ms
+            emil = t.Millisecond - ms
             If emil < 0 Then
                 emil = emil + 1000
                 esec = esec - 1
             End If
-            esec = esec + Now.Second - s
+            esec = esec + t.Second - s
             If esec < 0 Then
                 esec = esec + 60
                 emin = emin - 1
             End If
-            emin = emin + Now.Minute - m
+            emin = emin + t.Minute - m
             If emin < 0 Then
                 emin = emin + 60
                 ehrs = ehrs - 1
             End If
-            ehrs = ehrs + Now.Hour - h
+            ehrs = ehrs + t.Hour - h
             ' Only time-of-day fields are stored, so a span crossing midnight wraps by 24 hours
             ' and stays under one day.
             If ehrs < 0 Then
@@ -95,6 +97,9 @@ Public Class CounterDisplayItem
 
     ReadOnly Property IsCustom() As Boolean
         Get
+            If m_Counter Is Nothing Then
+                Return False
+            End If
             Dim RO As Boolean = m_Counter.ReadOnly
             Try
                 ' A counter that is not custom fails when opened writable, so the Catch returns
