@@ -84,6 +84,7 @@ Partial Public Class ExplorerDrag
                 SAl.AddRange(SDi)
                 SAl.AddRange(SFi)
                 lv1.BeginUpdate()
+                Try
                 lv1.Items.Clear()
                 lv1.Refresh()
                 For Each pit As CShItem In SAl
@@ -136,7 +137,9 @@ Partial Public Class ExplorerDrag
                     ls.ImageIndex = GetIconIndex(pit, False, False)
                     lv1.Items.Add(ls)
                 Next
+                Finally
                 lv1.EndUpdate()
+                End Try
             Else
                 lv1.Items.Clear()
                 sbr1.Text = pathName & " Has No Items"
@@ -226,7 +229,7 @@ Partial Public Class ExplorerDrag
                 Dim FilepathName As String = ListView1.SelectedItems(0).SubItems(0).Text
 
                 ' The path is quoted so a path with spaces reaches explorer.exe as one argument.
-                Process.Start("explorer.exe", """" & FilepathName & """")
+                Process.Start("explorer.exe", """" & New System.IO.FileInfo(FilepathName).DirectoryName & """")
             End If
         Catch ex As Exception
             RaiseEvent ErrorMesaj(ex.Message)
@@ -428,7 +431,8 @@ Partial Public Class ExplorerDrag
                 RaiseEvent ValidateEnabled(False)
             End If
         Catch ex As Exception
-
+            ListView1.EndUpdate()
+            RaiseEvent ErrorMesaj(ex.Message)
         End Try
     End Sub
 
@@ -449,7 +453,7 @@ Partial Public Class ExplorerDrag
         Try
             ' This also fires when the selection is cleared. SelectedItems(0) then throws and is
             ' ignored, so SelectedChange is raised only while an item is selected.
-            RaiseEvent SelectedChange(ListView1.SelectedItems(0).Text, True)
+            RaiseEvent SelectedChange(ListView1.SelectedItems(0).Text, ListView1.SelectedItems(0).SubItems(3).Text = "File Folder")
         Catch ex As Exception
 
         End Try
@@ -557,7 +561,7 @@ Partial Public Class ExplorerDrag
             If ListView1.SelectedItems.Count = 1 Then
                 Dim FilepathName As String = ListView1.SelectedItems(0).SubItems(0).Text
 
-                Process.Start("explorer.exe", """" & FilepathName & """")
+                Process.Start("explorer.exe", """" & New System.IO.FileInfo(FilepathName).DirectoryName & """")
             End If
 
         Catch ex As Exception
@@ -684,11 +688,11 @@ Partial Public Class ExplorerDrag
                     End If
                     If csi.IsDisk = False And csi.IsNetworkDrive = False And csi.IsRemovable = False And csi.IsSystem = False Then
                         If csi.IsFolder = True Then
-                            RaiseEvent DragFolder(lv1.SelectedItems(i).Text)
+                            RaiseEvent DragFolder(csi.Path)
                             ListView1.Items.Add(ls)
 
                         ElseIf csi.IsFileSystem = True Then
-                            RaiseEvent DragDFile(lv1.SelectedItems(i).Text)
+                            RaiseEvent DragDFile(csi.Path)
                             ListView1.Items.Add(ls)
                         End If
                     End If
@@ -702,7 +706,8 @@ Partial Public Class ExplorerDrag
                 RaiseEvent ValidateEnabled(True)
             End If
         Catch ex As Exception
-
+            ListView1.EndUpdate()
+            RaiseEvent ErrorMesaj(ex.Message)
         End Try
     End Sub
 
@@ -920,6 +925,7 @@ Partial Public Class ExplorerDrag
             End If
 
         Catch ex As Exception
+            ListView1.EndUpdate()
             RaiseEvent ErrorMesaj(ex.Message)
         End Try
     End Sub
