@@ -50,9 +50,8 @@ Public Class ShellList
         Try
             If Me.ListView1.SelectedItems.Count = 1 Then
                 Dim vfil As String
-                vfil = Me.ListView1.SelectedItems(0).SubItems(0).Text
-                ' This opens Explorer on the item's own path, while "Find target" opens the
-                ' containing directory.
+                vfil = New System.IO.FileInfo(Me.ListView1.SelectedItems(0).SubItems(0).Text).DirectoryName
+                ' Like "Find target", this opens Explorer on the item's containing directory.
                 System.Diagnostics.Process.Start("explorer.exe", """" & vfil & """")
             End If
         Catch ex As Exception
@@ -188,6 +187,7 @@ Public Class ShellList
                 End If
             End With
         Catch ex As Exception
+            Me.ListView1.EndUpdate()
             RaiseEvent ErrorMesaj(ex.Message)
         End Try
     End Sub
@@ -209,8 +209,8 @@ Public Class ShellList
     Private Sub ListView1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.SelectedIndexChanged
         Try
             ' This also fires when the selection is cleared. SelectedItems(0) then throws, and the
-            ' empty catch means no event is raised. IsFolder is always True.
-            RaiseEvent SelectedChange(Me.ListView1.SelectedItems(0).Text, True)
+            ' empty catch means no event is raised.
+            RaiseEvent SelectedChange(Me.ListView1.SelectedItems(0).Text, Me.ListView1.SelectedItems(0).SubItems(3).Text = "File Folder")
         Catch ex As Exception
 
         End Try
@@ -360,6 +360,7 @@ Public Class ShellList
 
             With Me.ListView1
                 .BeginUpdate()
+                Try
                 'Attach System image list to the ListView
                 SystemImageListManager.SetListViewImageList(Me.ListView1, False, False)
 
@@ -428,7 +429,9 @@ Public Class ShellList
                         End If
                     End With
                 Next
+                Finally
                 .EndUpdate()
+                End Try
             End With
             ' This only ever enables. Unlike DragDrop, it never raises ValidateEnabled(False).
             If Me.ListView1.Items.Count > 0 Then
