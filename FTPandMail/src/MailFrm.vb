@@ -125,6 +125,7 @@ Partial Public Class MailFrm
                 Dim i As Long
                 ' Each file is read whole into memory. A path that no longer exists throws from
                 ' the FileStream constructor before the login dialog opens.
+                Try
                 For i = 0 To lstAttachments.Items.Count - 1
                     Dim Files As New System.IO.FileStream(lstAttachments.Items(i), System.IO.FileMode.Open)
                     ' The upper bound is Length - 1, so a 1,024 byte file gives Attach(1023),
@@ -138,6 +139,10 @@ Partial Public Class MailFrm
                     fileAttachment.FileName = System.IO.Path.GetFileName(lstAttachments.Items(i))
                     EmMessage.AddMixedAttachment(fileAttachment)
                 Next i
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                    Exit Sub
+                End Try
 
                 ' Nothing is sent here. The login dialog raises PasswordOK with user, password and
                 ' server, and SmtpLog_PasswordOK does the send. Cancel leaves the built message in
