@@ -16,6 +16,7 @@ Public Class MailLogin
     End Sub
 
     Public Event PasswordCancel()
+    Private passwordAccepted As Boolean
     Public Event PasswordOK(ByVal User As String, ByVal Pass As String, ByVal server As String)
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -23,6 +24,7 @@ Public Class MailLogin
         If Not txtuser.Text = String.Empty And Not txtPass.Text = String.Empty And Not TextBox1.Text = String.Empty Then
             Me.Visible = False
             ' Handlers run before Close, while the form is hidden but not yet disposed.
+            passwordAccepted = True
             RaiseEvent PasswordOK(txtuser.Text, txtPass.Text, TextBox1.Text)
             Me.Close()
         Else
@@ -40,6 +42,12 @@ Public Class MailLogin
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.Close()
+    End Sub
+
+    Private Sub MailLogin_ClosedCancel(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+        If Not passwordAccepted Then
+            RaiseEvent PasswordCancel()
+        End If
     End Sub
 
 End Class
