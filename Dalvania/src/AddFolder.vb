@@ -62,7 +62,13 @@ Public Class AddFolder
     ''' </summary>
     Private Function StripFileName(ByVal FileName As String, ByVal FilePath As String) As String
         Try
-            Dim ParentLength As Integer = System.IO.Directory.GetParent(FilePath).ToString.Length
+            Dim ParentDir As System.IO.DirectoryInfo = System.IO.Directory.GetParent(FilePath)
+            Dim ParentLength As Integer
+            If ParentDir Is Nothing Then
+                ParentLength = FilePath.Length
+            Else
+                ParentLength = ParentDir.ToString.Length
+            End If
             Dim NewFileName As String = FileName.Substring(ParentLength).Replace(System.IO.Path.DirectorySeparatorChar, "\"c)
             If NewFileName.StartsWith("\") Then
                 NewFileName = NewFileName.Substring(1)
@@ -133,6 +139,7 @@ Public Class AddFolder
 
         Catch ex As Exception
             DisplayMesaj(ex.Message)
+            LV.Items.Add(New ListViewItem(New String() {FileName, FilePath, "", ""}, 1))
         End Try
 
     End Sub
