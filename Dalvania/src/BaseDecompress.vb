@@ -47,6 +47,7 @@ Public Class BaseDecompress
 		Try
 
 			CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.AVI_FILECOPY
+			CgAnimation1.Play()
 
 			' Clears the rows listed by OpArh before extraction fills the list again; the public
 			' Decompress methods do not clear it.
