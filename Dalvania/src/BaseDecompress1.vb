@@ -52,7 +52,7 @@ Public Class BaseDecompress1
                         ToolBar1.Buttons(2).Enabled = True
                         ToolBar1.Buttons(4).Enabled = True
                     Else
-                        ToolBar1.Buttons(2).Enabled = False
+                        ToolBar1.Buttons(2).Enabled = True
                         ToolBar1.Buttons(4).Enabled = False
                     End If
                 Case 3
@@ -155,6 +155,7 @@ Public Class BaseDecompress1
             ' With nothing selected, SelectedItems(0) throws and the message is shown instead.
             Dim st As String = LVFS.SelectedItems(0).SubItems(1).Text
             IO.File.Delete(st)
+            LVFS.SelectedItems(0).Remove()
         Catch Ex As Exception
             DisplayMesaj(Ex.Message)
 

@@ -46,7 +46,7 @@ Partial Public Class BaseDecompress2
                         ToolBar1.Buttons(2).Enabled = True
                         ToolBar1.Buttons(4).Enabled = True
                     Else
-                        ToolBar1.Buttons(2).Enabled = False
+                        ToolBar1.Buttons(2).Enabled = True
                         ToolBar1.Buttons(4).Enabled = False
                     End If
                 Case 3
