@@ -89,6 +89,7 @@ Public Class BaseDecrypt
                         cry = Nothing
                         cx = New CompressFiles
                         cx.DeCompress(tmpFile, addfold.FolderName, AxZl)
+                        File.Delete(tmpFile)
 
                         rx.Close()
                         MsgBox("Done")
@@ -205,6 +206,7 @@ Public Class BaseDecrypt
             ' index.
             filep = LVFS.SelectedItems(0).SubItems(1).Text
             File.Delete(filep)
+            LVFS.SelectedItems(0).Remove()
         Catch ex As Exception
             DisplayMesaj(ex.Message)
         End Try
