@@ -63,8 +63,8 @@ Partial Public Class CDBurnerNew
                 Me.CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.SHELL_VERB_COPY
 
                 Me.CgAnimation1.Play()
+                FinishOnBurnComplete = True
                 DoTheBurn()
-                RaiseEvent FinishThisJob()
             End If
         Catch exp As Exception
             MsgBox(exp.Message)
@@ -120,6 +120,7 @@ Partial Public Class CDBurnerNew
 
     Private WithEvents cd As XPBurnCD
     Public Event FinishThisJob()
+    Private FinishOnBurnComplete As Boolean = False
 #Region "Caling Functions--------------------------------------------------"
     Private Sub btAutoCreateName_Click(ByVal sender As System.Object, _
             ByVal e As System.EventArgs) Handles btAutoCreateName.Click
@@ -286,7 +287,11 @@ Partial Public Class CDBurnerNew
             ' appears.
             Application.DoEvents()
             CgAnimation1.Stop()
-            MessageBox.Show("Burn completed successfully.")
+            If status = 0 Then
+                MessageBox.Show("Burn completed successfully.")
+            Else
+                MessageBox.Show("Burn did not complete successfully.")
+            End If
             Application.DoEvents()
             cd = Nothing
             ' The burner object is dropped and the imapi process is killed before a new XPBurnCD
@@ -298,6 +303,10 @@ Partial Public Class CDBurnerNew
             RefreshDrives()
             Me.btCancel.Enabled = False
             If LastCDDriveIdx <> -1 Then FillDirTree(LastCDDriveIdx)
+            If FinishOnBurnComplete Then
+                FinishOnBurnComplete = False
+                RaiseEvent FinishThisJob()
+            End If
         Catch exp As Exception
             Module1.DisplayMesaj(exp.Message)
         End Try
@@ -320,7 +329,11 @@ Partial Public Class CDBurnerNew
             Me.btBurn.Enabled = True
             Me.btCancel.Enabled = False
             _Timer.Stop()
-            MessageBox.Show("CD\DVD Erase completed successfully.")
+            If status = 0 Then
+                MessageBox.Show("CD\DVD Erase completed successfully.")
+            Else
+                MessageBox.Show("CD\DVD Erase did not complete successfully.")
+            End If
             Application.DoEvents()
             Application.DoEvents()
             cd = Nothing
