@@ -16,7 +16,7 @@ Namespace CommandLine.Utility
 
                 If m.Success Then
                     lastName = m.Groups("name").Value
-                    Me.Add(lastName, m.Groups("value").Value.Trim(trimChars))
+                    Me(lastName) = m.Groups("value").Value.Trim(trimChars)
                 Else
                     ' if we are processing a filename, it won't match the regex
                     If lastName IsNot Nothing Then Me(lastName) = arg.Trim(trimChars)
