@@ -13,10 +13,11 @@ Public Class Cronos
 
     Public Sub StartTimer()
         Try
-            h = Now.Hour
-            m = Now.Minute
-            s = Now.Second
-            ms = Now.Millisecond
+            Dim t As Date = Now
+            h = t.Hour
+            m = t.Minute
+            s = t.Second
+            ms = t.Millisecond
         Catch err As Exception
         End Try
     End Sub
@@ -24,22 +25,26 @@ Public Class Cronos
     Public Sub GetTimer()
         Try
             Dim xms, xs, xm, xh As Integer
-            xms = Now.Millisecond - ms
+            Dim t As Date = Now
+            xms = t.Millisecond - ms
             If xms < 0 Then
                 xms = xms + 1000
                 xs = xs - 1
             End If
-            xs = xs + Now.Second - s
+            xs = xs + t.Second - s
             If xs < 0 Then
                 xs = xs + 60
                 xm = xm - 1
             End If
-            xm = xm + Now.Minute - m
+            xm = xm + t.Minute - m
             If xm < 0 Then
                 xm = xm + 60
                 xh = xh - 1
             End If
-            xh = xh + Now.Hour - h
+            xh = xh + t.Hour - h
+            If xh < 0 Then
+                xh = xh + 24
+            End If
             Me.ElapsedTime = Format(xh, "00") & ":" & Format(xm, "00") & ":" & Format(xs, "00") & ":" & Format(xms, "000")
         Catch err As Exception
         End Try
