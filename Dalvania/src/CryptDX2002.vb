@@ -55,6 +55,9 @@ Public Class CryptDX2002
             System.Windows.Forms.Application.DoEvents()
         Catch ex As Exception
             DisplayMesaj(ex.Message)
+        Finally
+            If Not InStream Is Nothing Then InStream.Close()
+            If Not OutStream Is Nothing Then OutStream.Close()
         End Try
     End Sub
 
@@ -109,6 +112,9 @@ Public Class CryptDX2002
             OutStream.Close()
         Catch ex As Exception
             DisplayMesaj(ex.Message)
+        Finally
+            If Not InStream Is Nothing Then InStream.Close()
+            If Not OutStream Is Nothing Then OutStream.Close()
         End Try
     End Sub
 End Class
