@@ -56,9 +56,10 @@ Public Class CryptDecrypt
         End Try
     End Sub
     Public Sub Decrypt(ByVal FileIn As String, ByVal FileOut As String, ByVal EncryptionKey As String)
+        Dim encryp As System.IO.FileStream = Nothing
         Try
             Dim c As New Cronos
-            Dim encryp As New System.IO.FileStream(FileIn, System.IO.FileMode.OpenOrCreate)
+            encryp = New System.IO.FileStream(FileIn, System.IO.FileMode.Open)
             encryp.Position = encryp.Length - 200
             Dim hdr As New CryptHeader
             encryp.Read(hdr.Header, 0, 200)
@@ -100,6 +101,7 @@ Public Class CryptDecrypt
 
                     MsgBox("Incorect hash! The document was altered or the password is incorect!")
 
+                    System.IO.File.Delete(FileInTempName)
                     Return
 
                 End If
@@ -122,6 +124,7 @@ Public Class CryptDecrypt
 
             Me.FileOutRet = FileOut
         Catch ex As Exception
+            If encryp IsNot Nothing Then encryp.Close()
             DisplayMesaj(ex.Message)
         End Try
 
