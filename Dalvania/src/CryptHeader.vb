@@ -25,8 +25,8 @@ Public Class CryptHeader
             Array.Copy(HashContent, 0, Header, j, HashContent.Length)
             j = j + HashContent.Length
 
+            Randomize()
             While j < 200
-                Randomize()
                 Header(j) = Int(Rnd() * 256)
                 j = j + 1
             End While
