@@ -130,8 +130,12 @@ Public Class CryptoDefinitions
                 SymDec.CreateDecryptor(), _
                 System.Security.Cryptography.CryptoStreamMode.Write)
 
-            Decrypted_Text.Write(CrypterText, 0, CrypterText.Length)
-            Decrypted_Text.Close()
+            Try
+                Decrypted_Text.Write(CrypterText, 0, CrypterText.Length)
+                Decrypted_Text.Close()
+            Finally
+                plainFileText.Close()
+            End Try
 
             System.Windows.Forms.Application.DoEvents()
 
@@ -198,6 +202,7 @@ Public Class CryptoDefinitions
             Return True
 
         Catch ex As Exception
+            DisplayMesaj(ex.Message)
 
             Return False
 
