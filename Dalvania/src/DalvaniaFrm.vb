@@ -97,6 +97,8 @@ Public Class DalvaniaFrm
         End If
 
         ' Release the objects. 
+        linGrBrush.Dispose()
+        fnt.Dispose()
         g.Dispose()
     End Sub
 
@@ -104,6 +106,7 @@ Public Class DalvaniaFrm
         Dim g As Graphics
         g = CreateGraphics()
         g.Clear(Me.BackColor)
+        g.Dispose()
     End Sub
 
     ''' <summary>
@@ -160,6 +163,6 @@ Public Class DalvaniaFrm
                 TAsc = True
             End If
         End If
-        Me.Opacity = TransparencyContor
+        Me.Opacity = TransparencyContor / 100
     End Sub
 End Class
