@@ -341,6 +341,7 @@ Public Class DinamicFrm1
                 frm.WindowState = FormWindowState.Normal
                 frm.StartPosition = FormStartPosition.CenterScreen
                 frm.ShowDialog()
+                frm.Dispose()
             End If
         Catch ex As Exception
             DisplayMesaj(ex.Message)
