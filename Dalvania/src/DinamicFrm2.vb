@@ -513,6 +513,7 @@ Public Class DinamicFrm2
                     .WindowState = FormWindowState.Normal
                     .StartPosition = FormStartPosition.CenterScreen
                     .ShowDialog()
+                    .Dispose()
                 End If
             End With
 
