@@ -46,7 +46,7 @@ Public Class DinamicFrm3
             WFrame1.Frame_Form.Close()
         Catch ex As Exception
         End Try
-        ' Any exception while creating or showing a tool is swallowed here with no message. A
+        ' Any exception while creating or showing a tool is reported here through DisplayMesaj. A
         ' failed choice therefore leaves the frame with its previous tool already closed.
         Try
             Select Case v
@@ -131,24 +131,31 @@ Public Class DinamicFrm3
                         Case 0
                             Dim FRM As New CompressWizard
                             FRM.ShowDialog()
+                            FRM.Dispose()
                         Case 1
                             Dim FRM As New DecompressWizard
                             FRM.ShowDialog()
+                            FRM.Dispose()
                         Case 2
                             Dim FRM As New WizardEncrypt
                             FRM.ShowDialog()
+                            FRM.Dispose()
                         Case 3
                             Dim FRM As New WizardDecrypt
                             FRM.ShowDialog()
+                            FRM.Dispose()
                         Case 4
                             Dim FRM As New WizardHideFrm
                             FRM.ShowDialog()
+                            FRM.Dispose()
                         Case 5
                             Dim FRM As New WizardUnHideFrm
                             FRM.ShowDialog()
+                            FRM.Dispose()
                         Case 6
                             Dim FRM As New WizardShreddder
                             FRM.ShowDialog()
+                            FRM.Dispose()
                         Case 7
                             WFrame1.Frame_Form = New Dalvania.Helpfrm(0)
                     End Select
@@ -212,6 +219,7 @@ Public Class DinamicFrm3
                     End Select
             End Select
         Catch ex As Exception
+            DisplayMesaj(ex.Message)
         End Try
     End Sub
 
@@ -469,7 +477,7 @@ Public Class DinamicFrm3
                     ItemBarClicked(9, 0)
             End Select
         Catch ex As Exception
-            ' Unlike ItemBarClicked, errors raised here are shown through DisplayMesaj.
+            ' Errors raised here are shown through DisplayMesaj.
             DisplayMesaj(ex.Message)
         End Try
     End Sub
