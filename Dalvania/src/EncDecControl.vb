@@ -52,6 +52,7 @@ Public Class EncDecControl
             FrmHlp.FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable
             FrmHlp.WindowState = FormWindowState.Normal
             FrmHlp.ShowDialog()
+            FrmHlp.Dispose()
         Catch ex As Exception
             ' A failure while opening help is shown as a message instead of leaving the click
             ' handler.
