@@ -1074,7 +1074,7 @@ Public Class EncryptCompress
                     ' Keeps the dot and replaces the extension: C:\d\report.txt becomes
                     ' C:\d\report.exc. With several inputs, the last one that exists names the
                     ' archive.
-                    na = fnr.Substring(0, fnr.LastIndexOf(".") + 1) & "exc"
+                    na = Path.ChangeExtension(fnr, "exc")
 
                 ElseIf Directory.Exists(fnr) Then
 
@@ -1306,6 +1306,11 @@ Public Class EncryptCompress
                 For m = 0 To 6
                     Me.ContextMenu1.MenuItems(m).Enabled = False
 
+                Next
+            Else
+                Dim m As Integer
+                For m = 0 To 6
+                    Me.ContextMenu1.MenuItems(m).Enabled = True
                 Next
             End If
         Catch ex As Exception

@@ -191,7 +191,7 @@ Public Class FullCompressor2
     ''' Packs the given paths into one archive. The archive name comes from the last path that
     ''' exists. A file keeps its path with the text after its last dot replaced by "zxc":
     ''' "C:\a\doc.txt" becomes "C:\a\doc.zxc". A folder gets ".zxc" appended: "C:\a\photos" becomes
-    ''' "C:\a\photos.zxc". A file name with no dot gives just "zxc". Paths that are neither a file
+    ''' "C:\a\photos.zxc". A file name with no dot gets ".zxc". Paths that are neither a file
     ''' nor a folder are skipped.
     ''' </summary>
     Sub PackDirect(ByVal files As String())
@@ -204,7 +204,7 @@ Public Class FullCompressor2
             If File.Exists(myfiles) Then
                 tempfiles(0) = myfiles
                 addfold.AddFiles(tempfiles)
-                arcname = myfiles.Substring(0, myfiles.LastIndexOf(".") + 1) + "zxc"
+                arcname = Path.ChangeExtension(myfiles, "zxc")
             ElseIf Directory.Exists(myfiles) Then
                 addfold.AddFolder(myfiles, True)
                 arcname = myfiles + ".zxc"

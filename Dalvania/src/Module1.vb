@@ -139,7 +139,7 @@ Module Module1
                                     Add1.AddFiles(vFiles)
                                     ' Replaces only the last extension, so "C:\a\report.tar.gz"
                                     ' becomes "C:\a\report.tar.zip".
-                                    dest1 = source1.Substring(0, source1.LastIndexOf(".") + 1) & "zip"
+                                    dest1 = IO.Path.ChangeExtension(source1, "zip")
                                 ElseIf IO.Directory.Exists(source1) Then
                                     Add1.AddFolder(source1, True)
                                     ' A folder "C:\a\docs" is zipped beside it as "C:\a\docs.zip".
