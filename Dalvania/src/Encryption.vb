@@ -30,6 +30,7 @@ Public Class EncryptionOptions
         hlf.FormBorderStyle = FormBorderStyle.Sizable
         hlf.WindowState = FormWindowState.Normal
         hlf.ShowDialog()
+        hlf.Dispose()
     End Sub
 
     Private Sub TaskItem7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TaskItem7.Click
@@ -121,6 +122,7 @@ Public Class EncryptFrm
             Next
             Dim msf As MsgBoxFrm = New MsgBoxFrm(s)
             msf.ShowDialog()
+            msf.Dispose()
         Catch e As Exception
         End Try
     End Sub
@@ -132,6 +134,7 @@ Public Class EncryptFrm
         Try
             Dim msf As MsgBoxFrm = New MsgBoxFrm(ms)
             msf.ShowDialog()
+            msf.Dispose()
         Catch e As Exception
         End Try
 
