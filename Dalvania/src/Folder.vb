@@ -155,7 +155,7 @@ Public Class Folder
 
             Dim T As New SaveFileDialog
             T.Filter = "Text files|*.txt"
-            T.InitialDirectory = 5
+            T.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
             T.AddExtension = True
             If T.ShowDialog() = DialogResult.OK Then txtLogFile.Text = T.FileName
 
@@ -193,7 +193,7 @@ Public Class Folder
         Try
             Dim ofDialogBox As New System.Windows.Forms.OpenFileDialog()
             ofDialogBox.Filter = "Synchro files|*.syn"
-            ofDialogBox.InitialDirectory = 5
+            ofDialogBox.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
             Dim dlgResult As DialogResult = ofDialogBox.ShowDialog()
             If (dlgResult = DialogResult.OK) Then OpenTheFile(ofDialogBox.FileName)
         Catch ex As Exception
@@ -222,7 +222,7 @@ Public Class Folder
             Dim dlgResult As DialogResult
             Dim svDialogBox As New System.Windows.Forms.SaveFileDialog()
             svDialogBox.Filter = "Synchro files|*.syn"
-            svDialogBox.InitialDirectory = 5
+            svDialogBox.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
             svDialogBox.AddExtension = True
             dlgResult = svDialogBox.ShowDialog()
             If (dlgResult = DialogResult.OK) Then
@@ -294,10 +294,11 @@ Public Class Folder
                 ' any control is touched.
                 synOpts = CInt(strSynOptions)
             End With
-        Catch
+        Catch ex As Exception
             ' If anything went wrong, report that the file
             ' was not successfully opened.
             IsOK = False
+            DisplayMesaj(ex.Message)
         Finally
             ' Close the StreamReader if it was opened.
             If Not reader Is Nothing Then reader.Close()
