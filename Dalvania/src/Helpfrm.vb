@@ -236,10 +236,10 @@ Public Class Helpfrm
                 MsgBox("Enter a topic to search")
             Else
                 If Me.RTF1.SelectionStart >= 0 And Me.RTF1.SelectionLength > 0 Then
-                    ' Resume one character past the end of the current selection so the next click
+                    ' Resume at the end of the current selection so the next click
                     ' finds the next match. For example, a selection starting at 10 with length 4
-                    ' resumes the search at 15.
-                    CharNr = 1 + Me.RTF1.SelectionStart + Me.RTF1.SelectionLength
+                    ' resumes the search at 14.
+                    CharNr = Me.RTF1.SelectionStart + Me.RTF1.SelectionLength
                 Else
                     CharNr = 0
                 End If
