@@ -20,13 +20,32 @@ Public Class Matrix
                 For j = 0 To l1
                     indx = i * (l1 + 1) + j
                     For l2 = 0 To l1
-                        mx3(indx) = (mx3(indx) + mx1(i * (l1 + 1) + l2) * mx2(j + (l1 + 1) * l2)) Mod m
+                        mx3(indx) = AddMod(mx3(indx), MulMod(mx1(i * (l1 + 1) + l2), mx2(j + (l1 + 1) * l2), m), m)
                     Next
                 Next
             Next
             Return mx3
         Catch ex As Exception
         End Try
+    End Function
+
+    Private Shared Function AddMod(ByVal a As Long, ByVal b As Long, ByVal m As Long) As Long
+        If a >= m - b Then Return a - (m - b)
+        Return a + b
+    End Function
+
+    Private Shared Function MulMod(ByVal a As Long, ByVal b As Long, ByVal m As Long) As Long
+        Dim r As Long = 0
+        a = a Mod m
+        If a < 0 Then a = a + m
+        b = b Mod m
+        If b < 0 Then b = b + m
+        While b > 0
+            If b Mod 2 <> 0 Then r = AddMod(r, a, m)
+            a = AddMod(a, a, m)
+            b = b \ 2
+        End While
+        Return r
     End Function
 
     Public Shared Function power(ByVal mx1() As Long, ByVal pw As Long, ByVal modul As Long, ByVal l1 As Long) As Array
@@ -55,11 +74,11 @@ Public Class Matrix
             Dim p As Long = 1
             Dim i As Long = n
             While i > 0
-                i = i \ 2
                 If i Mod 2 <> 0 Then
                     p = p * x
                 End If
                 x = x * x
+                i = i \ 2
             End While
             Return p
         Catch ex As Exception
@@ -70,7 +89,7 @@ Public Class Matrix
     Public Shared Function transpose(ByVal mx() As Long) As Array
         Dim i, j As Long
         Dim nc As Long = Math.Sqrt(mx.Length)
-        Dim mxtrans(mx.Length) As Long
+        Dim mxtrans(mx.Length - 1) As Long
         For i = 0 To nc - 1
             For j = 0 To nc - 1
                 mxtrans(j * nc + i) = mx(i * nc + j)
@@ -122,7 +141,7 @@ Public Class Matrix
             len = mx.Length
             ReDim swap(len)
             swap = SwapArray(len, key)
-            ReDim mxswap(len)
+            ReDim mxswap(len - 1)
             For i = 0 To len - 1
                 mxswap(swap(i)) = mx(i)
             Next
@@ -143,7 +162,7 @@ Public Class Matrix
             ReDim k(key.Length)
             k = ArrayFromString(key)
             swap = SwapArray(len, k)
-            ReDim mxswap(len)
+            ReDim mxswap(len - 1)
             For i = 0 To len - 1
                 mxswap(swap(i)) = mx(i)
             Next
@@ -167,7 +186,7 @@ Public Class Matrix
             k = ArrayFromString(key)
             ReDim swap(len)
             swap = SwapArray(len, k)
-            ReDim mxswap(len)
+            ReDim mxswap(len - 1)
             For i = 0 To len - 1
                 mxswap(swap(i)) = m(i)
             Next
@@ -188,7 +207,7 @@ Public Class Matrix
             ReDim swap(len)
             lenk = key.Length
             swap = SwapArray(len, key)
-            ReDim mxswap(len)
+            ReDim mxswap(len - 1)
             For i = 0 To len - 1
                 mxswap(swap(i)) = m(i)
             Next
@@ -209,9 +228,9 @@ Public Class Matrix
             ReDim k(key.Length)
             k = ArrayFromString(key)
             swap = SwapArray(len, k)
-            ReDim mxswap(len)
+            ReDim mxswap(len - 1)
             For i = 0 To len - 1
-                mxswap(swap(i)) = mx(i)
+                mxswap(i) = mx(swap(i))
             Next
             Return mxswap
         Catch ex As Exception
@@ -246,7 +265,7 @@ Public Class Matrix
             Dim i, len As Long
             len = mx.Length
             For i = 0 To len - 1
-                mx(i) = mx(i) Xor key(i)
+                mx(i) = mx(i) Xor key(i Mod key.Length)
             Next
             Return mx
         Catch ex As Exception
@@ -265,7 +284,7 @@ Public Class Matrix
             ReDim k(lenk)
             k = ArrayFromString(key)
             For i = 0 To len - 1
-                m(i) = m(i) Xor k(i)
+                m(i) = m(i) Xor k(i Mod lenk)
             Next
             Return StringFromArray(m)
         Catch ex As Exception
@@ -413,7 +432,7 @@ Public Class Matrix
             Dim bytes() As Byte
             Dim bytetmp(3) As Byte
             len = LongArr.Length
-            ReDim bytes(len * 4)
+            ReDim bytes(len * 4 - 1)
             For i = 0 To len - 1
                 bytetmp = BytesFromLong(LongArr(i))
                 For j = 0 To 3
@@ -427,7 +446,7 @@ Public Class Matrix
 
     Public Shared Function BytesFromLong(ByVal LongVal As Long) As Array
         Try
-            Dim bytes(4) As Byte
+            Dim bytes(3) As Byte
             Dim i As Long
             For i = 0 To 3
                 bytes(i) = LongVal \ Math.Pow(256, (3 - i))
