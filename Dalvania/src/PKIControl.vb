@@ -49,7 +49,7 @@ Partial Public Class PKIControl
             InfoSysK = New SystemKeys(CStr(CmbSysKey.SelectedItem))
             TSK = "System key details: " & vbNewLine
             TSK = TSK & "Name: " & InfoSysK.Name & vbNewLine
-            TSK = TSK & "Organisation: " & InfoSysK.Name & vbNewLine
+            TSK = TSK & "Organisation: " & InfoSysK.Organisation & vbNewLine
 
             LblSysK.Text = TSK
         Catch ex As Exception
