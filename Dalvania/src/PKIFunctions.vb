@@ -63,10 +63,10 @@ Public Class PKIFunctions
             Dim cnt As Long
             cnt = n
             While (cnt > 0)
-                cnt = cnt \ 2
                 If (cnt Mod 2) Then
                     y = y * x
                 End If
+                cnt = cnt \ 2
                 x = x * x
             End While
             powernr = y
@@ -82,7 +82,7 @@ Public Class PKIFunctions
             Dim m As Long
             Dim maux() As Long
             m = Math.Sqrt(UBound(mx) + 1)
-            ReDim maux(UBound(mx) + 1)
+            ReDim maux(UBound(mx))
             For i = 0 To m - 1
                 For j = 0 To m - 1
                     maux(j * m + i) = mx(i * m + j)
@@ -143,7 +143,7 @@ Public Class PKIFunctions
             l = mx.Length
             ReDim Neighbors(l)
             Neighbors = SwapArray(l, key)
-            ReDim mauxg(l)
+            ReDim mauxg(l - 1)
             For i = 0 To l - 1
                 mauxg(Neighbors(i)) = mx(i)
             Next i
@@ -167,7 +167,7 @@ Public Class PKIFunctions
             ReDim mauxs(key.Length)
             mauxs = ArrayFromString(key)
             Neighbors = SwapArray(l, mauxs)
-            ReDim mauxg(l)
+            ReDim mauxg(l - 1)
             For i = 0 To l - 1
                 mauxg(Neighbors(i)) = mx(i)
             Next i
@@ -194,7 +194,7 @@ Public Class PKIFunctions
             mauxs = ArrayFromString(key)
             ReDim Neighbors(l)
             Neighbors = SwapArray(l, mauxs)
-            ReDim mauxg(l)
+            ReDim mauxg(l - 1)
             For i = 0 To l - 1
                 mauxg(Neighbors(i)) = maux(i)
             Next i
@@ -218,7 +218,7 @@ Public Class PKIFunctions
             ReDim Neighbors(l)
             l1 = key.Length
             Neighbors = SwapArray(l, key)
-            ReDim mauxg(l)
+            ReDim mauxg(l - 1)
             For i = 0 To l - 1
                 mauxg(Neighbors(i)) = maux(i)
             Next i
@@ -242,9 +242,9 @@ Public Class PKIFunctions
             ReDim mauxs(key.Length)
             mauxs = ArrayFromString(key)
             Neighbors = SwapArray(l, mauxs)
-            ReDim mauxg(l)
+            ReDim mauxg(l - 1)
             For i = 0 To l - 1
-                mauxg(Neighbors(i)) = mx(i)
+                mauxg(i) = mx(Neighbors(i))
             Next i
             Permut = mauxg
         Catch ex As Exception
@@ -285,7 +285,7 @@ Public Class PKIFunctions
             Dim l As Long
             l = mx.Length
             For i = 0 To l - 1
-                mx(i) = mx(i) Xor key(i)
+                mx(i) = mx(i) Xor key(i Mod key.Length)
             Next i
             XORArray = mx
         Catch ex As Exception
@@ -311,7 +311,7 @@ Public Class PKIFunctions
             ReDim mauxs(l1)
             mauxs = ArrayFromString(key)
             For i = 0 To l - 1
-                maux(i) = maux(i) Xor mauxs(i)
+                maux(i) = maux(i) Xor mauxs(i Mod l1)
             Next i
             XORString = StringFromArray(maux)
         Catch ex As Exception
@@ -412,7 +412,7 @@ Public Class PKIFunctions
                 j = i Mod k
                 X(j) = (X((j + 1) Mod k) + X((j + 2) Mod k) + X((j + 3) Mod k) + X((j + 5) Mod k) + X((j + 8) Mod k) + X((j + 13) Mod k) + X((j + 21) Mod k) + X((j + 34) Mod k)) Mod MMM
             Next i
-            ReDim mx(l)
+            ReDim mx(l - 1)
             For i = 0 To l - 1
                 j = i Mod k
                 X(j) = (X((j + 1) Mod k) + X((j + 2) Mod k) + X((j + 3) Mod k) + X((j + 5) Mod k) + X((j + 8) Mod k) + X((j + 13) Mod k) + X((j + 21) Mod k) + X((j + 34) Mod k)) Mod MMM
@@ -433,7 +433,7 @@ Public Class PKIFunctions
             Dim LongBytes() As Byte
             Dim Bytes(3) As Byte
             l = UBound(LongArr) + 1
-            ReDim LongBytes(4 * l)
+            ReDim LongBytes(4 * l - 1)
             For i = 0 To l - 1
                 Bytes = BytesFromLong(LongArr(i))
                 For j = 0 To 3
@@ -449,7 +449,7 @@ Public Class PKIFunctions
     Shared Function BytesFromLong(ByVal LongVal As Long) As Array
         Try
             Dim j As Long
-            Dim Bytes(4) As Byte
+            Dim Bytes(3) As Byte
             For j = 0 To 3
                 Bytes(j) = LongVal \ 256 ^ (3 - j)
                 LongVal = LongVal - (Bytes(j) * 256 ^ (3 - j))
