@@ -28,8 +28,8 @@ Public Class PasswordKeeper
         'This call is required by the Windows Form Designer.
         InitializeComponent()
         initall()
-        ' LoadAndAdd is never reset, so every later call to LoadPasswordFromXML opens that
-        ' prefilled editor again.
+        ' LoadAndAdd is reset once LoadPasswordFromXML has opened that prefilled editor, so
+        ' it comes up only after the first load.
         LoadAndAdd = True
         DocName = FileName
         DocPass = pass
@@ -168,6 +168,9 @@ Public Class PasswordKeeper
                 Dim oDec As New CryptDecrypt
                 CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.avSHOT
                 oDec.Decrypt(EncFileName, tmp, Password)
+                ' A wrong password leaves FileOutRet unset: nothing is loaded, so closing must not
+                ' save over the archive.
+                If oDec.FileOutRet Is Nothing Then dirty = False
                 CgAnimation1.Play()
                 cx = New CompressFiles
                 Dim targetdir As String = System.IO.Path.GetTempPath
@@ -284,6 +287,7 @@ Public Class PasswordKeeper
                     Exit Sub
                 End If
             End With
+            initall()
             ED = True
             Fopt = New FrmOptions
             Fopt.Show()
@@ -379,7 +383,7 @@ Public Class PasswordKeeper
                 Pk.Close()
                 Currentrow = GrdMenu.CurrentCell.RowNumber
                 For i = 0 To 5
-                    dsMenu.Tables(0).Rows(Currentrow)(i) = docum(i)
+                    dsMenu.Tables(0).DefaultView(Currentrow).Row(i) = docum(i)
                 Next
                 SaveToXml()
                 GrdMenu.Refresh()
@@ -402,6 +406,7 @@ Public Class PasswordKeeper
             ' Set on every load, so closing after any load saves and re-encrypts.
             dirty = True
             If LoadAndAdd Then
+                LoadAndAdd = False
                 Pk = New PkAdd(DocName, DocPass)
                 Pk.Show()
             End If
@@ -475,7 +480,7 @@ Public Class PasswordKeeper
             i = GrdMenu.CurrentCell.RowNumber
             If i > -1 Then
                 For j = 0 To 5
-                    temps(j) = dsMenu.Tables(0).Rows(i)(j)
+                    temps(j) = dsMenu.Tables(0).DefaultView(i)(j)
                 Next
                 Pk = New PkAdd(temps)
                 Pk.Show()
@@ -541,7 +546,7 @@ Public Class PasswordKeeper
             Dim i As Integer
             Dim temps(5) As String
             For i = 0 To 5
-                temps(i) = dsMenu.Tables(0).Rows(nrec)(i)
+                temps(i) = dsMenu.Tables(0).DefaultView(nrec)(i)
             Next
             Pk = New PkAdd(temps)
             Pk.Show()
@@ -587,7 +592,7 @@ Public Class PasswordKeeper
                         i = .RowNumber
                         If i > -1 Then
                             For j = 0 To 5
-                                temps(j) = dsMenu.Tables(0).Rows(i)(j)
+                                temps(j) = dsMenu.Tables(0).DefaultView(i)(j)
                             Next
                             Pk = New PkAdd(temps)
                             Pk.Show()
@@ -604,7 +609,7 @@ Public Class PasswordKeeper
                         With GrdMenu.CurrentCell
                             i = .RowNumber
                             If i > -1 Then
-                                dsMenu.Tables(0).Rows(i).Delete()
+                                dsMenu.Tables(0).DefaultView(i).Row.Delete()
                             End If
                             GrdMenu.Refresh()
                             NavigateToRec(0)
@@ -660,7 +665,7 @@ Public Class PasswordKeeper
                 If i > -1 Then
                     ReDim temps(5)
                     For j = 0 To 5
-                        temps(j) = dsMenu.Tables(0).Rows(i)(j)
+                        temps(j) = dsMenu.Tables(0).DefaultView(i)(j)
                     Next
                     Pk = New PkAdd(temps)
                     Pk.Show()
@@ -687,7 +692,7 @@ Public Class PasswordKeeper
                 With GrdMenu.CurrentCell
                     i = .RowNumber
                     If i > -1 Then
-                        dsMenu.Tables(0).Rows(i).Delete()
+                        dsMenu.Tables(0).DefaultView(i).Row.Delete()
                     End If
                     NavigateToRec(0)
                     UpdateRecord()
