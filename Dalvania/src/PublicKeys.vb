@@ -21,7 +21,7 @@ Public Class PublicKeys
             Dim Pki As New PKI
             Dim SysKeyPath As String = Pki.GetSysKeyPath(Syskey)
             Dim Path As String = SysKeyPath + Name
-            Dim fs As New FileStream(Path, FileMode.OpenOrCreate)
+            Dim fs As New FileStream(Path, FileMode.Open)
             Dim B(0 To fs.Length - 1) As Byte
             Dim limit As Integer = fs.Length - 1
             fs.Read(B, 0, fs.Length)
