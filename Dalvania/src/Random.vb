@@ -93,7 +93,7 @@ Public Class Random
                     S = S + V
                 Next
             Else
-                Dim A(0 To Length) As Byte
+                Dim A(0 To Length - 1) As Byte
                 For I = 1 To Length
                     X = (AA * (X Mod QQ)) - (RR * (X \ QQ))
                     If X < 0 Then X = X + MM
