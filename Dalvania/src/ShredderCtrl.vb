@@ -175,6 +175,8 @@ Public Class ShredderCtrl
         Dim driveName As String
         Try
             Me.tvwRoot.Nodes.Clear()
+            Me.Button1.Enabled = False
+            Me.Button1.Text = "Add file/folder"
             Dim nod As TreeNode
             For Each driveName In Directory.GetLogicalDrives
                 nod = Me.tvwRoot.Nodes.Add(driveName)
