@@ -296,24 +296,31 @@ Partial Public Class StartUp
                         Case 0
                             Dim w0 As New CompressWizard
                             w0.ShowDialog()
+                            w0.Dispose()
                         Case 1
                             Dim w1 As New DecompressWizard
                             w1.ShowDialog()
+                            w1.Dispose()
                         Case 2
                             Dim w2 As New WizardEncrypt
                             w2.ShowDialog()
+                            w2.Dispose()
                         Case 3
                             Dim w3 As New WizardDecrypt
                             w3.ShowDialog()
+                            w3.Dispose()
                         Case 4
                             Dim w4 As New WizardHideFrm
                             w4.ShowDialog()
+                            w4.Dispose()
                         Case 5
                             Dim w5 As New WizardUnHideFrm
                             w5.ShowDialog()
+                            w5.Dispose()
                         Case 6
                             Dim w6 As New WizardShreddder
                             w6.ShowDialog()
+                            w6.Dispose()
                         Case 7
                             WFrame1.Frame_Form = New Helpfrm
                     End Select
@@ -382,7 +389,7 @@ Partial Public Class StartUp
                     End Select
             End Select
         Catch ex As Exception
-
+            DisplayMesaj(ex.Message)
         End Try
 
     End Sub
