@@ -28,7 +28,10 @@ Public Class SwitchInterface
     Sub New(ByVal args As String)
         MyBase.New()
 
-        If args.Length > 0 Then
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        If Len(args) > 0 Then
             MsgBox(args)
         End If
     End Sub
@@ -64,7 +67,7 @@ Public Class SwitchInterface
     End Sub
 
     Private Sub TaskItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TaskItem1.Click
-        ' If the new form throws while being built, the error is swallowed before
+        ' If the new form throws while being built, the error is shown before
         ' Initializenotifyicon runs, so this window stays visible.
         Try
 
@@ -74,6 +77,7 @@ Public Class SwitchInterface
             f.Focus()
             Me.Initializenotifyicon()
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
     End Sub
@@ -86,6 +90,7 @@ Public Class SwitchInterface
             f.Focus()
             Me.Initializenotifyicon()
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
     End Sub
@@ -98,6 +103,7 @@ Public Class SwitchInterface
             f.Focus()
             Me.Initializenotifyicon()
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
     End Sub
@@ -110,6 +116,7 @@ Public Class SwitchInterface
             f.Focus()
             Me.Initializenotifyicon()
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
     End Sub
@@ -122,6 +129,7 @@ Public Class SwitchInterface
             f.Focus()
             Me.Initializenotifyicon()
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
     End Sub
@@ -137,6 +145,7 @@ Public Class SwitchInterface
             f.Show()
             f.Focus()
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
     End Sub
@@ -148,6 +157,7 @@ Public Class SwitchInterface
             f.Show()
             f.Focus()
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
     End Sub
@@ -159,6 +169,7 @@ Public Class SwitchInterface
             f.Show()
             f.Focus()
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
     End Sub
@@ -170,6 +181,7 @@ Public Class SwitchInterface
             f.Show()
             f.Focus()
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
     End Sub
@@ -201,6 +213,7 @@ Public Class SwitchInterface
             f.Focus()
             Me.Initializenotifyicon()
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
 
@@ -213,6 +226,7 @@ Public Class SwitchInterface
             f.Focus()
             Me.Initializenotifyicon()
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
     End Sub
@@ -235,6 +249,7 @@ Public Class SwitchInterface
             f.Focus()
             Me.Initializenotifyicon()
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
 
