@@ -132,6 +132,7 @@ Public Class ToolsTests
         Using made = Registry.CurrentUser.CreateSubKey(name)
             made.SetValue("Greeting", "hello")
             made.SetValue("Count", 7, RegistryValueKind.DWord)
+            made.SetValue("Bytes", New Byte() {1, 2}, RegistryValueKind.Binary)
         End Using
         Try
             Using dialogs As New JobDriver(), frm As New ToolsRegistryFrm()
@@ -142,6 +143,8 @@ Public Class ToolsTests
                 editor.RegTree.SelectedNode = node
                 Assert.Equal("hello", ValueOf(editor.ListView1, "Greeting", 2))
                 Assert.Equal("7", ValueOf(editor.ListView1, "Count", 2))
+                ' A binary value gets its row too, and stops none of the others.
+                Assert.All(Rows(editor.ListView1), Sub(r) Assert.Equal(3, r.SubItems.Count))
                 Rows(editor.ListView1).First(Function(r) r.Text = "Greeting").Selected = True
                 Assert.Contains("Value hello", dialogs.AllText)
 
@@ -157,9 +160,17 @@ Public Class ToolsTests
                 editor.Button3.PerformClick()
                 Assert.Null(Registry.CurrentUser.OpenSubKey(name))
                 Assert.Equal(4, dialogs.Texts.Count) ' the value, then "Are you sure?" three times
+
+                ' With a hive selected, the new key goes right under that hive.
+                editor.RegTree.SelectedNode = user
+                editor.TextBox3.Text = name & "Top"
+                editor.Button5.PerformClick()
+                Assert.NotNull(Registry.CurrentUser.OpenSubKey(name & "Top"))
+                Assert.Same(user, editor.RegTree.SelectedNode.Parent)
             End Using
         Finally
             Registry.CurrentUser.DeleteSubKeyTree(name, False)
+            Registry.CurrentUser.DeleteSubKeyTree(name & "Top", False)
         End Try
     End Sub
 
