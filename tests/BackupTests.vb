@@ -74,6 +74,8 @@ Public Class BackupTests
             AddHandler cd.BlockProgress, Sub(done, total) If c.btCancel.Enabled Then c.btCancel.PerformClick()
             c.btBurn.PerformClick()
             Assert.Equal("Burn completed !!!", c.lblStage.Text)
+            Assert.Contains("Burn did not complete successfully.", driver.AllText)
+            Assert.DoesNotContain("Burn completed successfully.", driver.AllText)
             Assert.Empty(DiscFiles(disc))
             frm.Close()
         End Using

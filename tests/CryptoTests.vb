@@ -300,8 +300,10 @@ Public Class CryptoTests
             dialogs.Paths.Enqueue(out)
             ClickButton(bd, "ToolBar1_ButtonClick", bd.ToolBar1, 2)
             Validate(bd.SymControl1, "BasicPass")
+            Dim temp = Directory.GetFiles(Path.GetTempPath())
             ClickButton(bd, "ToolBar1_ButtonClick", bd.ToolBar1, 4)
             AssertSame(src, out, "b.bin")
+            Assert.Empty(Directory.GetFiles(Path.GetTempPath()).Except(temp))
             Assert.Equal(1, bd.LVFS.Items.Count)
         End Using
     End Sub
