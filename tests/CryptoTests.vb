@@ -397,6 +397,27 @@ Public Class CryptoTests
     End Sub
 
     <Fact>
+    Public Sub BVerbArchiveOfAFileWithoutExtensionLiesBesideIt()
+        Dim root = NewFolder(), src = MakeFiles(root), plain = Path.Combine(src, "notes")
+        File.WriteAllText(plain, "no extension here")
+        Using dialogs As New SecureDialogs("NotePass", 0, 0)
+            Module1.Main({" B " & plain})
+            Assert.Contains("Archive: " & plain & ".exc", dialogs.AllText)
+        End Using
+        Assert.True(File.Exists(plain & ".exc"))
+    End Sub
+
+    <Fact>
+    Public Sub DecryptingAMissingArchiveLeavesNoFileBehind()
+        Dim root = NewFolder(), missing = Path.Combine(root, "missing.exc")
+        Using dialogs As New SecureDialogs()
+            Call New CryptDecrypt().Decrypt(missing, Path.Combine(root, "out.zxc"), "AnyPass")
+            Assert.NotEmpty(dialogs.Texts)
+        End Using
+        Assert.False(File.Exists(missing))
+    End Sub
+
+    <Fact>
     Public Sub WrongPasswordIsRefusedAndTheWizardAsksAgain()
         Dim root = NewFolder(), src = MakeFiles(root), archive = Path.Combine(root, "wrong.exc"), out = Path.Combine(root, "out")
         Directory.CreateDirectory(out)
