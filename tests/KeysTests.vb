@@ -184,6 +184,54 @@ Public Class KeysTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub KeeperLoadWithAWrongPasswordLeavesTheArchiveAsItWas()
+        Dim root = NewFolder(), archive = Path.Combine(root, "kept.exc")
+        Using dialogs As New SecureDialogs("KeeperPass", 3, 2) With {.Answer = DialogResult.Yes}, pk As New PasswordKeeper
+            pk.Show()
+            dialogs.Paths.Enqueue(archive)
+            pk.TaskItem2.PerformClick()
+            Assert.True(WaitFor(Function() pk.GrdMenu.DataSource IsNot Nothing AndAlso Table(pk).Rows.Count = 1))
+            dialogs.Password = "WrongPass"
+            dialogs.Paths.Enqueue(archive)
+            pk.TaskItem1.PerformClick()
+            Dim saved = File.ReadAllBytes(archive)
+            Assert.True(WaitFor(Function() OpenForm(Of FrmOptions)() Is Nothing))
+            Assert.NotEmpty(dialogs.Texts)
+            pk.TaskItem7.PerformClick()
+            Assert.Equal(saved, File.ReadAllBytes(archive))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub KeeperEditsAndDeletesTheRowTheSortedGridShows()
+        Dim root = NewFolder(), archive = Path.Combine(root, "rows.exc")
+        Using dialogs As New SecureDialogs("KeeperPass", 3, 2) With {.Answer = DialogResult.Yes}, pk As New PasswordKeeper
+            pk.Show()
+            dialogs.Paths.Enqueue(archive)
+            pk.TaskItem2.PerformClick()
+            Assert.True(WaitFor(Function() pk.GrdMenu.DataSource IsNot Nothing AndAlso Table(pk).Rows.Count = 1))
+            For Each site In {"mail.example.org", "bank.example.org"}
+                pk.TaskItem5.PerformClick()
+                Dim rec = OpenForm(Of PkAdd)()
+                rec.TxtAddress.Text = site
+                rec.TxtPassword.Text = site.Substring(0, 4) & "-pw"
+                rec.BtnOK.PerformClick()
+            Next
+            ' as a click on the Address header does: the grid shows mail, bank, archive
+            Table(pk).DefaultView.Sort = "Address DESC"
+            pk.GrdMenu.CurrentRowIndex = 0
+            pk.TaskItem4.PerformClick()
+            Dim edit = OpenForm(Of PkAdd)()
+            Assert.Equal("mail.example.org", edit.TxtAddress.Text)
+            edit.TxtPassword.Text = "changed-pw"
+            edit.BtnOK.PerformClick()
+            pk.GrdMenu.CurrentRowIndex = 1
+            pk.TaskItem6.PerformClick()
+            Assert.Equal({archive & "|KeeperPass", "mail.example.org|changed-pw"}, Table(pk).Select().Select(Function(r) r(0) & "|" & r(2)))
+        End Using
+    End Sub
+
     Private Shared Function Table(ByVal pk As PasswordKeeper) As DataTable
         Return DirectCast(pk.GrdMenu.DataSource, DataTable)
     End Function
