@@ -225,7 +225,7 @@ End Sub
                                End Try
 
                                .Add(strPriv)
-                               .Add(Hex(pt.StartAddress.ToInt32).ToLower)
+                               .Add(Hex(pt.StartAddress.ToInt64).ToLower)
                                .Add(pt.StartTime.ToShortDateString & " " & pt.StartTime.ToShortTimeString)
                                .Add(strTotal)
                                .Add(strUser)
@@ -303,6 +303,9 @@ End Sub
                    strName = p.ProcessName
                Catch exExited As InvalidOperationException
                    ' The process ended after the snapshot was taken, so it is left out.
+                   Continue For
+               Catch exDenied As ComponentModel.Win32Exception
+                   ' A protected process denies access, so it is left out and the rest are listed.
                    Continue For
                End Try
 
@@ -438,7 +441,7 @@ End Sub
                        AddNameValuePair("Priority Class", "Not Authorized")
                    End Try
                    Try
-                       AddNameValuePair("Processor Affinity", p.ProcessorAffinity.ToInt32.ToString)
+                       AddNameValuePair("Processor Affinity", p.ProcessorAffinity.ToInt64.ToString)
                    Catch tpEx As ComponentModel.Win32Exception
                        AddNameValuePair("Processor Affinity", "Not Authorized")
                    End Try
