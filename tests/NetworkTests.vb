@@ -168,6 +168,7 @@ Public Class NetworkTests
     ''' <summary>
     ''' A server that sends the LIST replies 125 and 226 in one packet, then waits 3 s and hangs up: the listing
     ''' must come back without errors (it used to wait for a third reply and fail when the server hung up).
+    ''' A second listing that arrives in two pieces with a pause between them must come back whole.
     ''' </summary>
     <Fact>
     Public Sub FtpDirListTakesTwoRepliesThatArriveTogether()
@@ -181,6 +182,7 @@ Public Class NetworkTests
                     writer.AutoFlush = True
                     writer.Write("220 ready" & vbCrLf)
                     c.ReceiveTimeout = 3000
+                    Dim lists = 0
                     Try
                         Do
                             Dim command = reader.ReadLine()
@@ -189,10 +191,16 @@ Public Class NetworkTests
                             If command.StartsWith("PASS") Then writer.Write("230 ok" & vbCrLf)
                             If command.StartsWith("PASV") Then writer.Write("227 Passive (127,0,0,1," & (dataPort \ 256) & "," & (dataPort Mod 256) & ")" & vbCrLf)
                             If command.StartsWith("LIST") Then
+                                lists += 1
+                                If lists = 2 Then writer.Write("150 start" & vbCrLf)
                                 Using d = data.AcceptTcpClient()
                                     d.GetStream().Write(Text.Encoding.ASCII.GetBytes("-rw-r--r-- 1 u g 5 Jan 01 10:00 a.bin" & vbCrLf), 0, 39)
+                                    If lists = 2 Then
+                                        Threading.Thread.Sleep(500)
+                                        d.GetStream().Write(Text.Encoding.ASCII.GetBytes("-rw-r--r-- 1 u g 5 Jan 01 10:00 b.bin" & vbCrLf), 0, 39)
+                                    End If
                                 End Using
-                                writer.Write("125 start" & vbCrLf & "226 done" & vbCrLf)
+                                writer.Write(If(lists = 2, "", "125 start" & vbCrLf) & "226 done" & vbCrLf)
                             End If
                         Loop
                     Catch ex As IOException
@@ -205,10 +213,12 @@ Public Class NetworkTests
         AddHandler ftp.ErrorOccured, Sub(code, message) errors.Add(message)
         ftp.IdVerify("", "")
         Dim listing = ftp.DirList()
+        Dim pieces = ftp.DirList()
         server.Join()
         control.Stop()
         data.Stop()
         Assert.Contains("a.bin", listing)
+        Assert.Contains("b.bin", pieces)
         Assert.Empty(errors)
     End Sub
 
@@ -292,6 +302,8 @@ Public Class NetworkTests
         Dim bytes = RandomBytes(200000)
         File.WriteAllBytes(Path.Combine(www, name), bytes)
         Dim saved = AppDomain.CurrentDomain.BaseDirectory & name
+        Dim history = Path.Combine(Application.StartupPath, "HTTPHistory.txt")
+        File.Delete(history)
         Using srv As New LoopbackServer("-m http.server {port} --bind 127.0.0.1 -d " & www)
             Dim url = "http://127.0.0.1:" & srv.Port & "/" & name
             Using h = OpenHttp(url)
@@ -302,7 +314,15 @@ Public Class NetworkTests
                 h.Close()
             End Using
             File.Delete(saved)
-            Assert.Contains(url, File.ReadAllLines(Path.Combine(Application.StartupPath, "HTTPHistory.txt")))
+            Assert.Contains(url, File.ReadAllLines(history))
+            ' The form opened on an address keeps the earlier history, and the next form lists it.
+            Using h As New FTPandMail.HTTPFrm("http://127.0.0.1/other", False)
+                h.Show()
+                h.Close()
+            End Using
+            Using h As New FTPandMail.HTTPFrm()
+                Assert.Contains(url, h.ComboBox1.Items.Cast(Of String)())
+            End Using
         End Using
     End Sub
 

@@ -90,7 +90,7 @@ Public Class HTTPFrm
     ''' <summary>
     ''' When DownLoadStart is set, the download runs here, before the form is shown and before Load
     ''' runs. FolderName is not set yet, so RegenerateName leaves TextBox1 empty and the file is
-    ''' saved under the address's last segment alone. This constructor does not call LoadHistory.
+    ''' saved under the address's last segment alone.
     ''' </summary>
     Public Sub New(ByVal URLString As String, ByVal DownLoadStart As Boolean)
         MyBase.New()
@@ -98,6 +98,7 @@ Public Class HTTPFrm
         TextEncodingComboBox.SelectedIndex = 0
         BrowserIdTextBox.Text = _mht.BrowserIdString
         UrlTextBox.Text = URLString
+        LoadHistory()
         If DownLoadStart Then
             RegenerateName()
 
@@ -664,10 +665,10 @@ Public Class HTTPFrm
             Dim SirScriere As New System.IO.StreamWriter(PathFile, False)
 
             Dim Contor As Long
-            ' Every entry is written one per line; an empty or Nothing entry becomes a blank line,
-            ' where the next LoadHistory stops reading.
+            ' Every entry is written one per line. An empty or Nothing entry is skipped, because the
+            ' next LoadHistory stops reading at a blank line.
             For Contor = 0 To AddressHistory.Length - 1
-                SirScriere.WriteLine(AddressHistory(Contor))
+                If AddressHistory(Contor) <> "" Then SirScriere.WriteLine(AddressHistory(Contor))
             Next
 
             SirScriere.Flush()
