@@ -221,6 +221,7 @@ Public Class ArchiveTests
     <Fact>
     Public Sub AdvancedInterfaceMergesArchivesFromAnotherFolder()
         Dim root = NewFolder(), src = MakeSource(root), one = Path.Combine(root, "one.zxc"), two = Path.Combine(root, "two.zxc"), merged = Path.Combine(root, "all.zxc")
+        Dim bad = Path.Combine(root, "bad.zxc")
         Using w As New ModalWatcher(), ar As New Archive()
             Dim fc = ar.FullCompressor1
             fc.RunScriptC1({Path.Combine(src, "a.txt")}, one)
@@ -236,9 +237,17 @@ Public Class ArchiveTests
             fc.addfold.AddFiles({merged, two})
             fc.addfold.ArchiveName = Path.Combine(root, "final.zxc")
             ClickItem(fc, 10, 3)
+            ' A truncated archive stops a merge and delete before anything is written or deleted.
+            File.WriteAllBytes(bad, File.ReadAllBytes(one).Take(CInt(New FileInfo(one).Length) - 10).ToArray())
+            ClickItem(fc, 10, 1)
+            fc.addfold.AddFiles({one, bad})
+            fc.addfold.ArchiveName = Path.Combine(root, "again.zxc")
+            ClickItem(fc, 10, 3)
+            Assert.Contains("valid archive", w.AllText)
         End Using
         Assert.Equal({"a.txt", "b.bin", "b.bin"}, Names(Path.Combine(root, "final.zxc")))
-        Assert.False(File.Exists(merged) OrElse File.Exists(two))
+        Assert.False(File.Exists(merged) OrElse File.Exists(two) OrElse File.Exists(Path.Combine(root, "again.zxc")))
+        Assert.True(File.Exists(one) AndAlso File.Exists(bad))
     End Sub
 
     <Fact>
@@ -305,7 +314,11 @@ Public Class ArchiveTests
             fc.addfold.AddFolder(src, False)
             fc.addfold.PopulateListView(fc.LVFS)
             Dim kept = fc.addfold.FileNamess.Skip(1).ToArray()
+            ' The list menu, opened once with no row selected, works again with one.
+            Fire(fc, "ContextMenu1_Popup", fc.ContextMenu1, EventArgs.Empty)
             fc.LVFS.Items(0).Selected = True
+            Fire(fc, "ContextMenu1_Popup", fc.ContextMenu1, EventArgs.Empty)
+            Assert.True(fc.MenuItem7.Enabled)
             Fire(fc, "MenuItem7_Click", Nothing, EventArgs.Empty)
             Assert.Equal(2, fc.LVFS.Items.Count)
             fc.addfold.ArchiveName = zxc
@@ -409,8 +422,21 @@ Public Class ArchiveTests
             ClickButton(bc, "TB1_ButtonClick", bc.TB1, 8)
             Assert.Contains("Are you sure?", w.AllText)
         End Using
-        cancel.Dispose()
         Assert.False(File.Exists(zxc))
+        ' The basic encryptor writes no archive and reports no success after a cancel.
+        Dim exc = Path.Combine(root, "big.exc")
+        Using w As New ModalWatcher(DialogResult.Yes), e As New BaseEncryptor()
+            Dim be = e.BaseEncrypt1
+            be.addfold.AddFiles(files)
+            be.addfold.ArchiveName = exc
+            be.Password = "CancelPass"
+            cancel.Start()
+            ClickButton(be, "TB1_ButtonClick", be.TB1, 8)
+            Assert.Contains("Are you sure?", w.AllText)
+            Assert.DoesNotContain("Done", w.AllText)
+        End Using
+        cancel.Dispose()
+        Assert.False(File.Exists(exc))
     End Sub
 
     <Fact>
@@ -433,6 +459,13 @@ Public Class ArchiveTests
                 pick(tc.Tree.Nodes(6))
                 pick(tc.Tree.Nodes(6).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "F" & name & ".xsc"))
                 Assert.Equal(3, Names(zxc).Length)
+                ' Two files of one name from two folders are both added.
+                Dim twin = Path.Combine(root, "c.txt")
+                File.WriteAllText(twin, "twin file")
+                tc.FC.FilePaths = {Path.Combine(src, "sub", "c.txt"), twin}
+                tc.FC.FileNames = {"sub/c.txt", "c.txt"}
+                pick(tc.Tree.Nodes(2).Nodes(5))
+                Assert.Equal(5, Names(zxc).Length)
                 ' The archive manager packs what its Explorer pane lists.
                 fc2.ExplorerDrag1.WAddFiles({src})
                 fc2.addfold.ArchiveName = zxc
@@ -490,14 +523,26 @@ Public Class ArchiveTests
 
     <Fact>
     Public Sub ArchivePathArgumentUnpacksToAChosenFolder()
-        Dim root = NewFolder(), src = MakeSource(root), out = Path.Combine(root, "out")
+        Dim root = NewFolder(), src = MakeSource(root), out = Path.Combine(root, "out"), out2 = Path.Combine(root, "out2")
         Directory.CreateDirectory(out)
-        Using d As New JobDriver(out)
+        Directory.CreateDirectory(out2)
+        Using d As New JobDriver(out, out2)
             Module1.Main({" A " & src})
+            ' A later destination pick from the unpack bar does not unpack again.
+            Dim later As New Timer With {.Interval = 50}
+            d.On(Of Archive)(Sub(a)
+                                 AddHandler later.Tick, Sub()
+                                                            later.Stop()
+                                                            ClickItem(a.FullCompressor1, 0, 2)
+                                                            a.Close()
+                                                        End Sub
+                                 later.Start()
+                             End Sub)
             Module1.Main({src & ".zxc"})
             Assert.Contains("Unpacked in: " & out, d.AllText)
         End Using
         AssertSameTree(src, Path.Combine(out, "src"))
+        Assert.Empty(Directory.GetFileSystemEntries(out2))
     End Sub
 
     <Fact>

@@ -570,7 +570,7 @@ Public Class AddFolder
     Sub SelectArchivesZ()
         Try
             Dim fsd As New OpenFileDialog
-            fsd.Multiselect = True
+            fsd.Multiselect = False
             fsd.DefaultExt = "zip"
             fsd.AddExtension = True
             fsd.CheckPathExists = True

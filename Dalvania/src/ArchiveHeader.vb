@@ -5,6 +5,8 @@ Public Class ArchiveHeader
     Public FileNo As Long
     Public HeaderLength As Long
     Public ArchiveName As String
+    ' Set when the last ReadArchive could not read the archive, so its tables are not to be used.
+    Private ReadFailed As Boolean
 
     Public Sub New()
 
@@ -14,6 +16,7 @@ Public Class ArchiveHeader
     End Sub
 
     Public Sub ReadArchive()
+        ReadFailed = True
         Try
             'deschidem fisierul arhiva
             If System.IO.File.Exists(ArchiveName) = False Then
@@ -84,6 +87,7 @@ Public Class ArchiveHeader
                     Throw New System.IO.InvalidDataException("Please select an valid archive!")
                 End If
             Next
+            ReadFailed = False
         Catch ex As Exception
             Module1.DisplayMesaj(ex.Message)
         End Try
@@ -93,6 +97,7 @@ Public Class ArchiveHeader
     Public Sub RemoveFilesFromArchive(ByVal FileIndex() As Long)
         Try
             ReadArchive()
+            If ReadFailed Then Exit Sub
             Dim k As Integer
             Dim TempIndex As Integer = 0
             Dim CurIndex As Integer
@@ -185,6 +190,7 @@ Public Class ArchiveHeader
             For i = 0 To Archives.Length - 1
                 ArchiveName = Archives(i)
                 ReadArchive()
+                If ReadFailed Then Exit Sub
                 TempFileNo = TempFileNo + FileNo + 1
                 ReDim Preserve TempFilesNames(TempFileNo - 1)
                 ReDim Preserve TempFileSizes(TempFileNo - 1)

@@ -86,11 +86,11 @@ Partial Public Class BaseEncrypt
                         Me.cx.compress(Me.addfold.FileReturns, Me.addfold.FileNamess, namet, AxZl)
                         Application.DoEvents()
                         cry = New CryptDecrypt
-                        ' Runs after compress returns, whatever CancelD holds.
-                        cry.Encrypt(namet, Me.addfold.ArchiveName, EncryptAlg, EncryptHash, Me.Password)
+                        ' A cancelled compress leaves nothing to encrypt, so no archive is written.
+                        If Not Me.cx.CancelD Then cry.Encrypt(namet, Me.addfold.ArchiveName, EncryptAlg, EncryptHash, Me.Password)
                         System.IO.File.Delete(namet)
                         Me.rx.Close()
-                        MsgBox("Done")
+                        If Not Me.cx.CancelD Then MsgBox("Done")
                     End If
             End Select
             CgAnimation1.AVIFileType = CG.Animation.CGAVIFileType.AVI_POPUP_MENU

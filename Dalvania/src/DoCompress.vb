@@ -345,7 +345,8 @@ Public Class DoCompress
     End Sub
     ''' <summary>
     ''' Appends the files in FilePaths to the existing ArchiveName, keeping its entries. Temp blob
-    ''' names come from the source file names.
+    ''' names come from the source file names and their place in the list, so two files of the same
+    ''' name get two blobs.
     ''' </summary>
     Private Sub AddFilesToArchiveZ()
         Try
@@ -365,7 +366,7 @@ Public Class DoCompress
             ChangePbMax(nf)
             Dim i As Long
             For i = 0 To nf
-                fl(i) = (TempFolder & GetFileName(FileList(i))) & ".ZL"
+                fl(i) = (TempFolder & i & "_" & GetFileName(FileList(i))) & ".ZL"
                 AXZ.InputFile = FileList(i)
                 AXZ.OutputFile = fl(i)
                 AXZ.Compress()
@@ -377,7 +378,7 @@ Public Class DoCompress
             ' Must run after the files above are compressed, since WriteHeader reads their sizes
             ' from disk. It must also run before the old blobs are read, since it sets OldHLength.
             Dim bye() As Byte = PrepareHeaderAdd(Archive, fl, FileName)
-            Dim fs As New FileStream(CompFile, FileMode.OpenOrCreate)
+            Dim fs As New FileStream(CompFile, FileMode.Create)
             fs.Write(bye, 0, bye.Length)
 
             ' Copies every old blob in one block, from the end of the old header to the end of the

@@ -22,7 +22,7 @@ Public Class FullCompressor
     Private stare As Boolean = False
     ''' <summary>
     ''' Set only by UnpackDirect(filename), so that the folder pick it starts leads straight to an
-    ''' unpack.
+    ''' unpack. That pick clears it.
     ''' </summary>
     Private StareX As Boolean = False
 
@@ -1642,6 +1642,11 @@ Public Class FullCompressor
                 For i = 0 To 6
                     ContextMenu1.MenuItems(i).Enabled = False
                 Next
+            Else
+                Dim i As Integer
+                For i = 0 To 6
+                    ContextMenu1.MenuItems(i).Enabled = True
+                Next
             End If
         Catch ex As Exception
 
@@ -1841,6 +1846,7 @@ Public Class FullCompressor
         If StareX = False Then
 
         Else
+            StareX = False
             If B = True Then
                 Try
                     If addfold.ArchiveName <> Nothing Then
