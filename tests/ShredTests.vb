@@ -32,6 +32,14 @@ Public Class ShredTests
             Assert.StartsWith("Finished in: ", frm.Label1.Text)
             Assert.Empty(driver.Texts)
             frm.Close()
+            ' Every overwrite reaches the file while it is still in its own folder, so on its own disk.
+            Dim alone = WriteFile(work, "alone/c.bin")
+            Dim seen As New List(Of Integer)
+            Dim sh As New Shredder
+            AddHandler sh.RaiseCicle, Sub(c, t) seen.Add(Directory.GetFiles(Path.GetDirectoryName(alone)).Length)
+            sh.DeleteFile(alone, 2)
+            Assert.Equal({1, 1}, seen)
+            Assert.Empty(Directory.GetFiles(Path.GetDirectoryName(alone)))
         End Using
     End Sub
 

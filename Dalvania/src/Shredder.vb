@@ -89,8 +89,9 @@ Public Class Shredder
     End Sub
     Private Function RenameFile(ByVal Fname As String) As String
         Try
-            Dim tempName As String = System.IO.Path.GetTempFileName()
-            System.IO.File.Delete(tempName)
+            ' A random name in the same folder keeps the file on its own disk, so the overwrites
+            ' reach the original data.
+            Dim tempName As String = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(Fname), System.IO.Path.GetRandomFileName())
             System.IO.File.Move(Fname, tempName)
             Return tempName
         Catch ex As Exception

@@ -288,6 +288,7 @@ Public Class WizardHideFrm
                 Case 1
                     Pagina = 0
                     Me.Button1.Visible = False
+                    Me.Button2.Enabled = True
                     With PnlFiles
                         .Visible = True
                         .Dock = DockStyle.Fill
@@ -303,6 +304,8 @@ Public Class WizardHideFrm
                 Case 2
                     Pagina = 1
                     Me.Button1.Visible = True
+                    Me.Button2.Text = "Next"
+                    Me.Button2.Visible = True
 
                     With PnlFiles
                         .Visible = False
