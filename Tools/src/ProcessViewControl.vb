@@ -83,26 +83,26 @@ Declare Function InitiateSystemShutdown Lib "advapi32.dll" Alias "InitiateSystem
 Declare Function OpenProcessToken Lib "advapi32.dll" ( _
 ByVal ProcessHandle As Long, _
 ByVal DesiredAccess As Long, _
-ByVal TokenHandle As Long) As Long
+ByRef TokenHandle As Long) As Long
 
 Declare Function GetCurrentProcess Lib "kernel32" () As Long
 
 Declare Function LookupPrivilegeValue Lib "advapi32.dll" Alias "LookupPrivilegeValueA" ( _
 ByVal lpSystemName As String, _
 ByVal lpName As String, _
-ByVal lpLuid As LARGE_INTEGER) As Long
+ByRef lpLuid As LARGE_INTEGER) As Long
 
 Declare Function AdjustTokenPrivileges Lib "advapi32.dll" ( _
 ByVal TokenHandle As Long, _
 ByVal DisableAllPrivileges As Long, _
 ByVal NewState As TOKEN_PRIVILEGES, _
 ByVal BufferLength As Long, _
-ByVal PreviousState As TOKEN_PRIVILEGES, _
-ByVal ReturnLength As Long) As Long
+ByRef PreviousState As TOKEN_PRIVILEGES, _
+ByRef ReturnLength As Long) As Long
 
 Declare Function GetComputerName Lib "kernel32" Alias "GetComputerNameA" ( _
 ByVal lpBuffer As String, _
-ByVal nSize As Long) As Long
+ByRef nSize As Long) As Long
 
 Declare Function GetLastError Lib "kernel32" () As Long
 #End Region
@@ -226,7 +226,11 @@ End Sub
 
                                .Add(strPriv)
                                .Add(Hex(pt.StartAddress.ToInt64).ToLower)
-                               .Add(pt.StartTime.ToShortDateString & " " & pt.StartTime.ToShortTimeString)
+                               Try
+                                   .Add(pt.StartTime.ToShortDateString & " " & pt.StartTime.ToShortTimeString)
+                               Catch tpExXTra
+                                   .Add(PID_NA)
+                               End Try
                                .Add(strTotal)
                                .Add(strUser)
                            End With
@@ -661,6 +665,7 @@ End Sub
                Exit Function
            End If
 
+           ReDim tkp.Privileges(ANYSIZE_ARRAY - 1)
            If LookupPrivilegeValue(vbNullString, SE_SHUTDOWN_NAME, tkp.Privileges(0).pLuid) = 0 Then
                Exit Function
            End If
