@@ -168,7 +168,8 @@ Public Class NetworkTests
     ''' <summary>
     ''' A server that sends the LIST replies 125 and 226 in one packet, then waits 3 s and hangs up: the listing
     ''' must come back without errors (it used to wait for a third reply and fail when the server hung up).
-    ''' A second listing that arrives in two pieces with a pause between them must come back whole.
+    ''' A second listing that arrives in two pieces with a pause between them must come back whole, and so must a
+    ''' download of unknown size (0).
     ''' </summary>
     <Fact>
     Public Sub FtpDirListTakesTwoRepliesThatArriveTogether()
@@ -190,6 +191,16 @@ Public Class NetworkTests
                             If command.StartsWith("USER") Then writer.Write("331 ok" & vbCrLf)
                             If command.StartsWith("PASS") Then writer.Write("230 ok" & vbCrLf)
                             If command.StartsWith("PASV") Then writer.Write("227 Passive (127,0,0,1," & (dataPort \ 256) & "," & (dataPort Mod 256) & ")" & vbCrLf)
+                            If command.StartsWith("TYPE") Then writer.Write("200 ok" & vbCrLf)
+                            If command.StartsWith("RETR") Then
+                                writer.Write("150 start" & vbCrLf)
+                                Using d = data.AcceptTcpClient()
+                                    d.GetStream().Write({1, 2, 3}, 0, 3)
+                                    Threading.Thread.Sleep(500)
+                                    d.GetStream().Write({4, 5}, 0, 2)
+                                End Using
+                                writer.Write("226 done" & vbCrLf)
+                            End If
                             If command.StartsWith("LIST") Then
                                 lists += 1
                                 If lists = 2 Then writer.Write("150 start" & vbCrLf)
@@ -214,11 +225,14 @@ Public Class NetworkTests
         ftp.IdVerify("", "")
         Dim listing = ftp.DirList()
         Dim pieces = ftp.DirList()
+        Dim download = Path.Combine(NewFolder(), "a.bin")
+        ftp.FtpGetFile("a.bin", download, 0)
         server.Join()
         control.Stop()
         data.Stop()
         Assert.Contains("a.bin", listing)
         Assert.Contains("b.bin", pieces)
+        Assert.Equal(New Byte() {1, 2, 3, 4, 5}, File.ReadAllBytes(download))
         Assert.Empty(errors)
     End Sub
 

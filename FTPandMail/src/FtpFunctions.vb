@@ -271,9 +271,9 @@ Public Class FtpFunctions
                 memoryBytes.Write(mBytes, 0, intBytesRec)
                 intTotalRec = intBytesRec
                 RaiseEvent Transferring(intTotalRec, BytesWillRec)
-                ' get the rest of the data if filesize is unknown
+                ' get the rest of the data if filesize is unknown, until the server closes the connection
                 If BytesWillRec = 0 Then
-                    While mDataStream.DataAvailable
+                    While intBytesRec > 0
                         ReDim mBytes(mTCPData.ReceiveBufferSize)
                         intBytesRec = mDataStream.Read(mBytes, 0, mTCPData.ReceiveBufferSize)
                         memoryBytes.Write(mBytes, 0, intBytesRec)
@@ -283,7 +283,7 @@ Public Class FtpFunctions
                         Beep()
 
                         Application.DoEvents()
-                    End While 'mDataStream.DataAvailable
+                    End While 'intBytesRec > 0
 
                 Else    ' get and write the rest of the data with filesize predetermined
                     While intTotalRec < BytesWillRec
