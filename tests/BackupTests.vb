@@ -32,21 +32,26 @@ Public Class BackupTests
         Dim work = NewFolder()
         Dim a = WriteFile(work, "a.txt")
         Dim b = WriteFile(work, "docs/sub/b.bin", 100000)
-        Using driver As New JobDriver(a, Path.Combine(work, "docs"))
+        ' A second a.txt from another folder goes to the disc beside the first, not over it.
+        Dim twin = WriteFile(NewFolder(), "a.txt", 500)
+        Using driver As New JobDriver(a, Path.Combine(work, "docs"), twin)
             Dim frm As New BurnCDFrm
             frm.Show()
             Dim c = Burner(frm)
             c.btChoose.PerformClick()
             c.Button1.PerformClick()
-            Assert.Equal(2, c.lstNewFiles.Items.Count)
+            c.btChoose.PerformClick()
+            Assert.Equal(3, c.lstNewFiles.Items.Count)
             c.txtDestDir.Text = "Backup"
             c.btBurn.PerformClick()
             Assert.Contains("Burn completed successfully.", driver.AllText)
-            Assert.Equal({"Backup/a.txt", "Backup/docs/sub/b.bin"}, DiscFiles(disc))
+            Assert.Equal({"Backup/2_a.txt", "Backup/a.txt", "Backup/docs/sub/b.bin"}, DiscFiles(disc))
             AssertSameFile(b, Path.Combine(disc, "Backup/docs/sub/b.bin"))
+            AssertSameFile(a, Path.Combine(disc, "Backup/a.txt"))
+            AssertSameFile(twin, Path.Combine(disc, "Backup/2_a.txt"))
 
             c.DirTree.SelectedNode = c.DirTree.Nodes(0).Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Backup")
-            Assert.Equal({"a.txt", "docs"}, c.FileList.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+            Assert.Equal({"2_a.txt", "a.txt", "docs"}, c.FileList.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
             c.btnRefresh.PerformClick()
             Assert.Equal("Media Is Blank: False", c.lblMediaIsBlank.Text)
 

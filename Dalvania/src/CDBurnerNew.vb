@@ -430,11 +430,15 @@ Partial Public Class CDBurnerNew
                 Throw New Exception("Must choose some files first !!!")
             End If
             Dim i As Integer
+            Dim Queued As New Collections.Generic.HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
             For i = 0 To lstNewFiles.Items.Count - 1
                 ' The disc path is \destination\Tag. For a file added through AddFiles the Tag is
-                ' only its file name, so C:\x\a.txt goes to \dest\a.txt, and two listed files with
-                ' the same name get the same disc path.
-                cd.AddFile(lstNewFiles.Items(i).Text, "\" & txtDestDir.Text & "\" & lstNewFiles.Items(i).Tag)
+                ' only its file name, so C:\x\a.txt goes to \dest\a.txt. A disc path already taken
+                ' by an earlier row gets this row's index in front of the name (\dest\3_a.txt), so
+                ' neither file replaces the other.
+                Dim DiscName As String = "\" & txtDestDir.Text & "\" & lstNewFiles.Items(i).Tag
+                If Not Queued.Add(DiscName) Then DiscName = DiscName.Insert(DiscName.LastIndexOf("\") + 1, i & "_")
+                cd.AddFile(lstNewFiles.Items(i).Text, DiscName)
             Next
             btCancel.Enabled = True
             btBurn.Enabled = False
