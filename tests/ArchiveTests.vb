@@ -444,7 +444,7 @@ Public Class ArchiveTests
         Dim root = NewFolder(), name = "t" & Guid.NewGuid().ToString("N"), src = MakeSource(root, name)
         Dim zxc = Path.Combine(root, name & ".zxc"), out = Path.Combine(root, "out"), out2 = Path.Combine(root, "out2")
         Try
-            Using w As New JobDriver(zxc, src, zxc, zxc), bc As New BaseCompressor(), bd As New BaseDecompress(), tc As New TreeCompressor(), fc2 As New FullCompressor2()
+            Using w As New JobDriver(Path.Combine(src, "a.txt"), zxc, src, zxc, zxc), bc As New BaseCompressor(), bd As New BaseDecompress(), tc As New TreeCompressor(), fc2 As New FullCompressor2()
                 bc.FC.FilePaths = {Path.Combine(src, "a.txt"), Path.Combine(src, "b.bin")}
                 bc.FC.FileNames = {"a.txt", "b.bin"}
                 bc.FC.ArchiveName = zxc
@@ -459,13 +459,17 @@ Public Class ArchiveTests
                 pick(tc.Tree.Nodes(6))
                 pick(tc.Tree.Nodes(6).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "F" & name & ".xsc"))
                 Assert.Equal(3, Names(zxc).Length)
+                ' A file picked after the script joins its files in the next archive.
+                pick(tc.Tree.Nodes(1).Nodes(1))
+                pick(tc.Tree.Nodes(1).Nodes(4))
+                Assert.Equal(4, Names(zxc).Length)
                 ' Two files of one name from two folders are both added.
                 Dim twin = Path.Combine(root, "c.txt")
                 File.WriteAllText(twin, "twin file")
                 tc.FC.FilePaths = {Path.Combine(src, "sub", "c.txt"), twin}
                 tc.FC.FileNames = {"sub/c.txt", "c.txt"}
                 pick(tc.Tree.Nodes(2).Nodes(5))
-                Assert.Equal(5, Names(zxc).Length)
+                Assert.Equal(6, Names(zxc).Length)
                 ' The archive manager packs what its Explorer pane lists.
                 fc2.ExplorerDrag1.WAddFiles({src})
                 fc2.addfold.ArchiveName = zxc

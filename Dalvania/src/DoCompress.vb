@@ -271,12 +271,12 @@ Public Class DoCompress
             ElseIf ScriptType = "F" Then
                 DeleteFile(ArchiveName)
                 Dim objaddfolder As New AddFolders(strscrpt.Substring(0, strscrpt.Length - 1), KeepSt)
-                NFiles = objaddfolder.FileNos
-                ReDim Preserve FileNames(NFiles - 1)
-                ReDim Preserve FilePaths(NFiles - 1)
+                NFiles = objaddfolder.FileNos - 1
+                ReDim Preserve FileNames(NFiles)
+                ReDim Preserve FilePaths(NFiles)
                 objaddfolder.FileNamess.CopyTo(FileNames, 0)
                 objaddfolder.FileReturns.CopyTo(FilePaths, 0)
-                PopulateFilesList(LV, 0, NFiles - 1)
+                PopulateFilesList(LV, 0, NFiles)
                 Compress()
 
             ElseIf ScriptType = "C" Then
@@ -299,7 +299,7 @@ Public Class DoCompress
                     End If
                 Next i
 
-                NFiles = ncrt
+                NFiles = ncrt - 1
                 PopulateFilesList(LV, 0, ncrt - 1)
                 Compress()
             End If

@@ -1661,6 +1661,11 @@ Public Class FullCompressor
                 For i = 0 To 2
                     ContextMenu2.MenuItems(i).Enabled = False
                 Next
+            Else
+                Dim i As Integer
+                For i = 0 To 2
+                    ContextMenu2.MenuItems(i).Enabled = True
+                Next
             End If
         Catch ex As Exception
 

@@ -1464,6 +1464,11 @@ Public Class FullCompressor2
                 For myind = 0 To 2
                     ContextMenu2.MenuItems(myind).Enabled = False
                 Next
+            Else
+                Dim myind As Integer
+                For myind = 0 To 2
+                    ContextMenu2.MenuItems(myind).Enabled = True
+                Next
             End If
         Catch ex As Exception
 
